@@ -1,0 +1,6 @@
+''' <summary>
+''' Copias has no members; it only declares the type.
+''' </summary>
+Public Class Copias
+
+End Class
