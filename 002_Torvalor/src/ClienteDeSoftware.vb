@@ -132,7 +132,7 @@ Public Class ClienteDeSoftware
 
         Dim Numeracao50 = Buscas.BUSCAR_NOVA_NUMERACAO(String_de_Conexao50, "Tb00Licenciamentos", "Numeracao")
 
-        Dim Numeracao50_string = Numeros.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numeracao50, 2)
+        Dim Numeracao50_string = Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numeracao50, 2)
 
         Dim conn As New OleDbConnection
         Dim comm As New OleDbCommand

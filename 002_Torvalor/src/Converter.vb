@@ -20,8 +20,8 @@ Public Class Converter
         ' gives 100H00 because padding never truncates.
         Dim horas50 As Integer = Minutos50 \ 60
         Dim minutosRestantes50 As Integer = Minutos50 Mod 60
-        Dim HorasString69 As String = Numeros.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(horas50, 2)
-        Dim MInutosString69 As String = Numeros.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(minutosRestantes50, 2)
+        Dim HorasString69 As String = Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(horas50, 2)
+        Dim MInutosString69 As String = Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(minutosRestantes50, 2)
         Resultado50 = HorasString69 + "H" + MInutosString69
         Return Resultado50
     End Function

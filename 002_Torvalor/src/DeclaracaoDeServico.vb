@@ -92,7 +92,7 @@ Public Class DeclaracaoDeServico
         Cabeçalhao_D.SpacingAfter = 20
         'DEFINIR A QUANTIDADES DE ZEROS DO NUMERO DO ATESTADO
         Dim Numero_do_Atestado As Integer = Numero_da_Declaracao50
-        Dim Numero_do_Atestado_String As String = Numeros.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numero_do_Atestado, 3)
+        Dim Numero_do_Atestado_String As String = Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numero_do_Atestado, 3)
         Dim TExto2 As New Phrase("DECLARAÇÃO DE SERVÍÇO Nº ", Fonte_Titulo)
         Dim Numero As New Phrase(Numero_do_Atestado_String, Fonte_Subtitulo)
         ' The year suffix is read from the clock at generation time, not taken from any parameter.
@@ -141,8 +141,8 @@ Public Class DeclaracaoDeServico
             ' purpose.
             AuxEfeito = InputBox("Informe o efeito: ", "Efeito da declaração")
         End If
-        Dim Dia_Nasc_String As String = Numeros.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Dia_Nasc, 2)
-        Dim Dia_Emit_BI_String As String = Numeros.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Dia_Emit_BI, 2)
+        Dim Dia_Nasc_String As String = Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Dia_Nasc, 2)
+        Dim Dia_Emit_BI_String As String = Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Dia_Emit_BI, 2)
         ' The group and decimal separators come from the current culture. The "#" placeholders
         ' print no leading digit, so 0.5 shows as ".50".
         Dim Salario50String As String = Salario50.ToString("#,###.00, Kz")

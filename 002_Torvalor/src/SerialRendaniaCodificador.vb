@@ -5,7 +5,7 @@ Public Class SerialRendaniaCodificador
     Sub New(Tempo_em_Dias50 As Integer, Modulo50 As String, NIF50 As String)
 
         'Convertendo o Tempo para ficar no formato TresDigitos
-        Dim Tempo As String = Numeros.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Tempo_em_Dias50, 3)
+        Dim Tempo As String = Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Tempo_em_Dias50, 3)
 
         Dim A As String
         Dim SegundoDeInstalacao As String = Now.Second

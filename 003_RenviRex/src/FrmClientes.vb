@@ -81,7 +81,7 @@ Public Class FrmClientes
         For Each MinhaLinha In MinhaListaDeClientes
             Contador += 1
             ' The row counter is display only. The client code goes into the hidden second column.
-            Dim ContadorString As String = Torvalor.Numeros.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Contador, 3)
+            Dim ContadorString As String = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Contador, 3)
             Dim codigoDocliente As String = MinhaLinha.CodigoCliente
             Dim N0me As String = MinhaLinha.NomeCliente
             Dim NIF As String = MinhaLinha.NifCliente

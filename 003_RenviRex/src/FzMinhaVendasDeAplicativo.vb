@@ -23,7 +23,7 @@ Public Class FzMinhaVendasDeAplicativo
         Dim contador As Integer = 0
         For Each ITEM_da_venda As VendaSoftware In listaVendaSoftware
             contador += 1
-            Dim textoContador = Torvalor.Numeros.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(contador, 3)
+            Dim textoContador = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(contador, 3)
             Dim codigoVEndaSige As String = ITEM_da_venda.CodigoVendaSige
 
             Dim IdSAFTPT_30 As String = ITEM_da_venda.CodigoVendaAGT

@@ -117,7 +117,7 @@ Public Class ImprimirFactura
             contador += 1
             ' contador is incremented before this call, so the first item gets order number 1,
             ' converted to a string of length 3.
-            unit.ProdutoNumeroOrdem = Torvalor.Numeros.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(contador, 3)
+            unit.ProdutoNumeroOrdem = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(contador, 3)
             unit.FacturaCodigoVendaSige = Venda.CodigoVenda
             'Parametro 2:
             '############# FIM DA DEFINIÇÃO DA CODIGO PROFORMA DO DOCUMENTO ##################################

@@ -360,38 +360,38 @@ Public Class MinhaVenda
         '5 - COLCAR NO FORMATO TEXTO AS STRING 
 
         '5.1 - Documento 
-        Me.GlobalValorVendaBrutaTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorVendaBruta, False, "AOA", 4)
+        Me.GlobalValorVendaBrutaTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorVendaBruta, False, "AOA", 4)
 
-        Me.GlobalValorDescontoComercialTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorDescontoComercial, False, "AOA", 4)
+        Me.GlobalValorDescontoComercialTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorDescontoComercial, False, "AOA", 4)
 
-        Me.GlobalValorLiquidoSemImpostoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorLiquidoSemImposto, False, "AOA", 4)
+        Me.GlobalValorLiquidoSemImpostoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorLiquidoSemImposto, False, "AOA", 4)
 
-        Me.GlobalValorImpostoIvaTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorImpostoIva, False, "AOA", 4)
-        Me.GlobalValorImpostoExtraTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorImpostoExtra, False, "AOA", 4)
+        Me.GlobalValorImpostoIvaTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorImpostoIva, False, "AOA", 4)
+        Me.GlobalValorImpostoExtraTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorImpostoExtra, False, "AOA", 4)
 
-        Me.GlobalValorImpostoTotalTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorImpostoTotal, False, "AOA", 4)
-        Me.GlobalValorLiquidoComImpostoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorLiquidoComImposto, False, "AOA", 4)
+        Me.GlobalValorImpostoTotalTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorImpostoTotal, False, "AOA", 4)
+        Me.GlobalValorLiquidoComImpostoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorLiquidoComImposto, False, "AOA", 4)
 
-        Me.ValorAdiantadoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.ValorAdiantado, False, "AOA", 4)
+        Me.ValorAdiantadoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.ValorAdiantado, False, "AOA", 4)
 
-        Me.GlobalValorRetencaoNaFonteTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorRetencaoNaFonte, False, "AOA", 4)
-        Me.GlobalValorRetencaoExtraTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorRetencaoExtra, False, "AOA", 4)
-        Me.GlobalValorRetencaoTotalTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorRetencaoTotal, False, "AOA", 4)
+        Me.GlobalValorRetencaoNaFonteTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorRetencaoNaFonte, False, "AOA", 4)
+        Me.GlobalValorRetencaoExtraTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorRetencaoExtra, False, "AOA", 4)
+        Me.GlobalValorRetencaoTotalTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorRetencaoTotal, False, "AOA", 4)
 
-        Me.GlobalValorDescontoFinanceiroTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorDescontoFinanceiro, False, "AOA", 4)
+        Me.GlobalValorDescontoFinanceiroTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorDescontoFinanceiro, False, "AOA", 4)
 
         ' Kept in a local variable because the property is rewritten for foreign currencies. The
         ' two-line text there needs this original AOA value.
-        Dim GlobalValorLiquidoPorPagarTexto50 As String = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorLiquidoPorPagar, False, "AOA", 4)
+        Dim GlobalValorLiquidoPorPagarTexto50 As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorLiquidoPorPagar, False, "AOA", 4)
 
         Me.GlobalValorLiquidoPorPagarTexto = GlobalValorLiquidoPorPagarTexto50
 
-        Me.GlobalValorLiquidadoNaFacturaTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorLiquidadoNaFactura, False, "AOA", 4)
-        Me.GlobalValorPorPagarDepoisTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorPorPagarDepois, False, "AOA", 4)
+        Me.GlobalValorLiquidadoNaFacturaTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorLiquidadoNaFactura, False, "AOA", 4)
+        Me.GlobalValorPorPagarDepoisTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorPorPagarDepois, False, "AOA", 4)
 
         ' Formatted with the document currency code, not "AOA". It is also computed when the
         ' currency is AOA, but it is only shown in the foreign-currency case.
-        Dim GlobalValorLiquidoPorPagarExtrangeiroTexto50 As String = Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorLiquidoPorPagarExtrangeiro, False, CodigoMoeda, 4)
+        Dim GlobalValorLiquidoPorPagarExtrangeiroTexto50 As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(Me.GlobalValorLiquidoPorPagarExtrangeiro, False, CodigoMoeda, 4)
         Me.GlobalValorLiquidoPorPagarExtrangeiroTexto = GlobalValorLiquidoPorPagarExtrangeiroTexto50
 
         '5.1.1 - Converter o valor por pagar para extenso assim como o seu texto 
@@ -518,17 +518,17 @@ Public Class MinhaVenda
             ' quantity 3 = 4500.
             detalhe.PrecoTotal = detalhe.PrecoUnitario * detalhe.Quantidade
 
-            detalhe.DescontoComercialTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.DescontoComercial, False, "AOA", 4)
-            detalhe.TaxaDoDescontoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.TaxaDoDesconto, False, "AOA", 4)
-            detalhe.PrecoUnitarioTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.PrecoUnitario, False, "AOA", 4)
+            detalhe.DescontoComercialTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.DescontoComercial, False, "AOA", 4)
+            detalhe.TaxaDoDescontoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.TaxaDoDesconto, False, "AOA", 4)
+            detalhe.PrecoUnitarioTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.PrecoUnitario, False, "AOA", 4)
             ' Quantity uses the "Un" unit and 1 as the last argument, unlike the money fields,
             ' which use "AOA" and 4.
-            detalhe.QuantidadeTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.Quantidade, True,
+            detalhe.QuantidadeTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.Quantidade, True,
                                                                                   "Un", 1)
-            detalhe.ImpostoDeConsumoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.ImpostoDeConsumo, False, "AOA", 4)
+            detalhe.ImpostoDeConsumoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.ImpostoDeConsumo, False, "AOA", 4)
             ' The tax rate is formatted with the same "AOA" settings as the money amounts.
-            detalhe.TaxaDoImpostoDeConsumoTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.TaxaDoImpostoDeConsumo, False, "AOA", 4)
-            detalhe.PrecoTotalTexto = Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.PrecoTotal, False,
+            detalhe.TaxaDoImpostoDeConsumoTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.TaxaDoImpostoDeConsumo, False, "AOA", 4)
+            detalhe.PrecoTotalTexto = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(detalhe.PrecoTotal, False,
                                                                               "AOA", 4)
 
             Dim DataFimGarantia50 As Date = Now.Date
