@@ -211,3 +211,23 @@ Public Class FacturaRetencoes
     End Sub
 
 End Class
+
+''' <summary>
+''' The invoice's own texts, beside the table helpers above.
+''' </summary>
+Public Class Factura
+
+    ''' <summary>
+    ''' The lines under the company name: address, province - country (as EnderecoAGT writes its
+    ''' report header), then NIF, phone and email.
+    ''' </summary>
+    Public Shared Function CRIAR_CABECALHO_DA_EMPRESA(ByVal Nif50 As String, ByVal Telefone50 As String, ByVal Email50 As String,
+                                                      ByVal Pais50 As String, ByVal Provincia50 As String, ByVal Endereco50 As String) As String
+        Return Endereco50 & vbNewLine &
+               UCase(Provincia50 & " - " & Pais50) & vbNewLine &
+               "NIF: " & Nif50 & vbNewLine &
+               "TEL: " & Telefone50 & vbNewLine &
+               "EMAIL: " & Email50
+    End Function
+
+End Class
