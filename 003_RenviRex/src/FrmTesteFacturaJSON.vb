@@ -10,7 +10,7 @@ Public Class FrmTesteFacturaJSON
 
         Dim codigoEmpresa As String = "AG"
         Dim codigoSerie As String = "FT"
-        Dim nomeFicheiroJSON As String = LER_JSON_E_RETORNAR_TEXTO("C:\Wimdows/factura001.json")
+        Dim nomeFicheiroJSON As String = Torvalor.Ficheiro.LER_FICHEIRO("C:\Wimdows/factura001.json")
 
         Dim prefixoTipoDocumento As String = "FT"
         Dim sufixoTipoDocumento As String = "01"
