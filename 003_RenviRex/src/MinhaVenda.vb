@@ -508,7 +508,7 @@ Public Class MinhaVenda
             detalhe.NomeUnidadeProduto = numero
             detalhe.MotivoDaIsensao = numero
             detalhe.CodigoMotivo = numero
-            detalhe.DescontoComercial = numero
+            detalhe.DescontoComercial = Desconto50
             Dim TempoGarantia50 As Integer = 0
             detalhe.TempoDeGarantia = 0
             detalhe.TaxaDoDesconto = 0
