@@ -1,7 +1,7 @@
 ' Plain stand-in for the report renderer (Microsoft.Reporting.WinForms.ReportViewer), which does
 ' not run here. It lays out nothing: it reads the fields of each data set of the embedded report
 ' (RDLC) and shows the bound rows, one field per line, so the computed data can be seen; Render
-' returns the same text as bytes. Only the members RenviRex calls.
+' returns the same text as a PDF document. Only the members RenviRex calls.
 Imports System.Collections
 Imports System.Reflection
 Imports System.Text
@@ -91,8 +91,19 @@ Public Class LocalReport
         Return texto.ToString()
     End Function
 
+    ' RenviRex asks only for "PDF": the shown text, one line each, on A4 pages.
     Public Function Render(ByVal Formato As String) As Byte()
-        Return Encoding.UTF8.GetBytes(ESCREVER_TEXTO())
+        Using fluxo As New IO.MemoryStream
+            Dim documento As New iTextSharp.text.Document(iTextSharp.text.PageSize.A4)
+            iTextSharp.text.pdf.PdfWriter.GetInstance(documento, fluxo)
+            documento.Open()
+            Dim letra = iTextSharp.text.FontFactory.GetFont(iTextSharp.text.FontFactory.COURIER, 8)
+            For Each linha In ESCREVER_TEXTO().Split({vbCrLf, vbLf}, StringSplitOptions.None)
+                documento.Add(New iTextSharp.text.Paragraph(linha, letra))
+            Next
+            documento.Close()
+            Return fluxo.ToArray()
+        End Using
     End Function
 
 End Class
