@@ -80,4 +80,12 @@ Public Class FrmTesteFacturaJSON
         CARREGAR_FACUTA_DE_VENDAS(rodapeCodigoVendaJalnevan.Text, "1", "1")
 
     End Sub
+
+    Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
+        Me.Close()
+    End Sub
+
+    Private Sub Button3_Click(sender As Object, e As EventArgs) Handles Button3.Click
+        CRIAR_PDF()
+    End Sub
 End Class
