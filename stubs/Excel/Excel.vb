@@ -4,6 +4,13 @@
 
 Public Class Application
 
+    ' The instance started last, found by a caller the way Excel's running object would be.
+    Public Shared Property EmExecucao As Application
+
+    Public Sub New()
+        EmExecucao = Me
+    End Sub
+
     Public ReadOnly Property Workbooks As New Workbooks(Me)
     Public Property Visible As Boolean
     Public Property Quitado As Boolean
