@@ -18,7 +18,7 @@ Public Class CriptografiaGeral
         End Using
 
         ' Definir octeto UUID para 4 masked para indicar a versão 4 
-        uuidBytes(6) = CByte((uuidBytes(6) And &H0F) Or &H40)
+        uuidBytes(7) = CByte((uuidBytes(7) And &H0F) Or &H40)
 
         ' Defina os dois bits mais significativos de octeto de UUID para 10. 
         uuidBytes(8) = CByte((uuidBytes(8) And &H3F) Or &H80)
