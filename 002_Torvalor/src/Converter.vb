@@ -102,9 +102,9 @@ Public Class Converter
             Resultado50 = "Angola"
             '/////////////////////////////////////////////////////////////////////////////////
         ElseIf UCase(Codigo_ISO50) = "FRANÇA" Or UCase(Codigo_ISO50) = "FR" Then
-            Resultado50 = "Fança"
+            Resultado50 = "França"
         ElseIf UCase(Codigo_ISO50) = "BRASIL" Or UCase(Codigo_ISO50) = "BR" Then
-            Resultado50 = "BR"
+            Resultado50 = "Brasil"
         ElseIf UCase(Codigo_ISO50) = "PORTUGAL" Or UCase(Codigo_ISO50) = "PT" Then
             Resultado50 = "Portugal"
         End If
@@ -501,7 +501,7 @@ Public Class Converter
     ''' Only single uppercase letters A to Z are matched, and the number comes back as text.
     ''' </summary>
     Shared Function LETRA_PARA_NUMERO(ByVal Letra50 As String) As String
-        Dim Resultado86 As Integer = 0
+        Dim Resultado86 As String = "0"
         '////////////////////////////////////
         If Letra50 = "A" Then
             Resultado86 = 1
