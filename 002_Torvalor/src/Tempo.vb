@@ -222,7 +222,7 @@ Public Class Tempo
             TempoIntervaloRetorno = CInt(NRESULTATdo_T_DATA_SUBTRAIR4.TotalDays)
         ElseIf Unidade_de_Tempo_MM_DD_MN_HH_SS50 = "MM" Then
             NRESULTATdo_T_DATA_SUBTRAIR5 = DataRecente50.Subtract(DataAntiga50)
-            TempoIntervaloRetorno = CInt(NRESULTATdo_T_DATA_SUBTRAIR5.TotalMinutes)
+            TempoIntervaloRetorno = CInt(DateDiff(DateInterval.Month, DataAntiga50, DataRecente50))
         Else
             TempoIntervaloRetorno = 0
             MessageBox.Show("A unidade informada é inválida!")

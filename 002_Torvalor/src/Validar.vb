@@ -382,9 +382,8 @@ Public Class Validar
         Dim MOSTRO As DateTime = Now.Date
         Dim PRIMERIO As TimeSpan = MOSTRO.Subtract(DataNasc50)
 
-        ' "/" yields a Double that is rounded into the Integer, not truncated. 6752 days is 18.498
-        ' and gives 18, while 6753 days is 18.501 and gives 19. Leap days are not accounted for.
-        Dim Idade50 As Integer = PRIMERIO.Days / 365
+        ' Whole years only: 6753 days (18.501) is still 18. Leap days are not accounted for.
+        Dim Idade50 As Integer = PRIMERIO.Days \ 365
 
 
         Dim Resultado50 As Boolean = Idade50 >= ValorMin And Idade50 <= ValorMAx
