@@ -16,9 +16,9 @@ Public Class NumeroPorExtensoAntigo
             Dim numero_em_kwanzas As String = array_objectos(0).ToString.Replace(".", "")
             Dim Numero_centimos As String = array_objectos(1)
 
-            ' Some cultures group thousands with spaces instead of dots. Both are removed so only
-            ' digits reach the regrouping step.
-            numero_em_kwanzas = numero_em_kwanzas.Replace(" ", "")
+            ' Some cultures group thousands with spaces (plain or no-break) instead of dots. They are
+            ' removed so only digits reach the regrouping step.
+            numero_em_kwanzas = numero_em_kwanzas.Replace(" ", "").Replace(ChrW(160), "")
             Numero_centimos = Numero_centimos.Replace(" ", "")
 
 
@@ -235,7 +235,7 @@ Public Class NumeroPorExtensoAntigo
         ElseIf DEZENAS = "42" Then
             TITULO_DEZENA = "Quarenta e Dois"
         ElseIf DEZENAS = "43" Then
-            TITULO_DEZENA = "Quarenta e três"
+            TITULO_DEZENA = "Quarenta e Três"
         ElseIf DEZENAS = "44" Then
             TITULO_DEZENA = "Quarenta e Quatro"
         ElseIf DEZENAS = "45" Then
