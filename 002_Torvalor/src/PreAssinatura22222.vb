@@ -11,7 +11,7 @@ Public Class PreAssinatura22222
         Dim valor_a_mostrar As Double = CDbl(FormatNumber(Valor_Total_Com_Imposto50, 2))
         Dim Separador_Milhares = valor_a_mostrar.ToString("#,###.00")
         Dim SemEspaco = Replace(Separador_Milhares, " ", "")
-        Dim Valor_final_AGT = Replace(SemEspaco, ",", ".")
+        Dim Valor_final_AGT = Converter.COLOCAR_NO_FORMATO_AGT(valor_a_mostrar)
         Dim TextoExtra As String = ""
         If Origem_P_ou_I_ou_M50 = "P" Then
             TextoExtra = ""
