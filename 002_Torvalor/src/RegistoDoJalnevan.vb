@@ -30,6 +30,6 @@ Public Class RegistoDoJalnevan
 
         Me.Tempo_de_uso_em_meses = 0
 
-        Me.Tempo_de_uso_em_meses = 0
+        Me.Tempo_de_uso_em_dias = Descodificador.Tempo_de_Uso
     End Sub
 End Class

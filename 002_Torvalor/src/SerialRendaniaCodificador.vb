@@ -12,7 +12,7 @@ Public Class SerialRendaniaCodificador
         Dim SegundoDividido = SegundoDeInstalacao / 3
 
         Dim Indice As Integer
-        If SegundoDeInstalacao = "0" Then SegundoDividido = 1
+        If SegundoDeInstalacao < 2 Then SegundoDividido = 1
 
         Indice = Math.Round(SegundoDividido)
 
