@@ -366,8 +366,8 @@ Public Class TabelasUpDate
         Conecao.Open()
         ' The Boolean becomes text here, giving "JaExiste = True" or "JaExiste = False".
         Dim Tabela3 As String = "JaExiste = " & JaExiste50 & ""
-        Dim condicao As String = " WHERE CodigoAributo = ?"
-        Dim TextoSQL As String = "UPDATE AtributosADD SET " & Tabela3 & "" & condicao & ""
+        Dim condicao As String = " WHERE CodigoTabela = ?"
+        Dim TextoSQL As String = "UPDATE TabelasADD SET " & Tabela3 & "" & condicao & ""
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
         Comando.CommandType = CommandType.Text
@@ -393,8 +393,8 @@ Public Class TabelasUpDate
         Conecao.ConnectionString = StConecaoLocalDaRAIZ50
         Conecao.Open()
         Dim Tabela3 As String = "JaExiste = False"
-        ' No WHERE clause, so every row of AtributosADD is reset.
-        Dim TextoSQL As String = "UPDATE AtributosADD SET " & Tabela3 & ""
+        ' No WHERE clause, so every row of TabelasADD is reset.
+        Dim TextoSQL As String = "UPDATE TabelasADD SET " & Tabela3 & ""
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
         Comando.CommandType = CommandType.Text
@@ -403,7 +403,7 @@ Public Class TabelasUpDate
         LeitorOleDb = Comando.ExecuteReader
         Dim linhas As Integer = LeitorOleDb.RecordsAffected
         Conecao.Close()
-        ' Since every row is updated, this is True only when AtributosADD holds exactly one row.
+        ' Since every row is updated, this is True only when TabelasADD holds exactly one row.
         If linhas = 1 Then
             Return True
         Else
@@ -420,7 +420,7 @@ Public Class TabelasUpDate
         Conecao.Open()
 
         Dim condicao As String = ""
-        Dim TextoSQL As String = "SELECT CodigoAributo FROM AtributosADD" & condicao & ""
+        Dim TextoSQL As String = "SELECT CodigoTabela FROM TabelasADD" & condicao & ""
 
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
@@ -436,8 +436,7 @@ Public Class TabelasUpDate
             ContarAtributos += 1
             Dim identificador As String = LeitorOleDb(0)
             Dim variavel As New TabelasUpDate
-            ' Each code read from AtributosADD.CodigoAributo is looked up as a CodigoTabela in
-            ' TabelasADD.
+            ' Each CodigoTabela read is looked up in full in TabelasADD.
             variavel = BUSCAR_UM_ATRIBUTO_POR_CODIGO(StConecaoLocalDaRAIZ50, identificador)
             listaclas.Add(variavel)
         End While
@@ -454,7 +453,7 @@ Public Class TabelasUpDate
         Conecao.Open()
 
         Dim condicao As String = " WHERE JaExiste = False"
-        Dim TextoSQL As String = "SELECT CodigoAributo FROM AtributosADD" & condicao & ""
+        Dim TextoSQL As String = "SELECT CodigoTabela FROM TabelasADD" & condicao & ""
 
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
