@@ -56,6 +56,9 @@ Public Class GrandeContacto
                 n_Contacto.Tipo = doc("Tipo").InnerText
                 n_Contacto.Valor = doc("Valor").InnerText
                 Lista.Add(n_Contacto)
+                If UCase(n_Contacto.Tipo) = "TELEFONE" Then Telefone = n_Contacto.Valor
+                If UCase(n_Contacto.Tipo) = "EMAIL" Then Email = n_Contacto.Valor
+                If UCase(n_Contacto.Tipo) = "FACEBOOK" Then FaceBook = n_Contacto.Valor
             Next
         End If
         DE_XML_PARA_DETALHES = New ContactosDetalhes With {.Telefone = Telefone, .CorreioElectronico = Email, .FacebookEndereco = FaceBook}

@@ -1,7 +1,6 @@
 ''' <summary>
-''' Holds one worker's absences, fixed salary, base salary and allowances. Only Salario_Fixo is
-''' Double. The base salary and allowance fields are Integer, so an amount with cents assigned to
-''' them is rounded to a whole number.
+''' Holds one worker's absences, fixed salary, base salary and allowances. The amounts keep their
+''' cents.
 ''' </summary>
 Public Class Matematica_Financeira
 
@@ -19,13 +18,13 @@ Public Class Matematica_Financeira
     ''' É  a remuneração mensal fixa paga pelo empregador numa mesma data e, normalmente, 
     ''' igual em todos os meses (Artigo 151.º, n.º 1 da LGT).
     ''' </summary>
-    Property Salario_Base As Integer
+    Property Salario_Base As Double
 
     ''' <summary>
     ''' Todos os subsídios e outras regalias pagas em regime não obrigatório, e quaisquer gratificações  pelo empregador,paga ao trabalhador,(subsidio sem incentivo fiscal)
     '''  Subsídios periódicos tornados obrigatórios por lei, contrato coletivo de trabalho ou outra  convenção entre o empregador e o trabalhador. (Artigo 151.º, n.º 2 da LGT).
     ''' </summary>
-    Property Subssidio_Descontavel As Integer
+    Property Subssidio_Descontavel As Double
 
     ''' <summary>
     ''' Subsídio de alojamento, 
@@ -34,7 +33,7 @@ Public Class Matematica_Financeira
     ''' Sendo a remuneração mensal total o montante pago ao trabalhador sem incentivo 
     ''' fiscal que concorreu para a formação da taxa de retenção aplicada sobre o mesmo.
     ''' </summary>
-    Property Subssidio_Não_descontavel As Integer
+    Property Subssidio_Não_descontavel As Double
 
 
 End Class
