@@ -49,6 +49,7 @@ Public Class LicencasValidadorACC
         Licenca.DataRegisto = Import_Reader(8)
         Licenca.DataActivacao = Import_Reader(9)
         ClienteNome = Import_Reader(10)
+        Licenca.Username = ClienteNome
         ClienteNif = Import_Reader(11)
         Licenca.NomeDoModulo = Import_Reader(12)
         If UCase(ClienteNif) <> "VAZIO" Then

@@ -76,6 +76,7 @@ Public Class LicencasValidadorACC111
       I_LicencasValidadorACC11.DataRegisto = Objeto_Noves_Tabela.Item(8)
       I_LicencasValidadorACC11.DataActivacao = Objeto_Noves_Tabela.Item(9)
       Str_username = Objeto_Noves_Tabela.Item(10)
+      I_LicencasValidadorACC11.Username = Str_username
       Str_NifDoCliente = Objeto_Noves_Tabela.Item(11)
       I_LicencasValidadorACC11.NomeDoModulo = (Objeto_Noves_Tabela.Item(12))
 
