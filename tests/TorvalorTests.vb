@@ -44,6 +44,7 @@ Public Class TorvalorFormatacaoTests
     Public Sub Converter_mostra_ao_cliente_as_casas_decimais_do_valor()
         COM_CULTURA("pt-PT",
             Sub()
+                Assert.Equal("1.234.567,50 Kz", Converter.COLOCAR_NO_FORMATO_CLIENTE(1234567.5, True, "Kz"))
                 Assert.Equal("2,125", Converter.COLOCAR_NO_FORMATO_CLIENTE(2.125, False, ""))
                 Assert.Equal("2,13", Converter.COLOCAR_NO_FORMATO_CLIENTE(2.125, False, "", 2))
                 Assert.Equal("0,50 Kz", Converter.COLOCAR_NO_FORMATO_CLIENTE(0.5, True, "Kz"))
@@ -426,19 +427,20 @@ Public Class TorvalorFicheirosTests
 
     <Fact>
     Public Sub A_declaracao_de_servico_escreve_um_PDF_com_insignia_cabecalho_e_numero()
-        Dim Pasta = PASTA_NOVA()
-        Dim Anterior = Directory.GetCurrentDirectory()
+        ' The PDF goes to the current folder; it is read into memory and removed.
+        Dim Pdf = Path.GetFullPath("DalmeTor.pdf")
         Dim Mensagens As List(Of String) = Nothing
-        Directory.SetCurrentDirectory(Pasta)
+        Dim Bytes As Byte()
         Try
             Dim Declaracao As New DeclaracaoDeServico("REPUBLICA DE ANGOLA", "MINISTERIO DA EDUCACAO", "", "", "Joao Manuel", "Director", "Escola 1", "Instrucao de processo", False, "Professor", "Efectivo", "Por ser verdade.", "da", "False")
             COM_FICHEIROS_NO_ARRANQUE(IMAGEM_DO_TORVALOR("Insigna.png"),
                 Sub() Mensagens = MENSAGENS_DE(Sub() Declaracao.CRIAR_RELATORIO(7, "Ana Lopes", "Pedro", "Maria", "F", #3/4/1990#, "123456789LA123", #5/6/2015#, "Luanda", "Luanda", "Ingombota", "Luanda", "Professor", 150000.5, "A-77", 10)))
+            Bytes = File.ReadAllBytes(Pdf)
         Finally
-            Directory.SetCurrentDirectory(Anterior)
+            File.Delete(Pdf)
         End Try
         Assert.Equal({"RELATÓRIO GERADO COM SUCESSO!"}, Mensagens)
-        Dim Leitor As New iTextSharp.text.pdf.PdfReader(Path.Combine(Pasta, "DalmeTor.pdf"))
+        Dim Leitor As New iTextSharp.text.pdf.PdfReader(Bytes)
         Assert.Equal(1, Leitor.NumberOfPages)
         Dim Conteudo = System.Text.Encoding.GetEncoding(1252).GetString(Leitor.GetPageContent(1))
         Assert.Contains("(REPUBLICA DE ANGOLA)", Conteudo)

@@ -369,7 +369,7 @@ Public Class Converter
         Dim Resultado82 As String = ""
         If Numero_Decimal50 <> 0 Then
             'ponha a virgula porque tem casas decimais e o simbolo
-            Resultado82 = Numero_Decimal50.ToString("#,###." + ZerosDecimais + "").Replace(" ", ".") & ApelidoDaMoeda
+            Resultado82 = Numero_Decimal50.ToString("#,###." + ZerosDecimais + "").Replace(" ", ".").Replace(ChrW(160), ".") & ApelidoDaMoeda
             ' This restores the missing zero: ",50" becomes "0,50" and "-,50" becomes "-0,50".
             If Left(Resultado82, 1) = "," Or Left(Resultado82, 2) = "-," Then 'ajuste para equacao algorigmatica com 'INICIO, especificamente no indice 0!
                 Resultado82 = Resultado82.Replace(",", "0,")
