@@ -139,7 +139,7 @@ Public Class FrmMenuVendaSoSftware
 
     Private Sub FrmMenuVendaSoSftware_FormClosing(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
         ' Closing this menu ends the whole application.
-        Application.Exit()
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     Private Sub ToolStripButton3_Click(sender As Object, e As EventArgs) Handles ToolStripButton3.Click
