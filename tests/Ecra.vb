@@ -85,10 +85,8 @@ Public Module Ecra
                 janela.BeginInvoke(New Action(
                     Sub()
                         Try
-                            Console.Error.WriteLine("DBG tratar " & janela.GetType().Name)
                             If janela.GetType().Name = "MessageBoxForm" Then
                                 mensagens.Add(CStr(janela.GetType().GetField("msgbox_text", BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(janela)))
-                                Console.Error.WriteLine("DBG msg " & mensagens.Last())
                                 janela.Close()
                             ElseIf Tratar50 Is Nothing Then
                                 janela.Close()
