@@ -9,10 +9,8 @@ Public Class Licenca
     Public Property CodigoLicenca As String
     Public Property CodigoVenda As String
     Public Property CodigoVendaAGT As String
-    Public Property CodigoCliente As String
     Public Property NomeCliente As String
     Public Property NifCliente As String
-    Public Property CodigoProduto As String
     Public Property NomeDoProduto As String
     Public Property CodigoModulo As String
     Public Property DiasDeLicenca As Integer
