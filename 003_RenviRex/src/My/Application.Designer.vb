@@ -20,6 +20,20 @@ Namespace My
                 Case "AAM00000_RELATORIO_RELATORIO_RELATORIO" : Me.MainForm = Global.RenviRex.AAM00000_RELATORIO_RELATORIO_RELATORIO
                 Case Else : Me.MainForm = Global.RenviRex.FrmAutenticacao
             End Select
+            AddHandler Me.MainForm.Disposed, AddressOf FORMULARIO_PRINCIPAL_ELIMINADO
+        End Sub
+
+        ' Under Mono, Application.Exit called from a modal window (the sales menu) ends only that
+        ' window's loop and leaves the main loop waiting on the disposed main form: once back in the
+        ' main loop, end it.
+        Private Sub FORMULARIO_PRINCIPAL_ELIMINADO(sender As Object, e As EventArgs)
+            Dim relogio As New Global.System.Windows.Forms.Timer With {.Interval = 1}
+            AddHandler relogio.Tick, Sub()
+                                         relogio.Stop()
+                                         Me.ApplicationContext.MainForm = Nothing
+                                         Global.System.Windows.Forms.Application.ExitThread()
+                                     End Sub
+            relogio.Start()
         End Sub
 
     End Class
