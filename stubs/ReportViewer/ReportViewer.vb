@@ -2,7 +2,6 @@
 ' not run here. It lays out nothing: it reads the fields of each data set of the embedded report
 ' (RDLC) and shows the bound rows, one field per line, so the computed data can be seen; Render
 ' returns the same text as a PDF document. Only the members RenviRex calls.
-Imports System.Collections
 Imports System.Reflection
 Imports System.Text
 
