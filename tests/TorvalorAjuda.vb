@@ -17,20 +17,26 @@ Friend Module TorvalorAjuda
         End Try
     End Sub
 
-    ' Runs the job; each MessageBox it opens on this thread is read and closed by a timer.
+    ' Runs the job on a window thread of its own (a quit message left by another test's windows
+    ' can't end its message boxes there), under the caller's culture; each MessageBox it opens is
+    ' read and closed by a timer.
     Function MENSAGENS_DE(Trabalho50 As Action) As List(Of String)
         Dim Lidas As New List(Of String)
-        Using Relogio As New System.Windows.Forms.Timer With {.Interval = 50}
-            AddHandler Relogio.Tick,
-                Sub()
-                    For Each Janela In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso Not f.InvokeRequired).ToList()
-                        Lidas.Add(Janela.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Janela))
-                        Janela.Close()
-                    Next
-                End Sub
-            Relogio.Start()
-            Trabalho50()
-        End Using
+        Dim Cultura = Thread.CurrentThread.CurrentCulture
+        NA_TELA(Sub()
+                    Thread.CurrentThread.CurrentCulture = Cultura
+                    Using Relogio As New System.Windows.Forms.Timer With {.Interval = 50}
+                        AddHandler Relogio.Tick,
+                            Sub()
+                                For Each Janela In Application.OpenForms.Cast(Of Form).Where(Function(f) f.GetType().Name = "MessageBoxForm" AndAlso Not f.InvokeRequired).ToList()
+                                    Lidas.Add(Janela.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Janela))
+                                    Janela.Close()
+                                Next
+                            End Sub
+                        Relogio.Start()
+                        Trabalho50()
+                    End Using
+                End Sub)
         Return Lidas
     End Function
 

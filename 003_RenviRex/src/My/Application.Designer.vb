@@ -25,12 +25,14 @@ Namespace My
 
         ' Under Mono, Application.Exit called from a modal window (the sales menu) ends only that
         ' window's loop and leaves the main loop waiting on the disposed main form: once back in the
-        ' main loop, end it.
+        ' main loop, end it. Mono posts the quit to the main form's window, so it gets a live one.
         Private Sub FORMULARIO_PRINCIPAL_ELIMINADO(sender As Object, e As EventArgs)
             Dim relogio As New Global.System.Windows.Forms.Timer With {.Interval = 1}
             AddHandler relogio.Tick, Sub()
                                          relogio.Stop()
-                                         Me.ApplicationContext.MainForm = Nothing
+                                         Dim principal As New Global.System.Windows.Forms.Form
+                                         Dim janela As IntPtr = principal.Handle
+                                         Me.ApplicationContext.MainForm = principal
                                          Global.System.Windows.Forms.Application.ExitThread()
                                      End Sub
             relogio.Start()
