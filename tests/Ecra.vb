@@ -35,6 +35,8 @@ End Class
 ''' </summary>
 Public Module Ecra
 
+    Private ReadOnly MOSTRADA As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.Instance Or BindingFlags.NonPublic)
+
     Public Sub NA_TELA(ByVal Acao50 As Action)
         Dim erro As ExceptionDispatchInfo = Nothing
         Dim fio As New Thread(Sub()
@@ -78,8 +80,8 @@ Public Module Ecra
         AddHandler relogio.Tick,
             Sub()
                 ' Only the window on top is answered, so one that opens over another (from its Load, say)
-                ' is answered first.
-                Dim janela As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible)
+                ' is answered first; and only once shown (Mono's shown_raised), its Load done.
+                Dim janela As Form = Application.OpenForms.Cast(Of Form).LastOrDefault(Function(f) f.Visible AndAlso CBool(MOSTRADA.GetValue(f)))
                 If janela Is Nothing OrElse vistos.Contains(janela) Then Return
                 vistos.Add(janela)
                 janela.BeginInvoke(New Action(
