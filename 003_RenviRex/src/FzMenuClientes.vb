@@ -4,10 +4,14 @@
 ''' </summary>
 Public Class FzMenuClientes
 
+    ''' <summary>
+    ''' Reloads the module's client list (the sales screen's) and shows it.
+    ''' </summary>
     Private Sub LISTAR_TODOS_CLIENTES()
+        ModuloBancoDedados.LISTAR_TODOS_CLIENTES()
         tabelaDeClientes.Rows.Clear()
         Dim Contador As Integer = 0
-        For Each MinhaLinha In Cliente.LISTAR_CLIENTES_DA_API()
+        For Each MinhaLinha In ModuloBancoDedados.Lista_de_Clientes
             Contador += 1
             Dim Telefone As String = MinhaLinha.TelefoneCliente1
             If (MinhaLinha.TelefoneCliente2.Length > 5) Then
@@ -19,15 +23,10 @@ Public Class FzMenuClientes
         tabelaDeClientes.ClearSelection()
     End Sub
 
-    ''' <summary>
-    ''' After the dialog closes, both this list and the module's client list (the sales screen's)
-    ''' are reloaded.
-    ''' </summary>
     Private Sub IR_PARA_CLIENTE(ByVal CodigoCliente50 As String)
         Dim FC As New FrmCliente
         FC.rodapeCodigoCliente.Text = CodigoCliente50
         FC.ShowDialog()
-        ModuloBancoDedados.LISTAR_TODOS_CLIENTES()
         LISTAR_TODOS_CLIENTES()
     End Sub
 
