@@ -112,6 +112,17 @@ Public Module Ecra
         Return mensagens
     End Function
 
+    ''' <summary>
+    ''' The sales list in a window of its own, as the menu's central panel shows it.
+    ''' </summary>
+    Public Function LISTA_DE_VENDAS() As RenviRex.FzMinhaVendasDeAplicativo
+        Dim lista As New RenviRex.FzMinhaVendasDeAplicativo With {.Dock = DockStyle.Fill}
+        Dim janela As New Form
+        janela.Controls.Add(lista)
+        janela.Show()
+        Return lista
+    End Function
+
     Public Function LINHAS(ByVal Grelha50 As DataGridView, ByVal Coluna50 As Integer) As List(Of String)
         Return Grelha50.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells(Coluna50).Value)).ToList()
     End Function

@@ -8,14 +8,6 @@ Imports RenviRex
 <Collection("VelnoApi")>
 Public Class EcrasTests
 
-    Private Shared Function LISTA_DE_VENDAS() As FzMinhaVendasDeAplicativo
-        Dim lista As New FzMinhaVendasDeAplicativo With {.Dock = DockStyle.Fill}
-        Dim janela As New Form
-        janela.Controls.Add(lista)
-        janela.Show()
-        Return lista
-    End Function
-
     <Fact>
     Public Sub O_primeiro_login_pede_para_abrir_o_caixa_e_o_fecho_volta_a_permitir_abrir()
         ENTRAR("vendedor")

@@ -48,14 +48,6 @@ Public Class ImpressaoTests
         Return Janela50.Controls.Find("ReportViewer1", True).Single().Controls.OfType(Of TextBox).Single().Text
     End Function
 
-    Private Shared Function LISTA_DE_VENDAS() As FzMinhaVendasDeAplicativo
-        Dim lista As New FzMinhaVendasDeAplicativo With {.Dock = DockStyle.Fill}
-        Dim janela As New Form
-        janela.Controls.Add(lista)
-        janela.Show()
-        Return lista
-    End Function
-
     <Fact>
     Public Sub Gravar_uma_FT_abre_a_factura_A4_da_venda()
         Dim texto As String = "", codigoAGT As String = ""

@@ -71,10 +71,7 @@ Public Class VendasTests
         Dim escola = VENDER("FT", "CL000002", UM("AG0000289")).CodigoVendaAGT
         Dim kimbo = VENDER("FT", "CL000003", UM("AG0000289")).CodigoVendaAGT
         NA_TELA(Sub()
-                    Dim lista As New FzMinhaVendasDeAplicativo With {.Dock = DockStyle.Fill}
-                    Dim janela As New Form
-                    janela.Controls.Add(lista)
-                    janela.Show()
+                    Dim lista = LISTA_DE_VENDAS()
                     Assert.Contains(escola, LINHAS(lista.tabelaVendas, 2))
                     Assert.Contains(kimbo, LINHAS(lista.tabelaVendas, 2))
 
@@ -124,10 +121,7 @@ Public Class VendasTests
         Dim mensagens As List(Of String) = Nothing
         Dim antes As Integer, depois As Integer
         NA_TELA(Sub()
-                    Dim lista As New FzMinhaVendasDeAplicativo With {.Dock = DockStyle.Fill}
-                    Dim janela As New Form
-                    janela.Controls.Add(lista)
-                    janela.Show()
+                    Dim lista = LISTA_DE_VENDAS()
                     antes = lista.tabelaVendas.Rows.Count
                     Dim tratar = Sub(j As Form)
                                      If TypeOf j Is FrmFacturaA4 Then
