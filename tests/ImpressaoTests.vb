@@ -140,6 +140,29 @@ Public Class ImpressaoTests
                      {documento.CodigoDocumento, documento.CodigoDocumentoAGT, documento.Cliente.NomeCliente, documento.Produtos.Single().Descricao})
     End Sub
 
+    ''' <summary>
+    ''' The developer screen's "VER FACTURA REAL" asks for its fixed sale, the seed's AG0000003 / FT 2025/1.
+    ''' </summary>
+    <Fact>
+    Public Sub VER_FACTURA_REAL_abre_a_factura_A4_da_FT_2025_1_da_semente()
+        Dim texto As String = ""
+        NA_TELA_INVARIANTE(Sub()
+                               Dim vendas As New AAM00000_MENU_VENDAS_VENDA_VENDAS
+                               COM_DIALOGOS(Sub() vendas.Show())
+                               COM_DIALOGOS(Sub() CLICAR(vendas, "Button19_Click"),
+                                            Sub(j)
+                                                texto = VISOR(j)
+                                                j.Close()
+                                            End Sub)
+                           End Sub)
+        For Each parte In {"FacturaCodigoVendaAGT: FT 2025/1", "FacturaDataVenda: 09/08/2025", "EmpresaNome: Empresa Demonstração, Lda",
+                           "COLÉGIO BOA ESPERANÇA", "ProdutoNome: Licença Gestão Escolar (1 ano)", "ProdutoQuantidade: 2.00 Un",
+                           "ProdutoNome: Manual do utilizador", "IvaValores: 32,200.00", "IsencoesCodigos: M04",
+                           "GlobalValorLiquido: 267,200.00", "Duzentos e Sessenta e Sete  Mil e Duzentos  Kwanzas"}
+            Assert.Contains(parte, texto)
+        Next
+    End Sub
+
     <Fact>
     Public Sub FrmTesteFacturaJSON_mostra_a_factura_do_ficheiro_JSON()
         Dim ft = VENDER("FT", "CL000003", UM("AG0000290", "2"))

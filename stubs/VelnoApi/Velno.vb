@@ -114,6 +114,11 @@ Public Class Velno
             End If
         Next
         dados50.Contadores("CL") = dados50.Clientes.Count
+        ' The store's earlier sales are recorded as any sale is, keeping their type, series and date.
+        For Each venda50 In dados50.LISTA("venda")
+            Dim resposta50 = dados50.CADASTRAR_VENDA(JObject.FromObject(venda50).ToObject(Of VendaCadastroEnvio)(), True)
+            If resposta50.Estado <> "Sucesso" Then Throw New IO.InvalidDataException(resposta50.Mensagem)
+        Next
         Return dados50
     End Function
 
@@ -350,19 +355,21 @@ Public Class Velno
     ''' the promotional discount is an amount when its unit is "AOA" or "KZ" and a percentage
     ''' otherwise, and the tax is charged on the discounted price. The sale needs the user's open
     ''' register, a known client, a series and at least one known product; an FR must be paid in
-    ''' full. It then gets the store's next code (AG0000001) and the next number of its type and
-    ''' series (FT 2026/1), and each unit of a line that generates a licence gets a serial.
+    ''' full. It then gets the store's next code (AG0000004 after the seed's three) and the next
+    ''' number of its type and series (FT 2026/1), and each unit of a line that generates a licence
+    ''' gets a serial. A sale of the seed (DaSemente50) keeps its own date and needs no open register.
     ''' </summary>
-    Private Function CADASTRAR_VENDA(ByVal Envio50 As VendaCadastroEnvio) As VendaCadastroResposta
+    Private Function CADASTRAR_VENDA(ByVal Envio50 As VendaCadastroEnvio, Optional ByVal DaSemente50 As Boolean = False) As VendaCadastroResposta
         Dim tipo50 As String = Envio50.CodigoTipoDocumentoNasVendas
         Dim caixa50 = CAIXA_ABERTO(Envio50.CodigoEmpresaNasvendas, Envio50.CodigoLojaNasVendas, Envio50.NomeDeUsuarioNasvendas)
         Dim cliente50 = Clientes.FirstOrDefault(Function(c) c.CodigoCliente = Envio50.CodigoClienteNasvendas)
-        Dim venda50 As New VendaGuardada With {.CodigoTipoDocumento = tipo50, .EstadoDoDocumento = "N", .DataHoraVenda = Now, .Envio = Envio50}
+        Dim venda50 As New VendaGuardada With {.CodigoTipoDocumento = tipo50, .EstadoDoDocumento = "N", .Envio = Envio50,
+            .DataHoraVenda = If(DaSemente50, Date.Parse(Envio50.DataHoraVenda, CultureInfo.InvariantCulture), Now)}
 
         Dim falha As String = ""
         If tipo50 <> "FT" AndAlso tipo50 <> "FR" Then
             falha = "Tipo de documento não suportado: " & tipo50
-        ElseIf caixa50 Is Nothing OrElse caixa50.CodigoCaixaIndividual <> Envio50.CodigoCaixaIndividualNasVendas Then
+        ElseIf Not DaSemente50 AndAlso (caixa50 Is Nothing OrElse caixa50.CodigoCaixaIndividual <> Envio50.CodigoCaixaIndividualNasVendas) Then
             falha = "O caixa individual não está aberto"
         ElseIf cliente50 Is Nothing Then
             falha = "Cliente não encontrado: " & Envio50.CodigoClienteNasvendas
