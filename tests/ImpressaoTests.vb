@@ -48,6 +48,23 @@ Public Class ImpressaoTests
         Return Janela50.Controls.Find("ReportViewer1", True).Single().Controls.OfType(Of TextBox).Single().Text
     End Function
 
+    ''' <summary>
+    ''' The text of the invoice window that a button of the developer screen opens.
+    ''' </summary>
+    Private Shared Function VISOR_DO_ECRA_DE_DESENVOLVIMENTO(ByVal Botao50 As String) As String
+        Dim texto As String = ""
+        NA_TELA_INVARIANTE(Sub()
+                               Dim vendas As New AAM00000_MENU_VENDAS_VENDA_VENDAS
+                               COM_DIALOGOS(Sub() vendas.Show())
+                               COM_DIALOGOS(Sub() CLICAR(vendas, Botao50),
+                                            Sub(j)
+                                                texto = VISOR(j)
+                                                j.Close()
+                                            End Sub)
+                           End Sub)
+        Return texto
+    End Function
+
     <Fact>
     Public Sub Gravar_uma_FT_abre_a_factura_A4_da_venda()
         Dim texto As String = "", codigoAGT As String = ""
@@ -145,16 +162,7 @@ Public Class ImpressaoTests
     ''' </summary>
     <Fact>
     Public Sub VER_FACTURA_REAL_abre_a_factura_A4_da_FT_2025_1_da_semente()
-        Dim texto As String = ""
-        NA_TELA_INVARIANTE(Sub()
-                               Dim vendas As New AAM00000_MENU_VENDAS_VENDA_VENDAS
-                               COM_DIALOGOS(Sub() vendas.Show())
-                               COM_DIALOGOS(Sub() CLICAR(vendas, "Button19_Click"),
-                                            Sub(j)
-                                                texto = VISOR(j)
-                                                j.Close()
-                                            End Sub)
-                           End Sub)
+        Dim texto = VISOR_DO_ECRA_DE_DESENVOLVIMENTO("Button19_Click")
         For Each parte In {"FacturaCodigoVendaAGT: FT 2025/1", "FacturaDataVenda: 09/08/2025", "EmpresaNome: Empresa Demonstração, Lda",
                            "COLÉGIO BOA ESPERANÇA", "ProdutoNome: Licença Gestão Escolar (1 ano)", "ProdutoQuantidade: 2.00 Un",
                            "ProdutoNome: Manual do utilizador", "IvaValores: 32,200.00", "IsencoesCodigos: M04",
@@ -167,16 +175,7 @@ Public Class ImpressaoTests
     Public Sub FrmTesteFacturaJSON_mostra_a_factura_do_ficheiro_JSON()
         Dim ft = VENDER("FT", "CL000003", UM("AG0000290", "2"))
         IO.File.WriteAllText(IO.Path.Combine(pasta, "C:", "Wimdows", "factura001.json"), Venda.BUSCAR_JSON_DE_UMA_FACTURA("AG", ft.CodigoVenda, ft.CodigoVendaAGT, "FT"))
-        Dim texto As String = ""
-        NA_TELA_INVARIANTE(Sub()
-                               Dim vendas As New AAM00000_MENU_VENDAS_VENDA_VENDAS
-                               COM_DIALOGOS(Sub() vendas.Show())
-                               COM_DIALOGOS(Sub() CLICAR(vendas, "Button16_Click"),
-                                            Sub(j)
-                                                texto = VISOR(j)
-                                                j.Close()
-                                            End Sub)
-                           End Sub)
+        Dim texto = VISOR_DO_ECRA_DE_DESENVOLVIMENTO("Button16_Click")
         For Each parte In {"FacturaCodigoVendaAGT: " & ft.CodigoVendaAGT, "COMERCIAL KIMBO, LDA", "ProdutoNome: Manual do utilizador",
                            "ProdutoQuantidade: 2.00 Un", "IsencoesCodigos: M04", "GlobalValorLiquido: 10,000.00"}
             Assert.Contains(parte, texto)
