@@ -51,7 +51,8 @@ Public Class FacturaTests
             .Retencoes = New List(Of AgRetencao),
             .MotivosIsencao = New List(Of AgMotivo),
             .FormasdePagamento = New List(Of AgFormaPagamento) From {New AgFormaPagamento With {.Numeracao = "1", .CodigoFormaPagamento = "NU", .NomeForma = "Numerario", .Valor = "5700"}},
-            .CoordenadasBancarias = New List(Of AgBanco) From {New AgBanco With {.Apelido = "BAI", .ContaBancaria = "123456789", .Iban = "AO06004000001234567890123"}}}
+            .CoordenadasBancarias = New List(Of AgBanco) From {New AgBanco With {.Apelido = "BAI", .ContaBancaria = "123456789", .Iban = "AO06004000001234567890123"},
+                New AgBanco With {.Apelido = "BFA", .ContaBancaria = "987654321", .Iban = "AO06000600009876543210987"}}}
         Return JsonConvert.SerializeObject(documento)
     End Function
 
@@ -86,7 +87,10 @@ Public Class FacturaTests
             Assert.Equal({"IVA 14%", "14.00", "5,000.00", "700.00"}, {linha.IvaDescricoes, linha.IvaTaxas, linha.IvaIncidencias, linha.IvaValores})
             Assert.Equal({"1", "NU", "Numerario", "5,700.00"},
                          {linha.FormaDePagamentoNumero, linha.FormaDePagamentoCodigo, linha.FormaDePagamentoNome, linha.FormaDePagamentoValor})
-            Assert.Equal({"BAI", "123456789", "AO06004000001234567890123"}, {linha.BancosNomes, linha.BancosContas, linha.BancosIbans})
+            ' One line per account, numbered by its place in the list.
+            Assert.Equal({"1" & vbNewLine & "2", "BAI" & vbNewLine & "BFA", "123456789" & vbNewLine & "987654321",
+                          "AO06004000001234567890123" & vbNewLine & "AO06000600009876543210987"},
+                         {linha.BancosNumeros, linha.BancosNomes, linha.BancosContas, linha.BancosIbans})
             Assert.Equal({"5,100.00", "100.00", "700.00", "5,700.00", "0,00"},
                          {linha.GlobalValorBruto, linha.GlobalDescontoComercial, linha.GlobalImpostoIva, linha.GlobalBrutoComIva, linha.GlobalRetencaoNaFonteTotal})
             Assert.Equal("TOTAL À PAGAR (AOA):", linha.FacturaTextoMoeda)

@@ -22,8 +22,7 @@ Public Class FacturaBancos
         ' Each element must be a JSON object holding Apelido, ContaBancaria and Iban. Any other
         ' element fails the cast, and a missing key throws on ToString.
         For Each itm As JObject In aux
-            ' Every account gets "1" here, not its position in the list.
-            nums.Add("1")
+            nums.Add((nums.Count + 1).ToString)
             CodigosNomes.Add(itm("Apelido").ToString)
             NomesContas.Add(itm("ContaBancaria").ToString)
             ComentariosIbans.Add(itm("Iban").ToString)
