@@ -84,7 +84,17 @@ Public Class LicencaGuardada
     Public SerialDaLicenca As String
     Public DataEmissao As Date
     Public DataExpiracao As Date
-    Public EstadoDaLicenca As String
+    Private Estado As String
+
+    ''' <summary>The state on the day it is asked: past its date, a licence not cancelled is "Expirada".</summary>
+    Public Property EstadoDaLicenca As String
+        Get
+            Return If(Estado <> "Anulada" AndAlso DataExpiracao < Date.Today, "Expirada", Estado)
+        End Get
+        Set(ByVal value As String)
+            Estado = value
+        End Set
+    End Property
 End Class
 
 Public Class Velno
