@@ -19,6 +19,7 @@ Public Class TorvalorFormatacaoTests
         Assert.Equal("2014-06-17T00:16:09+01:00", Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE(#6/17/2014#, 0, 16, 9))
         Assert.Throws(Of ArgumentException)(Function() Converter.COLOCATR_ESTA_DATA_EM_TEMPO_COMPLETO_FE(#6/17/2014#, 24, 0, 0))
         COM_CULTURA("pt-PT", Sub() Assert.Equal("1234.50", Converter.COLOCAR_NO_FORMATO_AGT(1234.5)))
+        COM_CULTURA("pt-PT", Sub() Assert.Equal("1234.5", ConversaoDeNumeros.NUMERO_DECIMAL_DO_CLIENTE_PARA_NUMERO_DO_ACCESS(1234.5)))
         Assert.Equal(14, Converter.BUSCAR_IMPOSTO_DE_CONSUMO_INCLUIDO_NESTE_VALOR(114, 14), 6)
         Assert.Equal(100, Converter.BUSCAR_PRECO_SEM_IMPOSTO_INCLUIDO_NESTE_VALOR(114, 14), 6)
         Assert.Equal(14, Converter.CALCULAR_IMPOSTO_DE_CONSUMO(100, 14), 6)
@@ -33,6 +34,7 @@ Public Class TorvalorFormatacaoTests
         Assert.Equal("Angola", Converter.BUSCAR_NOME_DO_PAIS_PELO_CODIGO_ISO("XX"))
         Assert.Equal("USA", Converter.BUSCAR_CODIGO_ISO_DO_PAIS_PELO_NOME("Estados Unidos da América"))
         Assert.Equal("C", Converter.NUMERO_PARA_LETRA(3))
+        Assert.Equal({"Z", "AA", "AD"}, {Converter.DE_NUMERO_PARA_LETRA(26), Converter.DE_NUMERO_PARA_LETRA(27), Converter.DE_NUMERO_PARA_LETRA(30)})
         Assert.Equal("3", Converter.LETRA_PARA_NUMERO("C"))
         Assert.Equal("-", Converter.LETRA_PARA_NUMERO("?"))
         Assert.Equal("Sim", Converter.BOLEANO_para_PORTUGUES("True"))
@@ -78,15 +80,17 @@ Public Class TorvalorFormatacaoTests
         Assert.Equal("Indefinido", Ngonde.BUSCAR_NOME_APARTIR_DO_NUMERO(13))
         Assert.Equal("Março", Ngonde.BUSCAR_NOME_APARTIR_DO_NUMERO_InicialMaiuscula(3))
         Assert.Equal(3, Ngonde.BUSCAR_NUMERO_APARTIR_DO_NOME("março"))
-        COM_CULTURA("pt-PT",
-            Sub()
-                Dim Fevereiro As New MeuMes(2024, 2)
-                Assert.Equal({#2/1/2024#, #2/29/2024#}, {Fevereiro.PrimeiroDIA, Fevereiro.UltimoDIA})
-                Assert.Equal("FEVEREIRO", Fevereiro.NomeDoMes)
-                Dim Dias = Temporizador.LISTAR_DATAS_DESTE_MES(2, 2023)
-                Assert.Equal(28, Dias.Count)
-                Assert.Equal(#2/28/2023#, Dias.Last())
-            End Sub)
+        For Each Cultura In {"pt-PT", "en-US"}
+            COM_CULTURA(Cultura,
+                Sub()
+                    Dim Fevereiro As New MeuMes(2024, 2)
+                    Assert.Equal({#2/1/2024#, #2/29/2024#}, {Fevereiro.PrimeiroDIA, Fevereiro.UltimoDIA})
+                    Assert.Equal("FEVEREIRO", Fevereiro.NomeDoMes)
+                    Dim Dias = Temporizador.LISTAR_DATAS_DESTE_MES(2, 2023)
+                    Assert.Equal(28, Dias.Count)
+                    Assert.Equal(#2/28/2023#, Dias.Last())
+                End Sub)
+        Next
     End Sub
 
     <Fact>
@@ -125,14 +129,18 @@ Public Class TorvalorExtensoTests
 
     <Fact>
     Public Sub NumeroPorExtensoAntigo_escreve_por_grupos_de_tres()
-        COM_CULTURA("pt-PT",
-            Sub()
-                Assert.Equal("Um Milhão, Duzentos e Trinta e Quatro Mil Quinhentos e Sessenta e Sete Kwanzas e Quarenta e Cinco Cêntimos",
-                             NumeroPorExtensoAntigo.CONVERTER_ESTE_NUMERO_PARA_ESTENSAO(1234567.45))
-                Assert.Equal("Quarenta e Três Kwanzas", NumeroPorExtensoAntigo.CONVERTER_ESTE_NUMERO_PARA_ESTENSAO(43))
-                Assert.Equal("Cento e Um Kwanzas", NumeroPorExtensoAntigo.CONVERTER_ESTE_NUMERO_PARA_ESTENSAO(101))
-                Assert.Equal("O número é muito longo, não foi convertido!", NumeroPorExtensoAntigo.CONVERTER_ESTE_NUMERO_PARA_ESTENSAO(100000000000000.0))
-            End Sub)
+        For Each Cultura In {"pt-PT", "en-US"}
+            COM_CULTURA(Cultura,
+                Sub()
+                    Assert.Equal("Um Milhão, Duzentos e Trinta e Quatro Mil Quinhentos e Sessenta e Sete Kwanzas e Quarenta e Cinco Cêntimos",
+                                 NumeroPorExtensoAntigo.CONVERTER_ESTE_NUMERO_PARA_ESTENSAO(1234567.45))
+                    Assert.Equal("Quarenta e Três Kwanzas e Cinquenta Cêntimos", NumeroPorExtensoAntigo.CONVERTER_ESTE_NUMERO_PARA_ESTENSAO(43.5))
+                    Assert.Equal("Cento e Um Kwanzas", NumeroPorExtensoAntigo.CONVERTER_ESTE_NUMERO_PARA_ESTENSAO(101))
+                    Assert.Equal("Um Milhão Kwanzas", NumeroPorExtensoAntigo.CONVERTER_ESTE_NUMERO_PARA_ESTENSAO(1000000))
+                    Assert.Equal("Dois Milhões, Cinco Kwanzas", NumeroPorExtensoAntigo.CONVERTER_ESTE_NUMERO_PARA_ESTENSAO(2000005))
+                    Assert.Equal("O número é muito longo, não foi convertido!", NumeroPorExtensoAntigo.CONVERTER_ESTE_NUMERO_PARA_ESTENSAO(100000000000000.0))
+                End Sub)
+        Next
     End Sub
 
 End Class
@@ -336,11 +344,11 @@ Public Class TorvalorXmlTests
 
     <Fact>
     Public Sub Os_contactos_passam_da_grelha_ao_XML_e_aos_detalhes()
-        Dim Xml = GrandeContacto.DE_GRID_PARA_XML(GRELHA({"Telefone", "923456789"}, {"Email", "ana@empresa.ao"}, {"Facebook", "ana.lopes"}))
+        Dim Xml = GrandeContacto.DE_GRID_PARA_XML(GRELHA({"Telefone", "923456789"}, {"Email", "ana@empresa.ao"}, {"Facebook", "Lopes & Filhos <Lda>"}))
         Dim Lista = GrandeContacto.DE_XML_PARA_LISTA(Xml)
         Assert.Equal({"Telefone", "923456789", "Facebook"}, {Lista(0).Tipo, Lista(0).Valor, Lista(2).Tipo})
         Dim Detalhes = GrandeContacto.DE_XML_PARA_DETALHES(Xml)
-        Assert.Equal({"923456789", "ana@empresa.ao", "ana.lopes"}, {Detalhes.Telefone, Detalhes.CorreioElectronico, Detalhes.FacebookEndereco})
+        Assert.Equal({"923456789", "ana@empresa.ao", "Lopes & Filhos <Lda>"}, {Detalhes.Telefone, Detalhes.CorreioElectronico, Detalhes.FacebookEndereco})
         Assert.Empty(GrandeContacto.DE_XML_PARA_LISTA("VAZIO"))
     End Sub
 
@@ -400,6 +408,10 @@ Public Class TorvalorFicheirosTests
         File.WriteAllText(Pasta & "/Logo2.png", "nova")
         Assert.True(Fotografia.RENOMEAR_A_LOGO_ALTERNATIVA(Pasta))
         Assert.Equal("nova", File.ReadAllText(Pasta & "/Logo.png"))
+        Dim SemAlternativa As Boolean = True
+        Assert.Single(MENSAGENS_DE(Sub() SemAlternativa = Fotografia.RENOMEAR_A_LOGO_ALTERNATIVA(Pasta)))
+        Assert.False(SemAlternativa)
+        Assert.Equal("nova", File.ReadAllText(Pasta & "/Logo.png"))
         Assert.True(Validar.Validar_Logo_da_empresa(Pasta))
         COM_FICHEIROS_NO_ARRANQUE(IMAGEM_DO_TORVALOR("FotoSemConexao.png"), Sub() Fotografia.CARREGAR_IMAGEM_DA_CONEXAO(False, Quadro))
         Assert.EndsWith("FotoSemConexao.png", Quadro.ImageLocation)
@@ -423,6 +435,10 @@ Public Class TorvalorFicheirosTests
         Assert.Equal({"conteúdo", "conteúdo", "conteúdo"}, {File.ReadAllText(Pasta & "/a/dados.txt"), File.ReadAllText(Pasta & "/f/dados.txt"), File.ReadAllText(Pasta & "/p/dados.txt")})
         Assert.Throws(Of Ionic.Zip.BadPasswordException)(Sub() Zipando.extrair_com_senha(Pasta & "/fechado.zip", Pasta & "/x", "errada"))
         Assert.Throws(Of Ionic.Zip.BadPasswordException)(Sub() Zipando.extrair_sem_senha(Pasta & "/fechado.zip", Pasta & "/y"))
+        ' The archives read are closed again, also after a failed extraction.
+        For Each Zip In {"/aberto.zip", "/fechado.zip", "/pasta.zip"}
+            File.Open(Pasta & Zip, FileMode.Open, FileAccess.ReadWrite, FileShare.None).Close()
+        Next
     End Sub
 
     <Fact>
@@ -434,7 +450,7 @@ Public Class TorvalorFicheirosTests
         Try
             Dim Declaracao As New DeclaracaoDeServico("REPUBLICA DE ANGOLA", "MINISTERIO DA EDUCACAO", "", "", "Joao Manuel", "Director", "Escola 1", "Instrucao de processo", False, "Professor", "Efectivo", "Por ser verdade.", "da", "False")
             COM_FICHEIROS_NO_ARRANQUE(IMAGEM_DO_TORVALOR("Insigna.png"),
-                Sub() Mensagens = MENSAGENS_DE(Sub() Declaracao.CRIAR_RELATORIO(7, "Ana Lopes", "Pedro", "Maria", "F", #3/4/1990#, "123456789LA123", #5/6/2015#, "Luanda", "Luanda", "Ingombota", "Luanda", "Professor", 150000.5, "A-77", 10)))
+                Sub() Mensagens = MENSAGENS_DE(Sub() Declaracao.CRIAR_RELATORIO(7, "Ana Lopes", "Pedro", "Maria", "F", #3/4/1990#, "123456789LA123", #5/6/2015#, "Luanda", "Luanda", "Ingombota", "Luanda", "Contabilista", 150000.5, "A-77", 10)))
             Bytes = File.ReadAllBytes(Pdf)
         Finally
             File.Delete(Pdf)
@@ -445,6 +461,7 @@ Public Class TorvalorFicheirosTests
         Dim Conteudo = System.Text.Encoding.GetEncoding(1252).GetString(Leitor.GetPageContent(1))
         Assert.Contains("(REPUBLICA DE ANGOLA)", Conteudo)
         Assert.Contains("(007)", Conteudo)
+        Assert.Contains("Contabilista", Conteudo)
         Assert.Contains("/" & Now.Year & ")", Conteudo)
         Dim Imagens = Leitor.GetPageN(1).GetAsDict(iTextSharp.text.pdf.PdfName.Resources).GetAsDict(iTextSharp.text.pdf.PdfName.Xobject)
         Assert.True(Imagens.Size > 0)
@@ -461,11 +478,14 @@ Public Class TorvalorFicheirosTests
         EmigracaoProdutos.EXPORTAR_AVANCADO(GRELHA({"7890", "Licença Gestão", 25000}))
         Assert.NotSame(Excel, Microsoft.Office.Interop.Excel.Application.EmExecucao)
         Assert.Equal({"Coluna 2", "Licença Gestão", "25000"}, {Microsoft.Office.Interop.Excel.Application.EmExecucao.Cells(1, 2), Microsoft.Office.Interop.Excel.Application.EmExecucao.Cells(2, 2), Microsoft.Office.Interop.Excel.Application.EmExecucao.Cells(2, 3)})
+        ' The grid's empty new-row placeholder is written as an empty row.
         Dim ComLinhaNova = GRELHA({"1", "M-01"})
         ComLinhaNova.AllowUserToAddRows = True
-        Dim Mensagens = MENSAGENS_DE(Sub() EmigracaoAlunos.EXPORTAR_AVANCADO(ComLinhaNova))
-        Assert.StartsWith("Erro : ", Mensagens.Single())
-        Assert.True(Microsoft.Office.Interop.Excel.Application.EmExecucao.Quitado)
+        Assert.Empty(MENSAGENS_DE(Sub() EmigracaoAlunos.EXPORTAR_AVANCADO(ComLinhaNova)))
+        Assert.Equal({"M-01", ""}, {Microsoft.Office.Interop.Excel.Application.EmExecucao.Cells(2, 2), Microsoft.Office.Interop.Excel.Application.EmExecucao.Cells(3, 2)})
+        Assert.Empty(MENSAGENS_DE(Sub() EmigracaoProdutos.EXPORTAR_AVANCADO(ComLinhaNova)))
+        Assert.Equal({"M-01", ""}, {Microsoft.Office.Interop.Excel.Application.EmExecucao.Cells(2, 2), Microsoft.Office.Interop.Excel.Application.EmExecucao.Cells(3, 2)})
+        Assert.True(Microsoft.Office.Interop.Excel.Application.EmExecucao.Visible)
     End Sub
 
     <Fact>

@@ -12,10 +12,10 @@ Public Class AgFormaPagamento
     Public Shared Function LISTAR() As List(Of AgFormaPagamento)
         Dim Lista50 As New List(Of AgFormaPagamento)
         Dim Area As New AgFormaPagamento
-        Area.Numeracao = "NU"
-        Area.CodigoFormaPagamento = "Numerário"
+        Area.Numeracao = "1"
+        Area.CodigoFormaPagamento = "NU"
         Area.Valor = "1000"
-        Area.NomeForma = "10-10-2026"
+        Area.NomeForma = "Numerário"
 
         Lista50.Add(Area)
         Lista50.Add(Area)

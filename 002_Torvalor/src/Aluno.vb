@@ -38,11 +38,10 @@ Public Class Aluno
         Comando50.Parameters.AddWithValue("@Salario", Salario8050)
         ' A Nothing code is sent as an empty string rather than as a null parameter.
         Comando50.Parameters.AddWithValue("@Codigo", If(Id50, String.Empty))
-        ' The success message below is shown even when no row has this code, because the affected
-        ' row count is never checked.
+        ' The success message is shown only when a row has this code.
         Leitor50 = Comando50.ExecuteReader
         '################################################################
-        MessageBox.Show("ACTUALIZADO COM SUCESSO")
+        If Leitor50.RecordsAffected > 0 Then MessageBox.Show("ACTUALIZADO COM SUCESSO")
         Conecxao50.Close()
     End Sub
 
@@ -90,8 +89,7 @@ Public Class Aluno
 
     ''' <summary>
     ''' The code is placed into the SQL text as digits; for example, 15 gives "WHERE cODIGO = 15".
-    ''' The result of Read is not checked, so when no row has the code the field reads throw instead
-    ''' of returning Nothing.
+    ''' When no row has the code, Nothing is returned.
     ''' </summary>
     Public Shared Function BUSCAR_POR_CODIGO(cODIGO_aLUNO50 As Integer) As Aluno
         Dim Comando50 As New OleDbCommand
@@ -116,16 +114,19 @@ Public Class Aluno
         Leitor50 = Comando50.ExecuteReader
 
         '################################################################
-        Leitor50.Read()
+        If Not Leitor50.Read() Then Conecxao50.Close() : Return Nothing
         Aluno50 = New Aluno
-        Aluno50.Codigo = Leitor50.GetInt32(0)
-        Aluno50.Nome = Leitor50.GetString(1)
-        Aluno50.Nome_do_Curso = Leitor50.GetString(2)
-        Aluno50.Idade = Leitor50.GetInt32(3)
-        Aluno50.Salario = Leitor50.GetDouble(4)
-        Aluno50.Eh_Efectivo = Leitor50.GetBoolean(5)
-        '################################################################
-        Conecxao50.Close()
+        Try
+            Aluno50.Codigo = Leitor50.GetInt32(0)
+            Aluno50.Nome = Leitor50.GetString(1)
+            Aluno50.Nome_do_Curso = Leitor50.GetString(2)
+            Aluno50.Idade = Leitor50.GetInt32(3)
+            Aluno50.Salario = Leitor50.GetDouble(4)
+            Aluno50.Eh_Efectivo = Leitor50.GetBoolean(5)
+        Finally
+            '################################################################
+            Conecxao50.Close()
+        End Try
         Return Aluno50
     End Function
 

@@ -33,10 +33,13 @@ Public Class Aplicacao
         ' or name is sent as an empty string.
         Comando50.Parameters.AddWithValue("@Valor", If(Valor50, String.Empty))
         Comando50.Parameters.AddWithValue("@Nome", If(Nome_da_Variavel50, String.Empty))
-        Leitor50 = Comando50.ExecuteReader
-        '################################################################
-        MessageBox.Show("Acção bem sucedida!", "Actualização de variável do sistema")
-        Conecxao50.Close()
+        Try
+            Leitor50 = Comando50.ExecuteReader
+            '################################################################
+            MessageBox.Show("Acção bem sucedida!", "Actualização de variável do sistema")
+        Finally
+            Conecxao50.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -65,8 +68,11 @@ Public Class Aplicacao
         Comando50.Parameters.AddWithValue("@Nome", If(Nome_da_Variavel50, String.Empty))
         Leitor50 = Comando50.ExecuteReader
         Leitor50.Read()
-        Novo_Valor50 = Leitor50.GetString(0)
-        Conecxao50.Close()
+        Try
+            Novo_Valor50 = Leitor50.GetString(0)
+        Finally
+            Conecxao50.Close()
+        End Try
         Return Novo_Valor50
     End Function
 #End Region

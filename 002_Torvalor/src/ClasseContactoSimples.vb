@@ -12,9 +12,9 @@ Public Class GrandeContacto
             Dim Tipo As String = r.Cells.Item(0).Value
             Dim Valor As String = r.Cells.Item(1).Value
             Dim Newcontact As Xml.XmlElement = test.CreateElement("Contacto")
-            ' Cell text is parsed as markup by InnerXml, so a value such as "a<b" or "x & y"
-            ' throws XmlException. An empty (Nothing) cell gives an empty element.
-            Dim texte = "<Tipo>" & Tipo & "</Tipo><Valor>" & Valor & "</Valor>"
+            ' Cell text is escaped before InnerXml parses it, so "a<b" or "x & y" stay text. An
+            ' empty (Nothing) cell gives an empty element.
+            Dim texte = "<Tipo>" & Security.SecurityElement.Escape(Tipo) & "</Tipo><Valor>" & Security.SecurityElement.Escape(Valor) & "</Valor>"
             Newcontact.InnerXml = texte
             test.DocumentElement.AppendChild(Newcontact)
         Next

@@ -75,7 +75,8 @@ Public Class ColunasUpDate
         Dim DataReader1 As OleDb.OleDbDataReader = Comando.ExecuteReader
         Dim RegistosAfectados As Integer = DataReader1.RecordsAffected
         Conecao.Close()
-        If RegistosAfectados = 1 Then
+        ' Every row is updated, so this is True when AtributosADD holds at least one row.
+        If RegistosAfectados >= 1 Then
             Return True
         Else
             Return False
@@ -104,16 +105,19 @@ Public Class ColunasUpDate
         Dim ListaDeVariaveisNaoUPD As New List(Of ColunasUpDate)
         DataReader1.Read()
         Dim cu As New ColunasUpDate
-        cu.CodigoColuna = DataReader1(0)
-        cu.NomeTabela = DataReader1(1)
-        cu.NomeColuna = DataReader1(2)
-        cu.TipoDeDados = DataReader1(3)
-        cu.LetraTipoDeDados = DataReader1(4)
-        cu.TipoDeDadosDetalhe = DataReader1(5)
-        cu.VersaoDoAplicativo = DataReader1(6)
-        cu.ValorPadrao = DataReader1(7)
+        Try
+            cu.CodigoColuna = DataReader1(0)
+            cu.NomeTabela = DataReader1(1)
+            cu.NomeColuna = DataReader1(2)
+            cu.TipoDeDados = DataReader1(3)
+            cu.LetraTipoDeDados = DataReader1(4)
+            cu.TipoDeDadosDetalhe = DataReader1(5)
+            cu.VersaoDoAplicativo = DataReader1(6)
+            cu.ValorPadrao = DataReader1(7)
+        Finally
+            Conecao.Close()
+        End Try
 
-        Conecao.Close()
         Dim func As Boolean = True
         Return cu
 

@@ -167,13 +167,13 @@ Public Class Converter
         ElseIf Numero50 = 26 Then
             Resultado86 = "Z"
         ElseIf Numero50 = 27 Then
-            Resultado86 = "AB"
+            Resultado86 = "AA"
         ElseIf Numero50 = 28 Then
-            Resultado86 = "AC"
+            Resultado86 = "AB"
         ElseIf Numero50 = 29 Then
-            Resultado86 = "AD"
+            Resultado86 = "AC"
         ElseIf Numero50 = 30 Then
-            Resultado86 = "AE"
+            Resultado86 = "AD"
         Else
             ' Numbers outside 1 to 30 come back as their own digits in text.
             Resultado86 = Numero50

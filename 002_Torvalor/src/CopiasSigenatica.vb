@@ -131,19 +131,23 @@ Public Class CopiasSigenatica
         Dim resultRdr As OleDbDataReader = ComandoSQL.ExecuteReader()
         Dim Registo As CopiasSigenatica
 
-        resultRdr.Read()
+        ' No copy with this code gives Nothing.
+        If Not resultRdr.Read() Then Conexao.Close() : Return Nothing
 
         Registo = New CopiasSigenatica()
-        Registo.Codigo = resultRdr.GetString(0)
-        Registo.Descricao = resultRdr.GetString(1)
-        Registo.Nome_do_Ficheiro = resultRdr.GetString(2)
-        Registo.DataRegisto = resultRdr.GetDateTime(3)
-        Registo.Hora = resultRdr.GetInt32(4)
-        Registo.Minuto = resultRdr.GetInt32(5)
-        Registo.Usuario = resultRdr.GetString(6)
-        Registo.NumeroRestauros = resultRdr.GetInt32(7)
-        Registo.Eh_Externo = CInt(resultRdr.GetBoolean(8))
-        Conexao.Close()
+        Try
+            Registo.Codigo = resultRdr.GetString(0)
+            Registo.Descricao = resultRdr.GetString(1)
+            Registo.Nome_do_Ficheiro = resultRdr.GetString(2)
+            Registo.DataRegisto = resultRdr.GetDateTime(3)
+            Registo.Hora = resultRdr.GetInt32(4)
+            Registo.Minuto = resultRdr.GetInt32(5)
+            Registo.Usuario = resultRdr.GetString(6)
+            Registo.NumeroRestauros = resultRdr.GetInt32(7)
+            Registo.Eh_Externo = CInt(resultRdr.GetBoolean(8))
+        Finally
+            Conexao.Close()
+        End Try
 
         Return Registo
 

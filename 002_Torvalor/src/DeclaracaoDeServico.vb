@@ -158,7 +158,7 @@ Public Class DeclaracaoDeServico
         Dim Frase_8 As New Phrase(BI50 & ", passado pelo arquivo de identificação de " & LocalBI50, Fonte_Texto)
         Dim Frase_9 As New Phrase(", aos " & Dia_Emit_BI_String & " de " & Mes_Emit_BI & " de " & Ano_Emit_BI & ".", Fonte_Texto)
 
-        Dim Frase_10 As New Phrase("               É Funcionário desta instituição, com a categoria de " & Categoria_Do_Funcionario, Fonte_Texto)
+        Dim Frase_10 As New Phrase("               É Funcionário desta instituição, com a categoria de " & Nome_Categoria50, Fonte_Texto)
         Dim Frase_11 As New Phrase(", Auferindo um salário de " & Salario50String, Fonte_Texto)
 
 

@@ -15,13 +15,15 @@ Public Class EmigracaoAlunos
 
 
     ''' <summary>
-    ''' Jet 4.0 with Excel 8.0 reads the 97-2003 workbook format. By default the first sheet row is
-    ''' taken as column names.
+    ''' Jet 4.0 with Excel 8.0 reads the 97-2003 workbook format; an .xlsx workbook, which the dialog
+    ''' also offers, takes ACE 12.0 with Excel 12.0 Xml. By default the first sheet row is taken as
+    ''' column names.
     ''' </summary>
     Private Shared Function Criar_string_de_conexao(ByVal Camibho50 As String)
         Dim ConexaoBasExcel As String
         'parte de conexao table excel 
         ConexaoBasExcel = "provider=Microsoft.Jet.OLEDB.4.0;Data Source= " + Camibho50 + ";Extended Properties=Excel 8.0;"
+        If LCase(IO.Path.GetExtension(Camibho50)) = ".xlsx" Then ConexaoBasExcel = "provider=Microsoft.ACE.OLEDB.12.0;Data Source= " + Camibho50 + ";Extended Properties=""Excel 12.0 Xml"";"
         Return ConexaoBasExcel
     End Function
 
@@ -223,7 +225,7 @@ Public Class EmigracaoAlunos
                 ' For each row and column  
                 For iRowCount = 0 To Tabela50.Rows.Count - 1
                     For iColCount = 0 To Tabela50.Columns.Count - 1
-                        appXL.Cells(iRowCount + 2, iColCount + 1) = Tabela50.Rows(iRowCount).Cells(iColCount).Value.ToString()
+                        appXL.Cells(iRowCount + 2, iColCount + 1) = Convert.ToString(Tabela50.Rows(iRowCount).Cells(iColCount).Value)
                     Next
                 Next
 

@@ -277,8 +277,9 @@ Public Class EmigracaoProdutos
                 For i = 0 To Tabela50.Rows.Count - 1
                     For j = 0 To Tabela50.Columns.Count - 1
                         ' Grid row i, column j lands in cell (i+2, j+1). For example, row 0,
-                        ' column 0 goes to cell (2,1). Every value is written as ToString text.
-                        ExcelApp.Cells(i + 2, j + 1) = Tabela50.Rows(i).Cells(j).Value.ToString()
+                        ' column 0 goes to cell (2,1). Every value is written as text; an empty
+                        ' cell gives "".
+                        ExcelApp.Cells(i + 2, j + 1) = Convert.ToString(Tabela50.Rows(i).Cells(j).Value)
                     Next j
                 Next i
                 ' Organizando largura de colunas
@@ -295,12 +296,13 @@ Public Class EmigracaoProdutos
     End Sub
 
     ''' <summary>
-    ''' Builds a Jet 4.0 connection string with Excel 8.0 properties. By default Jet takes the
-    ''' sheet's first row as column names.
+    ''' Builds a Jet 4.0 connection string with Excel 8.0 properties, or ACE 12.0 with Excel 12.0 Xml
+    ''' for an .xlsx workbook. By default the first sheet row is taken as column names.
     ''' </summary>
     Private Shared Function Criar_string_de_conexao(ByVal Camibho50 As String)
         ' info sobre string conexao: http://www.connectionstrings.com/microsoft-jet
         Dim strConnection As String = ("provider=Microsoft.Jet.OLEDB.4.0;Data Source= " + Camibho50 + ";Extended Properties=Excel 8.0;")
+        If LCase(IO.Path.GetExtension(Camibho50)) = ".xlsx" Then strConnection = "provider=Microsoft.ACE.OLEDB.12.0;Data Source= " + Camibho50 + ";Extended Properties=""Excel 12.0 Xml"";"
         Return strConnection
     End Function
 

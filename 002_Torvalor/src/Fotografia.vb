@@ -22,9 +22,9 @@ Public Class Fotografia
         Novo_Caminho50 = Caminho_Completo_Sem_Extensao50 & ".png"
 
         If My.Computer.FileSystem.FileExists(Novo_Caminho50) = True Then
-            ' A Bitmap built from a file keeps that file locked while the Bitmap lives. Deleting
-            ' or replacing the same file while it is shown can therefore fail.
-            Bitmap50 = New Bitmap(Novo_Caminho50)
+            ' The Bitmap is built from the file's bytes, so the file is not kept locked and
+            ' EXCLUIR_FOTO can delete it while it is shown.
+            Bitmap50 = New Bitmap(New IO.MemoryStream(My.Computer.FileSystem.ReadAllBytes(Novo_Caminho50)))
             Quadro50.Image = Bitmap50
         Else 'Se o ficheiro indicado não existir, usamos Application.StartupPath & "/100Foto.png"
             If My.Computer.FileSystem.FileExists(Application.StartupPath & "/100Foto.png") = True Then 'Caso o ficheiro "100" exists
@@ -125,8 +125,9 @@ Public Class Fotografia
     ''' <remarks></remarks>
     Public Shared Function RENOMEAR_A_LOGO_ALTERNATIVA(PastadEfOTOS As String) As Boolean
         ' Replaces Logo.png with Logo2.png in the given folder. The old logo is deleted before the
-        ' rename because RenameFile throws when the target name already exists. A missing Logo.png
-        ' only shows a message, and the rename still runs.
+        ' rename because RenameFile throws when the target name already exists, and only when
+        ' Logo2.png is there to replace it. A missing Logo.png only shows a message, and the rename
+        ' still runs.
         Dim Sucesso50 As Boolean
         Dim Exist_2_50, Exist_1_50 As Boolean
         Dim Mensagem50 As String
@@ -140,7 +141,7 @@ Public Class Fotografia
 
         'Verificamos se existe a logo 1
         If My.Computer.FileSystem.FileExists(Caminho1) = True Then
-            Kill(Caminho1) 'Se existir, apagamos
+            If My.Computer.FileSystem.FileExists(Caminho2) = True Then Kill(Caminho1) 'Se existir, e houver a nova, apagamos
         Else
             Mensagem50 = String.Concat("Erro: O logotipo antigo não foi encontrado!")
             MessageBox.Show(Mensagem50, "ANGOGESTÃO/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -155,13 +156,14 @@ Public Class Fotografia
         Else
             Mensagem50 = String.Concat("Erro: O logotipo antigo não foi encontrado!")
             MessageBox.Show(Mensagem50, "ANGOGESTÃO/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Return False
         End If
 
         'Verificamos se existe mesmo a Logo Nova:
         Exist_1_50 = My.Computer.FileSystem.FileExists(Caminho1)
         Exist_2_50 = My.Computer.FileSystem.FileExists(Caminho2)
         ' True only when Logo.png now exists and Logo2.png is gone. If Logo2.png was missing, the
-        ' old logo has already been deleted and False is returned.
+        ' old logo is kept and False was returned above.
         If Exist_1_50 = True And Exist_2_50 = False Then 'Assim no final efectivamente Logo.png existe, e Logo2.png não existe.
             Sucesso50 = True
         Else

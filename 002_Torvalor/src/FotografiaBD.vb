@@ -11,7 +11,8 @@ Public Class FotografiaBD
     ''' <summary>
     ''' Saves the bytes of the file at ImageLocation, not the pixels currently shown. The box must
     ''' therefore have been filled through Load or ImageLocation; an empty ImageLocation makes
-    ''' FileStream throw. Exceptions propagate, so False is never returned.
+    ''' FileStream throw. Exceptions propagate after the connection is closed, so False is never
+    ''' returned.
     ''' </summary>
     Public Shared Function Actalizar_Foto_Num_Banco_com_quadro(String_de_Conexao50 As String, Nome_da_Tabela50 As String, Nome_do_Campo_da_Foto50 As String, Quadro_onde_esta_a_imagem50 As PictureBox, Nome_Campo_Filtrador50 As String, Valo_do_Campo_Filtrador50 As String) As Boolean
         Dim Retorno = False
@@ -25,27 +26,31 @@ Public Class FotografiaBD
         ConexaoDB50.ConnectionString = String_de_Conexao50
         ConexaoDB50.Open()
 
-        Dim FS50 As New FileStream(Quadro_onde_esta_a_imagem50.ImageLocation, FileMode.Open, FileAccess.Read)
-        ' VB array bounds are inclusive. A 2048-byte file gives New Byte(2047), which holds 2048
-        ' bytes. CInt limits this to files under 2 GB.
-        Dim Memoria_Temporaria As Byte() = New Byte(CInt(FS50.Length - 1)) {}
-        FS50.Read(Memoria_Temporaria, 0, Convert.ToInt32(FS50.Length))
+        Try
+            Dim FS50 As New FileStream(Quadro_onde_esta_a_imagem50.ImageLocation, FileMode.Open, FileAccess.Read)
+            ' VB array bounds are inclusive. A 2048-byte file gives New Byte(2047), which holds 2048
+            ' bytes. CInt limits this to files under 2 GB.
+            Dim Memoria_Temporaria As Byte() = New Byte(CInt(FS50.Length - 1)) {}
+            FS50.Read(Memoria_Temporaria, 0, Convert.ToInt32(FS50.Length))
+            FS50.Close()
 
-        ' Only the photo field is bracketed, so it alone may contain spaces. The table and filter
-        ' field names are used bare.
-        Sintexe_SQL50 = String.Concat("UPDATE " & Nome_da_Tabela50 & " SET [" & Nome_do_Campo_da_Foto50 & "] = ? WHERE " & Nome_Campo_Filtrador50 & " = ?")
+            ' Only the photo field is bracketed, so it alone may contain spaces. The table and filter
+            ' field names are used bare.
+            Sintexe_SQL50 = String.Concat("UPDATE " & Nome_da_Tabela50 & " SET [" & Nome_do_Campo_da_Foto50 & "] = ? WHERE " & Nome_Campo_Filtrador50 & " = ?")
 
-        ComandoDB50 = New OleDbCommand(Sintexe_SQL50, ConexaoDB50)
+            ComandoDB50 = New OleDbCommand(Sintexe_SQL50, ConexaoDB50)
 
-        ' The photo parameter must be added first and the filter second, because binding is by
-        ' position. The "@" names are not used for matching.
-        ComandoDB50.Parameters.Add(New OleDbParameter("@" & Nome_do_Campo_da_Foto50 & "", OleDbType.Binary, Memoria_Temporaria.Length)).Value = Memoria_Temporaria
-        ComandoDB50.Parameters.Add(New OleDbParameter("@" & Nome_Campo_Filtrador50, Valo_do_Campo_Filtrador50))
-        ComandoDB50.ExecuteNonQuery()
+            ' The photo parameter must be added first and the filter second, because binding is by
+            ' position. The "@" names are not used for matching.
+            ComandoDB50.Parameters.Add(New OleDbParameter("@" & Nome_do_Campo_da_Foto50 & "", OleDbType.Binary, Memoria_Temporaria.Length)).Value = Memoria_Temporaria
+            ComandoDB50.Parameters.Add(New OleDbParameter("@" & Nome_Campo_Filtrador50, Valo_do_Campo_Filtrador50))
+            ComandoDB50.ExecuteNonQuery()
 
-        '############################################################
-        Retorno = True
-        ConexaoDB50.Close()
+            '############################################################
+            Retorno = True
+        Finally
+            ConexaoDB50.Close()
+        End Try
         '############################################################
         Return Retorno
     End Function
@@ -53,13 +58,13 @@ Public Class FotografiaBD
     ''' <summary>
     ''' Reads the photo from the first matching row only. Any failure falls to the Catch: no row, a
     ''' NULL field, bytes that are not an image, or a connection error. The Catch returns
-    ''' 100Foto.png instead.
+    ''' 100Foto.png instead, and the connection is closed either way.
     ''' </summary>
     Public Shared Function BUSCAR_UMA_FOTO_NO_ACCESS_por_filtro_String(String_de_Conexao50 As String, Nome_da_Tabela50 As String, Nome_do_Campo_da_Foto50 As String, Nome_Campo_Filtrador50 As String, Valo_do_Campo_Filtrador50 As String) As Image
         '############################################################
+        Dim Conexao50 As OleDbConnection = Nothing
         Try
             '########################################################
-            Dim Conexao50 As OleDbConnection
             Dim Comando50 As OleDbCommand
             Dim Sintaxe_SQL50 As String 'String com o comando a ser executado
             Dim Memoria50 As Byte() 'variável destinada a receber 
@@ -121,18 +126,19 @@ Public Class FotografiaBD
             ' If 100Foto.png is also missing, this New Bitmap throws out of the function.
             Bitmap50 = New Bitmap(Application.StartupPath & "/100Foto.png")
             Return Bitmap50
+        Finally
+            If Conexao50 IsNot Nothing Then Conexao50.Close()
         End Try
         '############################################################
     End Function
 
     ''' <summary>
-    ''' The dialog result is not checked. Load sets ImageLocation, which
+    ''' A cancelled dialog leaves the box as it was. Load sets ImageLocation, which
     ''' Actalizar_Foto_Num_Banco_com_quadro later reads.
     ''' </summary>
     Public Shared Sub BUSCAR_A_FOTO_NO_MEU_PC_E_CARREGA_LA_NO_PICTURE_BOX(Quadro50 As PictureBox)
         Dim Janela As New OpenFileDialog()
-        Janela.ShowDialog()
-        Quadro50.Load(Janela.FileName)
+        If Janela.ShowDialog() = DialogResult.OK Then Quadro50.Load(Janela.FileName)
     End Sub
 
     ''' <summary>
@@ -141,9 +147,9 @@ Public Class FotografiaBD
     ''' variant.
     ''' </summary>
     Public Shared Function BUSCAR_UMA_FOTO_NO_ACCESS_por_filtro_inteiro(String_de_Conexao50 As String, Nome_da_Tabela50 As String, Nome_do_Campo_da_Foto50 As String, Nome_Campo_Filtrador50 As String, Valo_do_Campo_Filtrador50 As Integer) As Image
+        Dim Conexao50 As OleDbConnection = Nothing
         Try '############################################################
             '########################################################
-            Dim Conexao50 As OleDbConnection
             Dim Comando50 As OleDbCommand
             Dim Sintaxe_SQL50 As String 'String com o comando a ser executado
             Dim Memoria50 As Byte() 'variável destinada a receber 
@@ -201,6 +207,8 @@ Public Class FotografiaBD
             Dim Bitmap50 As Bitmap
             Bitmap50 = New Bitmap(Application.StartupPath & "/100Foto.png")
             Return Bitmap50
+        Finally
+            If Conexao50 IsNot Nothing Then Conexao50.Close()
         End Try
         '############################################################
     End Function

@@ -40,8 +40,11 @@ Public Class GestorDepreferencias
         ' Only the first matching row is read; any other rows with the same Nome are ignored.
         Resultado.Read()
         ' GetDouble does not convert, so the Valor field must be stored as a Double.
-        Registo_final = Resultado.GetDouble(0)
-        ObjConexao.Close()
+        Try
+            Registo_final = Resultado.GetDouble(0)
+        Finally
+            ObjConexao.Close()
+        End Try
         Return Registo_final
 
     End Function
@@ -148,8 +151,11 @@ Public Class GestorDepreferencias
         ObjComando.Parameters.AddWithValue("?", Nome_da_Preferencia50 & "")
         Resultado = ObjComando.ExecuteReader
         Resultado.Read()
-        Registo_final = Resultado.GetBoolean(0)
-        ObjConexao.Close()
+        Try
+            Registo_final = Resultado.GetBoolean(0)
+        Finally
+            ObjConexao.Close()
+        End Try
         Return Registo_final
 
     End Function
@@ -181,8 +187,11 @@ Public Class GestorDepreferencias
         ObjComando.Parameters.AddWithValue("?", Nome_da_Preferencia50 & "")
         Resultado = ObjComando.ExecuteReader
         Resultado.Read()
-        Registo_final = Resultado.GetString(0)
-        ObjConexao.Close()
+        Try
+            Registo_final = Resultado.GetString(0)
+        Finally
+            ObjConexao.Close()
+        End Try
         Return Registo_final
 
     End Function
@@ -213,8 +222,11 @@ Public Class GestorDepreferencias
         ObjComando.Parameters.AddWithValue("?", Nome_da_Preferencia50 & "")
         Resultado = ObjComando.ExecuteReader
         Resultado.Read()
-        Registo_final = Resultado(0)
-        ObjConexao.Close()
+        Try
+            Registo_final = Resultado(0)
+        Finally
+            ObjConexao.Close()
+        End Try
         Return Registo_final
 
     End Function
@@ -244,8 +256,11 @@ Public Class GestorDepreferencias
         ObjComando.Parameters.AddWithValue("?", Nome_da_Preferencia50 & "")
         Resultado = ObjComando.ExecuteReader
         Resultado.Read()
-        Registo_final = Resultado.GetInt32(0)
-        ObjConexao.Close()
+        Try
+            Registo_final = Resultado.GetInt32(0)
+        Finally
+            ObjConexao.Close()
+        End Try
         Return Registo_final
 
     End Function
@@ -522,10 +537,12 @@ Public Class GestorDepreferencias
         ObjComando.CommandText = vSql
         ObjComando.CommandType = CommandType.Text
         ObjComando.Connection = ObjConexao
-        Resultado = ObjComando.ExecuteReader
-        ResultadoStr = Resultado.RecordsAffected
-
-        ObjConexao.Close()
+        Try
+            Resultado = ObjComando.ExecuteReader
+            ResultadoStr = Resultado.RecordsAffected
+        Finally
+            ObjConexao.Close()
+        End Try
         If ResultadoStr >= 1 Then
             resultado1 = True
         End If

@@ -9,8 +9,8 @@ Public Class MeuMes
         Dim AXX As Date = ObterPrimeiroDiaDoMes(Mes50, Ano50)
         Dim BXX As Date = ObterUltimoDiaDoMes(Mes50, Ano50)
 
-        PrimeiroDIA = AXX.ToString("dd/MM/yyyy")
-        UltimoDIA = BXX.ToString("dd/MM/yyyy")
+        PrimeiroDIA = AXX
+        UltimoDIA = BXX
         NomeDoMes = Ngonde.BUSCAR_NOME_APARTIR_DO_NUMERO(Mes50)
 
     End Sub

@@ -20,7 +20,7 @@ Public Class ModoPgmtoConverter
             FormaNOME = Linha.Cells(1).Value
             If Valor > 0 Then
                 Dim novoLINHA As XmlElement = Texto_XML.CreateElement("Forma")
-                novoTEXTOLinha = "<Codigo>" & CodigoAGT & "</Codigo><Nome>" & FormaNOME & "</Nome><Valor>" & Valor & "</Valor>"
+                novoTEXTOLinha = "<Codigo>" & Security.SecurityElement.Escape(CodigoAGT) & "</Codigo><Nome>" & Security.SecurityElement.Escape(FormaNOME) & "</Nome><Valor>" & Valor & "</Valor>"
                 novoLINHA.InnerXml = novoTEXTOLinha
                 Texto_XML.DocumentElement.AppendChild(novoLINHA)
             End If
@@ -48,7 +48,7 @@ Public Class ModoPgmtoConverter
             FormaNOME = Linha.Cells(1).Value
             If Valor > 0 Then
                 Dim novoLINHA As XmlElement = Texto_XML.CreateElement("Forma")
-                novoTEXTOLinha = "<Codigo>" & CodigoAGT & "</Codigo><Nome>" & FormaNOME & "</Nome><Valor>" & Valor & "</Valor>"
+                novoTEXTOLinha = "<Codigo>" & Security.SecurityElement.Escape(CodigoAGT) & "</Codigo><Nome>" & Security.SecurityElement.Escape(FormaNOME) & "</Nome><Valor>" & Valor & "</Valor>"
                 novoLINHA.InnerXml = novoTEXTOLinha
                 Texto_XML.DocumentElement.AppendChild(novoLINHA)
                 Dim modopagt As String = UCase(Linha.Cells(3).Value)
@@ -75,8 +75,8 @@ Public Class ModoPgmtoConverter
     Public Shared Function DE_NUMEROS_PARA_XML_E_TOTAIS(Nome_da_Forma50 As String, Codigo_da_Forma50 As String, Conta50 As String, Valor50 As Double) As FormaDePgmtDaFacturaresumo
         Dim Preferences As Object = "<FormasdePagamento>" &
             "<Forma>" &
-            "<Codigo>" & Codigo_da_Forma50 & "</Codigo>" &
-            "<Nome>" & Nome_da_Forma50 & "</Nome>" &
+            "<Codigo>" & Security.SecurityElement.Escape(Codigo_da_Forma50) & "</Codigo>" &
+            "<Nome>" & Security.SecurityElement.Escape(Nome_da_Forma50) & "</Nome>" &
             "<Valor>" & Valor50 & "</Valor>" &
             "</Forma>" &
             "</FormasdePagamento>"

@@ -33,11 +33,14 @@ Public Class Ntangua
         Cmd.Parameters.AddWithValue("?", CStr(Data50))
 
 
-        Dtr = Cmd.ExecuteReader
+        Try
+            Dtr = Cmd.ExecuteReader
 
-        MessageBox.Show("ADICIONADO COM SUCESSO")
+            MessageBox.Show("ADICIONADO COM SUCESSO")
 
-        Ses.Close()
+        Finally
+            Ses.Close()
+        End Try
     End Sub
 
 

@@ -33,23 +33,23 @@ Public Class NumeroPorExtenso
                 Return "Zero " & Moeda_principal_Plural80
             End If
 
-            ' The fraction is scaled to cents and rounded by Convert.ToInt32, which rounds halves
-            ' to even: 1250.345 gives 34 cents, 1250.355 gives 36. A fraction of .995 or more
-            ' becomes 100, which getDecimal turns into an empty string.
+            ' The amount is first rounded to cents, halves to even: 1250.345 gives 34 cents,
+            ' 1250.355 gives 36, and a fraction of .995 or more carries into the kwanzas.
+            Numero_Decimal50 = Round(Numero_Decimal50, 2)
             Dim NumeroCentimo = Convert.ToInt32((Numero_Decimal50 - Int(Numero_Decimal50)) * 100) 'retorna cêntimo
             Numero_Decimal50 = Int(Numero_Decimal50) 'retorna se kwanza.
 
             ' An integer part of exactly 1 takes the singular currency name; an integer part of 0
-            ' writes only the cents, e.g. 0.50 gives "Cinquenta Cêntimos".
+            ' writes only the cents, e.g. 0.50 gives "Cinquenta Cêntimos". One cent is singular.
             If (NumeroCentimo > 0) Then
                 If Numero_Decimal50 = 1 Then
-                    Return "Um " & Moeda_principal_singular80 & " e " & Me.getDecimal(NumeroCentimo) & " " & Moeda_pequena_plural80
+                    Return "Um " & Moeda_principal_singular80 & " e " & Me.getDecimal(NumeroCentimo) & " " & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
                 ElseIf Numero_Decimal50 = 0 Then
-                    Return Me.getDecimal(NumeroCentimo) & " " & Moeda_pequena_plural80
+                    Return Me.getDecimal(NumeroCentimo) & " " & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
                 End If
                 ' getDecimal output already ends in a space, so the empty separator still leaves a
                 ' gap before the cents name.
-                Return Me.getInteger(Numero_Decimal50) & " " & Moeda_principal_Plural80 & " e " & Me.getDecimal(NumeroCentimo) & "" & Moeda_pequena_plural80
+                Return Me.getInteger(Numero_Decimal50) & " " & Moeda_principal_Plural80 & " e " & Me.getDecimal(NumeroCentimo) & "" & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
             Else
                 If Numero_Decimal50 = 1 Then
                     Return "Um " & Moeda_principal_singular80
@@ -110,16 +110,17 @@ Public Class NumeroPorExtenso
                 Return "Zero " & Moeda_principal_Plural80
             End If
 
+            Numero_Decimal50 = Round(Numero_Decimal50, 2)
             Dim NumeroCentimo = Convert.ToInt32((Numero_Decimal50 - Int(Numero_Decimal50)) * 100) 'retorna cêntimo
             Numero_Decimal50 = Int(Numero_Decimal50) 'retorna se kwanza.
 
             If (NumeroCentimo > 0) Then
                 If Numero_Decimal50 = 1 Then
-                    Return "Um " & Moeda_principal_singular80 & " e " & Me.getDecimal(NumeroCentimo) & " " & Moeda_pequena_plural80
+                    Return "Um " & Moeda_principal_singular80 & " e " & Me.getDecimal(NumeroCentimo) & " " & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
                 ElseIf Numero_Decimal50 = 0 Then
-                    Return Me.getDecimal(NumeroCentimo) & " " & Moeda_pequena_plural80
+                    Return Me.getDecimal(NumeroCentimo) & " " & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
                 End If
-                Return Me.getInteger(Numero_Decimal50) & " " & Moeda_principal_Plural80 & " e " & Me.getDecimal(NumeroCentimo) & "" & Moeda_pequena_plural80
+                Return Me.getInteger(Numero_Decimal50) & " " & Moeda_principal_Plural80 & " e " & Me.getDecimal(NumeroCentimo) & "" & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
             Else
                 If Numero_Decimal50 = 1 Then
                     Return "Um " & Moeda_principal_singular80

@@ -7,10 +7,9 @@ Public Class NumeroPorExtensoAntigo
         If Numero50 < 99999999999999.0 Then
             'FORMATAR PARA INCLUIR 2 DIGITOS DECIMAIS
             Dim NumeroFormatado60 As String = FormatNumber(Numero50, 2, , , TriState.UseDefault)
-            ' FormatNumber follows the current culture, so this split expects ',' as the decimal
-            ' mark. Under a culture that writes '.' there, no second element exists and reading
-            ' the cents part fails.
-            Dim array_objectos As Array = NumeroFormatado60.Split(",")
+            ' FormatNumber follows the current culture, so the split is on that culture's decimal
+            ' mark; the group separators left in the kwanza part are removed below.
+            Dim array_objectos As Array = NumeroFormatado60.Split(Globalization.CultureInfo.CurrentCulture.NumberFormat.NumberDecimalSeparator)
 
             'TIRAR OS PONTOS DO NUMERO CASO TENHA. (ESPERO QUE ESTE SEJA O ULTIMO PONTO DO NUMERO !!)
             Dim numero_em_kwanzas As String = array_objectos(0).ToString.Replace(".", "")
@@ -77,10 +76,13 @@ Public Class NumeroPorExtensoAntigo
                 Dim NumeroConvertido As String = CONVERT_3_ALGARISMOS(Numero_dentro_do_objecto, Nome_de_Escala)
                 Dim Virgula = ", "
                 If Resultado = "" Then Virgula = ""
-                ' The kwanza group is appended without a comma. It reads straight on from the
-                ' scale name before it.
-                If conta = indice_ultimo_objecto Then Virgula = ""
-                Resultado = Resultado & Virgula & NumeroConvertido
+                ' The kwanza group is appended without a comma after "Mil ", and alone when it is
+                ' all zeros; after a skipped group it takes the comma.
+                If conta = indice_ultimo_objecto And (Resultado.EndsWith(" ") Or CInt(Numero_dentro_do_objecto) = 0) Then Virgula = ""
+                ' An all-zero group below the highest names no scale: 1000000 reads "Um Milhão
+                ' Kwanzas", not "Um Milhão, Mil Kwanzas".
+                If CInt(Numero_dentro_do_objecto) = 0 And conta < indice_ultimo_objecto Then NumeroConvertido = "" : Virgula = ""
+                Resultado = (Resultado & Virgula & NumeroConvertido).Replace("  ", " ")
 
                 conta = conta + 1
 

@@ -95,10 +95,10 @@ Public Class TabelaDoBanco
         Dim LeitorOleDb As System.Data.OleDb.OleDbDataReader
 
         ' With Tabela50 "Filho", ChaveEstrangeira50 "Codigo" and TabelaMae50 "Mae", this builds
-        ' "alter TABLE Filho add CONSTRAINT Ligacao1 FOREIGN KEY (Codigo) REFERENCES Mae(Codigo)".
-        ' The key column must have the same name in both tables, and the constraint name is the
-        ' same on every call.
-        Dim chaveprimaria As String = "alter TABLE " & Tabela50 & " add CONSTRAINT Ligacao1 FOREIGN KEY " & "(" & ChaveEstrangeira50 & ")" & " REFERENCES " & TabelaMae50 & "(" & ChaveEstrangeira50 & ")"
+        ' "alter TABLE Filho add CONSTRAINT LigacaoFilhoMae FOREIGN KEY (Codigo) REFERENCES
+        ' Mae(Codigo)". The key column must have the same name in both tables; the constraint is
+        ' named after the two tables, as Access wants one name per relation.
+        Dim chaveprimaria As String = "alter TABLE " & Tabela50 & " add CONSTRAINT Ligacao" & Tabela50 & TabelaMae50 & " FOREIGN KEY " & "(" & ChaveEstrangeira50 & ")" & " REFERENCES " & TabelaMae50 & "(" & ChaveEstrangeira50 & ")"
         ' Cascading means a change or delete of a parent key in TabelaMae50 is carried into the
         ' matching child rows.
         Dim Resto = " ON UPDATE CASCADE ON DELETE CASCADE"
@@ -403,8 +403,8 @@ Public Class TabelasUpDate
         LeitorOleDb = Comando.ExecuteReader
         Dim linhas As Integer = LeitorOleDb.RecordsAffected
         Conecao.Close()
-        ' Since every row is updated, this is True only when TabelasADD holds exactly one row.
-        If linhas = 1 Then
+        ' Every row is updated, so this is True when TabelasADD holds at least one row.
+        If linhas >= 1 Then
             Return True
         Else
             Return False

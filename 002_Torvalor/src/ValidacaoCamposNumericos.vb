@@ -30,6 +30,8 @@ Public Class ValidacaoCamposNumericos
             vaio_passar = False
         End If
         Usou_Separador_de_Decimal = TemVirgula
+        ' Val reads a dot as the decimal mark, whatever the culture: "1.234,56" gives 1234.56.
+        Resultado = Val(Parte1.Replace(".", "") & "." & Parte2)
         Dim Resultado_da_Analise = ""
         If TemPonto Then
             Dim XX As Array = Parte1.Split(".")
@@ -77,6 +79,7 @@ Public Class ValidacaoCamposNumericos
         Usou_Separador_de_milhares = TemPonto
         Cor_do_texto = Cor_do_texto
         Esta_correcto = Resultado_da_Analise
+        Valor_real = Resultado
         Mensagem = Mensagem
     End Sub
 

@@ -38,17 +38,19 @@ Public Class Zipando
     End Sub
 
     Public Shared Sub extrair_sem_senha(ByVal Ficheiro_zip_de_Origem50 As String, ByVal Pasta_Nova50 As String)
-        Dim ZIP As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(Ficheiro_zip_de_Origem50)
-        ' Files already in the target folder are replaced without asking.
-        ZIP.ExtractAll(Pasta_Nova50, Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
+        Using ZIP As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(Ficheiro_zip_de_Origem50)
+            ' Files already in the target folder are replaced without asking.
+            ZIP.ExtractAll(Pasta_Nova50, Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
+        End Using
         MessageBox.Show("Arquivos gerados com sucesso")
     End Sub
 
     Public Shared Sub extrair_com_senha(ByVal Ficheiro_zip_de_Origem50 As String, ByVal Pasta_Nova50 As String, ByVal Password50 As String)
-        Dim ZIP As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(Ficheiro_zip_de_Origem50)
-        ' ExtractAll uses this to decrypt the entries.
-        ZIP.Password = Password50
-        ZIP.ExtractAll(Pasta_Nova50, Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
+        Using ZIP As Ionic.Zip.ZipFile = Ionic.Zip.ZipFile.Read(Ficheiro_zip_de_Origem50)
+            ' ExtractAll uses this to decrypt the entries.
+            ZIP.Password = Password50
+            ZIP.ExtractAll(Pasta_Nova50, Ionic.Zip.ExtractExistingFileAction.OverwriteSilently)
+        End Using
         MessageBox.Show("Arquivos gerados com sucesso")
     End Sub
 
