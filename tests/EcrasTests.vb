@@ -69,7 +69,7 @@ Public Class EcrasTests
     Public Sub O_painel_de_clientes_cria_e_edita_pelo_FrmCliente()
         ENTRAR("admin")
         Dim nome As String = "Cliente do Painel " & Now.Ticks
-        Dim codigoNoNovo As String = "", nomeNaEdicao As String = "", provinciaNaEdicao As String = ""
+        Dim codigoNoNovo As String = "", nomeNaEdicao As String = "", provinciaNaEdicao As String = "", codigosNaEdicao As String = ""
         Dim mensagens As New List(Of String)
         NA_TELA(Sub()
                     Dim painel As New FzMenuClientes With {.Dock = DockStyle.Fill}
@@ -81,9 +81,9 @@ Public Class EcrasTests
                                      Dim ficha = DirectCast(j, FrmCliente)
                                      codigoNoNovo = ficha.rodapeCodigoCliente.Text
                                      ficha.textoNome.Text = nome
-                                     ficha.comboCategoria.SelectedItem = "Escola"
-                                     ficha.comboProvincias.SelectedItem = "Uíge"
-                                     ficha.comboMunicipio.SelectedItem = "Negage"
+                                     ficha.comboCategoria.SelectedItem = "Empresa"
+                                     ficha.comboProvincias.SelectedItem = "Benguela"
+                                     ficha.comboMunicipio.SelectedItem = "Viana"
                                      CLICAR(ficha, "botaoGravar_Click")
                                  End Sub))
                     Assert.Contains(nome, LINHAS(painel.tabelaDeClientes, 2))
@@ -93,16 +93,29 @@ Public Class EcrasTests
                                      Dim ficha = DirectCast(j, FrmCliente)
                                      nomeNaEdicao = ficha.textoNome.Text
                                      provinciaNaEdicao = ficha.comboProvincias.Text & "/" & ficha.comboMunicipio.Text
+                                     codigosNaEdicao = ficha.rodapeCodigoCategoria.Text & "/" & ficha.rodapeCodigoMunicipio.Text
                                      ficha.textoNome.Text = nome & " (editado)"
                                      CLICAR(ficha, "botaoGravar_Click")
                                  End Sub))
                     Assert.Contains(nome & " (editado)", LINHAS(painel.tabelaDeClientes, 2))
                     Assert.DoesNotContain(nome, LINHAS(painel.tabelaDeClientes, 2))
+                    ' A client with purchases keeps them, and its registration date, when edited.
+                    SELECCIONAR(painel.tabelaDeClientes, 2, "Colégio Boa Esperança")
+                    mensagens.AddRange(COM_DIALOGOS(Sub() CLICAR(painel, "botaoEditar_Click"),
+                                 Sub(j)
+                                     DirectCast(j, FrmCliente).textoTelefone2.Text = "933000022"
+                                     CLICAR(j, "botaoGravar_Click")
+                                 End Sub))
                 End Sub)
         Assert.Equal("NOVO", codigoNoNovo)
         Assert.Equal(nome, nomeNaEdicao)
-        Assert.Equal("Uíge/Negage", provinciaNaEdicao)
-        Assert.Equal({"DADOS GRAVADOS COM SUCESSO", "DADOS GRAVADOS COM SUCESSO"}, mensagens)
+        Assert.Equal("Benguela/Viana", provinciaNaEdicao)
+        Assert.Equal("CT01/BGL03", codigosNaEdicao)
+        Assert.Equal({"DADOS GRAVADOS COM SUCESSO", "DADOS GRAVADOS COM SUCESSO", "DADOS GRAVADOS COM SUCESSO"}, mensagens)
+        Dim colegio = ClientecompletoBusca.BUSCAR_CLIENTE_POR_CODIGO("CL000002")
+        Assert.Equal({"933000022", "2", "398300", "2025-03-14", "2025-09-08", "267200", "2025-03-01"},
+                     {colegio.TelefoneCliente2, colegio.NumeroComprasDeProdutos, colegio.VolumeDeComprasDeProdutos, colegio.DataDaPrimeiraCompraCliente,
+                      colegio.DataDaUltimaCompraCliente, colegio.SaldoContacorrenteCliente, colegio.DataRegistoCliente})
         Assert.Contains(nome & " (editado)", ModuloBancoDedados.Lista_de_Clientes.Select(Function(c) c.NomeCliente))
     End Sub
 

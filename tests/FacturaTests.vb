@@ -73,6 +73,9 @@ Public Class FacturaTests
         Assert.Equal("EXMO (S) SR.(S) " & vbNewLine & "ANA MBALA" & vbNewLine & "NIF: 004512345LA045" & vbNewLine & "TEL: 912345678" & vbNewLine &
                      "HUILA - ANGOLA" & vbNewLine & "Bairro Comercial, Lubango" & vbNewLine & "EMAIL: ana@exemplo.ao", primeira.ClienteCabecalho)
         Assert.Equal("FT AG2026/3", primeira.FacturaCodigoVendaAGT)
+        Assert.Equal("Original", primeira.FacturaInfoOriginalidade)
+        Assert.Equal("2ª Via", New ImprimirFactura().LISTAR_APARTIR_DO_JSON(JSON_DA_VENDA("FT", "AOA", 1), pasta, "2ª Via", 2)(0).FacturaInfoOriginalidade)
+        Assert.Equal("N", New MinhaVenda(JSON_DA_VENDA("FT", "AOA", 1)).AgtFoiSubmetidoNaFE)
 
         ' One row per item, numbered, with its quantity, price, discount, VAT rate and gross total.
         Assert.Equal({"001", "Licenca Loja", "2.00 Un", "1,500.00", "0,00", "14.00", "3,000.00"},

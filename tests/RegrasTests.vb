@@ -115,7 +115,7 @@ Public Class RegrasTests
     Public Sub As_tabelas_dos_combos_filtram_pelo_par_dado_e_o_nome_desconhecido_da_Vazio()
         ENTRAR("admin")
         Dim municipios = ClasseParaComboBoxNivel1.LISTAR_NORMAL("tb00municipios", "NomeMunicipio", "CodigoMunicipio", "CodigoProvinciaNosMunicipios", "BGL", "Vazio", "Vazio")
-        Assert.Equal({"BGL01|Benguela", "BGL02|Lobito"}, municipios.Select(Function(m) m.Codigo & "|" & m.Nome))
+        Assert.Equal({"BGL01|Benguela", "BGL02|Lobito", "BGL03|Viana"}, municipios.Select(Function(m) m.Codigo & "|" & m.Nome))
         Dim categorias = ClasseParaComboBoxNivel1.LISTAR_NORMAL("tb01categoriascliente", "NomecategoriaCliente", "CodigoCategoriaCliente", "Vazio", "Vazio", "CodigoEmpresaNasCategoriasDeClientes ", "OUTRA")
         Assert.Empty(categorias)
         Assert.Equal("LDA", ClasseParaComboBoxNivel1.BUSCAR_CODIGO_POR_NOME("tb00provincias", "NomeProvincia", "Luanda", "CodigoProvincia"))

@@ -62,6 +62,9 @@ Public Class VendasTests
                     Assert.Equal("Activo (127.0.0.1:5187)", menu.legendaInformacaoDecaixaIndividual.Text)
                     Dim lista = menu.panelSalaCentral.Controls.OfType(Of FzMinhaVendasDeAplicativo).Single()
                     Assert.Contains(vendida.CodigoVendaAGT, LINHAS(lista.tabelaVendas, 2))
+                    ' Another view takes the list's place, and the list is disposed.
+                    CLICAR(menu, "botaoLicencas_Click")
+                    Assert.True(lista.IsDisposed)
                 End Sub)
     End Sub
 
@@ -126,14 +129,18 @@ Public Class VendasTests
                     Dim tratar = Sub(j As Form)
                                      If TypeOf j Is FrmFacturaA4 Then
                                          Dim factura = DirectCast(j, FrmFacturaA4)
-                                         impressas.Add(factura.rodapeCodigoTipoDocumento.Text & "|" & factura.rodapeCodigoVendaAGT.Text)
+                                         impressas.Add(factura.rodapeCodigoTipoDocumento.Text & "|" & factura.rodapeCodigoVendaAGT.Text & "|" & factura.rodapeCodigoVendaJalnevan.Text)
                                          j.Close()
                                      ElseIf impressas.Count = 0 Then
-                                         PREENCHER(j, "Comercial Kimbo, Lda", "Licença Gestão Escolar (1 ano)", "Transferência bancária", "0")
-                                         valor = DirectCast(j, FrmTeleVendasSoftware).legendaValordaVenda.Text
+                                         ' An FT is recorded before any payment method or amount is chosen.
+                                         Dim ft = DirectCast(j, FrmTeleVendasSoftware)
+                                         ft.comboCliente.SelectedItem = "Comercial Kimbo, Lda"
+                                         ft.comboProduto.SelectedItem = "Licença Gestão Escolar (1 ano)"
+                                         valor = ft.legendaValordaVenda.Text
+                                         Assert.Equal("Vazio", ft.rodapeValorCaixa.Text)
                                          CLICAR(j, "botaoGravar_Click")
                                      Else
-                                         PREENCHER(j, "Consumidor Final", "Instalação e formação", "Numerário", "30000")
+                                         PREENCHER(j, "Consumidor Final", "Instalação e formação", "Multicaixa", (28500.5).ToString())
                                          CLICAR(j, "botaoGravar_Click")
                                      End If
                                  End Sub
@@ -159,6 +166,9 @@ Public Class VendasTests
         Assert.Equal(antes + 2, codigos.Count)
         Assert.Equal("FT", tipos(codigos.IndexOf(impressas(0).Split("|"c)(1))))
         Assert.Equal("FR", tipos(codigos.IndexOf(impressas(1).Split("|"c)(1))))
+        ' The bank payment keeps its cents, as does the change.
+        Dim fr = AgDocumento.CONVERTER_DE_JSON_PARA_DOCUMENTO(Venda.BUSCAR_JSON_DE_UMA_FACTURA("AG", impressas(1).Split("|"c)(2), impressas(1).Split("|"c)(1), "FR"))
+        Assert.Equal({(28500.5).ToString(), (0.5).ToString()}, {fr.FormasdePagamento.Single().Valor, fr.TotaisDocumento.GlobalValorResidual})
     End Sub
 
     <Fact>
@@ -175,9 +185,9 @@ Public Class VendasTests
                     dialogo.textoNome.Text = nome
                     dialogo.textoNIF.Text = nif
                     dialogo.comboCategoria.SelectedItem = "Empresa"
-                    dialogo.comboProvincias.SelectedItem = "Luanda"
+                    dialogo.comboProvincias.SelectedItem = "Benguela"
                     dialogo.comboMunicipio.SelectedItem = "Viana"
-                    dialogo.textoLimiteCredito.Text = "1000"
+                    dialogo.textoLimiteCredito.Text = ""
                     mensagens.AddRange(COM_DIALOGOS(Sub() CLICAR(dialogo, "botaoGravar_Click_1")))
                     Assert.Contains(nome, LINHAS(dialogo.tabelaDeClientes, 2))
 
@@ -185,6 +195,7 @@ Public Class VendasTests
                     CLICAR(dialogo, "botaoEditar_Click")
                     Assert.Equal(nif, dialogo.textoNIF.Text)
                     Assert.Equal("Viana", dialogo.comboMunicipio.Text)
+                    Assert.Equal("CT01/BGL03", dialogo.rodapeCodigoCategoria.Text & "/" & dialogo.rodapeCodigoMunicipio.Text)
                     dialogo.textoNome.Text = nome & " (editado)"
                     dialogo.textoTelefone2.Text = "933111222"
                     mensagens.AddRange(COM_DIALOGOS(Sub() CLICAR(dialogo, "botaoGravar_Click_1")))
@@ -195,11 +206,21 @@ Public Class VendasTests
                     SELECCIONAR(outro.tabelaDeClientes, 2, nome & " (editado)")
                     CLICAR(outro, "botaoEditar_Click")
                     Assert.Equal("933111222", outro.textoTelefone2.Text)
-                    Assert.Equal("Luanda", outro.comboProvincias.Text)
+                    Assert.Equal("Benguela", outro.comboProvincias.Text)
                     Assert.Equal("Viana", outro.comboMunicipio.Text)
                     Assert.Equal("Empresa", outro.comboCategoria.Text)
+
+                    ' A client with purchases keeps them, and its registration date, when edited.
+                    SELECCIONAR(outro.tabelaDeClientes, 2, "Colégio Boa Esperança")
+                    CLICAR(outro, "botaoEditar_Click")
+                    outro.textoTelefone2.Text = "933000023"
+                    mensagens.AddRange(COM_DIALOGOS(Sub() CLICAR(outro, "botaoGravar_Click_1")))
                 End Sub)
-        Assert.Equal({"DADOS GRAVADOS COM SUCESSO", "DADOS GRAVADOS COM SUCESSO"}, mensagens)
+        Assert.Equal({"DADOS GRAVADOS COM SUCESSO", "DADOS GRAVADOS COM SUCESSO", "DADOS GRAVADOS COM SUCESSO"}, mensagens)
+        Dim colegio = ClientecompletoBusca.BUSCAR_CLIENTE_POR_CODIGO("CL000002")
+        Assert.Equal({"933000023", "2", "398300", "2025-03-14", "2025-09-08", "267200", "2025-03-01"},
+                     {colegio.TelefoneCliente2, colegio.NumeroComprasDeProdutos, colegio.VolumeDeComprasDeProdutos, colegio.DataDaPrimeiraCompraCliente,
+                      colegio.DataDaUltimaCompraCliente, colegio.SaldoContacorrenteCliente, colegio.DataRegistoCliente})
     End Sub
 
 End Class

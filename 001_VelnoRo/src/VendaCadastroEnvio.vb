@@ -20,12 +20,12 @@ Public Class VendaCadastroEnvio
     Public DataHoraVenda As String
     Public ValorCaixa As String
     ''' <summary>
-    ''' Integer amounts default to 0, so an omitted value cannot be told from a real zero. They also
-    ''' hold no fractions, unlike ValorCaixa, which is text.
+    ''' Amounts default to 0, so an omitted value cannot be told from a real zero. The bank amount
+    ''' and the amount handed over keep their cents; the Integer ones hold no fractions.
     ''' </summary>
-    Public ValorBanco As Integer
+    Public ValorBanco As Double
     Public ValorAdiantado As Integer
-    Public ValorLiquidoEntregue As Integer
+    Public ValorLiquidoEntregue As Double
     Public DescontoFinanceiro As Integer
     Public PrazoEmDias As Integer
     Public NumeroDePrestacoes As Integer

@@ -5,12 +5,14 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
     ''' The panel is cleared first so that it holds only one user control at a time.
     ''' </summary>
     Private Sub IR_PARA_LISTAR_VENDAS()
+        For Each USC_Antigo As Control In panelSala.Controls.Cast(Of Control).ToList() : USC_Antigo.Dispose() : Next
         panelSala.Controls.Clear() 'remover todos os usercontrol que podem estar dentro deste painel
         Dim USC As New FzMinhaVendasDeAplicativo
         USC.Dock = DockStyle.Fill
         panelSala.Controls.Add(USC)
     End Sub
     Private Sub IR_PARA_LISTAR_licencas()
+        For Each USC_Antigo As Control In panelSala.Controls.Cast(Of Control).ToList() : USC_Antigo.Dispose() : Next
         panelSala.Controls.Clear() 'remover todos os usercontrol que podem estar dentro deste painel
         Dim USC As New FzMenuLicencas
         USC.Dock = DockStyle.Fill
@@ -145,8 +147,9 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
     ''' reply, only shows the message. The store comes from the server reply, not from the text box.
     ''' </summary>
     Private Sub ir_para_fazer_login()
-        Dim Username_user As String = "admin"
-        Dim Password_user As String = "<PASSWORD>"
+        ' The developer screen's login comes from the settings (App.config), not from the code.
+        Dim Username_user As String = Global.System.Configuration.ConfigurationManager.AppSettings("UtilizadorDosEcrasDeTeste")
+        Dim Password_user As String = Global.System.Configuration.ConfigurationManager.AppSettings("SenhaDoEcraMenuVendas")
 
         Dim RESPOSTA_DO_SERVIDOR As New UtilizadorEutenticaResposta
         Dim JSON_RESPOSTA As String

@@ -15,8 +15,9 @@ Public Class AAM00000_TERCEIROS_TERCEIROS_TERCEIROS
 
     Private Sub ir_para_fazer_login()
 
-        Dim usernameTeste As String = "admin"
-        Dim passwordTeste As String = "PASSWORD_PLACEHOLDER"
+        ' The developer screen's login comes from the settings (App.config), not from the code.
+        Dim usernameTeste As String = Global.System.Configuration.ConfigurationManager.AppSettings("UtilizadorDosEcrasDeTeste")
+        Dim passwordTeste As String = Global.System.Configuration.ConfigurationManager.AppSettings("SenhaDoEcraTerceiros")
 
         'AUTENTICAR O UTILIZADOR 
         Dim resposta As New UtilizadorEutenticaResposta
@@ -100,7 +101,7 @@ Public Class AAM00000_TERCEIROS_TERCEIROS_TERCEIROS
         CaeRendania = "CAE RENDANIA: " & Navegacao.CaeRendania & vbNewLine
         CaeAgt = "CAE AGT: " & Navegacao.CaeAGT & vbNewLine
 
-        Dim texto1 = UsernameLogado + idEmpresa + NomeEmpresa + codigoLoja + DiarioLogado + CaixaGeral + CaixaInd
+        Dim texto1 = UsernameLogado + NomeLogado + idEmpresa + NomeEmpresa + codigoLoja + DiarioLogado + CaixaGeral + CaixaInd
 
         Dim texto2 = AnoFiscalCorrente + ModuloCorrente + CaeRendania + CaeAgt
 
@@ -114,7 +115,9 @@ Public Class AAM00000_TERCEIROS_TERCEIROS_TERCEIROS
 
     Private Sub IR_PARA_GERIR_CLIENTES()
 
-        ' Clear first so repeated clicks leave only one customer menu in the central panel.
+        ' Clear first so repeated clicks leave only one customer menu in the central panel; the
+        ' menu taken out is disposed.
+        For Each tela As Control In panelSalaCentral.Controls.Cast(Of Control).ToList() : tela.Dispose() : Next
         panelSalaCentral.Controls.Clear()
 
         Dim telaServicosSegurador As New FzMenuClientes

@@ -22,10 +22,13 @@ Public Class ClasseParaComboBoxNivel1
     End Function
 
     ''' <summary>
-    ''' The code of the row whose name column holds Nome50, or "Vazio".
+    ''' The code of the row whose name column holds Nome50, or "Vazio"; a column/value pair filters
+    ''' the rows as in LISTAR_NORMAL.
     ''' </summary>
-    Public Shared Function BUSCAR_CODIGO_POR_NOME(ByVal Tabela50 As String, ByVal ColunaNome50 As String, ByVal Nome50 As String, ByVal ColunaCodigo50 As String) As String
-        Dim pedido50 = JsonConvert.SerializeObject(New With {.Tabela = Tabela50, .ColunaNome = ColunaNome50, .Nome = Nome50, .ColunaCodigo = ColunaCodigo50})
+    Public Shared Function BUSCAR_CODIGO_POR_NOME(ByVal Tabela50 As String, ByVal ColunaNome50 As String, ByVal Nome50 As String, ByVal ColunaCodigo50 As String,
+                                                  Optional ByVal Coluna150 As String = "Vazio", Optional ByVal Valor150 As String = "Vazio") As String
+        Dim pedido50 = JsonConvert.SerializeObject(New With {.Tabela = Tabela50, .ColunaNome = ColunaNome50, .Nome = Nome50, .ColunaCodigo = ColunaCodigo50,
+                                                             .Coluna1 = Coluna150, .Valor1 = Valor150, .Coluna2 = "Vazio", .Valor2 = "Vazio"})
         Return CStr(JObject.Parse(CHAMAR_API("tabelas/codigo", pedido50))("Codigo"))
     End Function
 

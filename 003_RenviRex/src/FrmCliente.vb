@@ -10,6 +10,8 @@ Imports Torvalor.OnLine
 ''' </summary>
 Public Class FrmCliente
 
+    ' The customer read for editing (Nothing for a new one); its purchase history is kept on save.
+    Private ClienteLido As ClientecompletoBusca
 
     Private Sub LISTAR_PROVINCIAS()
 
@@ -168,6 +170,7 @@ Public Class FrmCliente
             Dim _codigoDoCliente As String = rodapeCodigoCliente.Text
             Dim _clienteDoSistema As New ClientecompletoBusca
             _clienteDoSistema = ClientecompletoBusca.BUSCAR_CLIENTE_POR_CODIGO(_codigoDoCliente)
+            ClienteLido = _clienteDoSistema
 
             Dim codigo As String
             Dim nome As String
@@ -277,17 +280,17 @@ Public Class FrmCliente
         clienteDoSistema.LimiteDeCredito = limiteDeCredito
         clienteDoSistema.CompanyNameCliente = textoNome.Text
         clienteDoSistema.EnderecoPadraoXML = "Vazio"
-        ' Every save sends these counters and balances as "0" and the status as "Activo",
-        ' including when an existing customer is edited.
-        clienteDoSistema.NumeroComprasDeProdutos = "0"
-        clienteDoSistema.NumeroComprasDeServicos = "0"
-        clienteDoSistema.VolumeDeComprasDeProdutos = "0"
-        clienteDoSistema.VolumeDeComprasDeServicos = "0"
-        clienteDoSistema.DataDaPrimeiraCompraCliente = dataAtual
-        clienteDoSistema.DataDaUltimaCompraCliente = "0"
-        clienteDoSistema.SaldoContacorrenteCliente = "0"
+        ' A new customer starts with these counters and balances at "0"; an edited one keeps its
+        ' own, and its registration date. Every save sends the status as "Activo".
+        clienteDoSistema.NumeroComprasDeProdutos = If(ClienteLido Is Nothing, "0", ClienteLido.NumeroComprasDeProdutos)
+        clienteDoSistema.NumeroComprasDeServicos = If(ClienteLido Is Nothing, "0", ClienteLido.NumeroComprasDeServicos)
+        clienteDoSistema.VolumeDeComprasDeProdutos = If(ClienteLido Is Nothing, "0", ClienteLido.VolumeDeComprasDeProdutos)
+        clienteDoSistema.VolumeDeComprasDeServicos = If(ClienteLido Is Nothing, "0", ClienteLido.VolumeDeComprasDeServicos)
+        clienteDoSistema.DataDaPrimeiraCompraCliente = If(ClienteLido Is Nothing, dataAtual, ClienteLido.DataDaPrimeiraCompraCliente)
+        clienteDoSistema.DataDaUltimaCompraCliente = If(ClienteLido Is Nothing, "0", ClienteLido.DataDaUltimaCompraCliente)
+        clienteDoSistema.SaldoContacorrenteCliente = If(ClienteLido Is Nothing, "0", ClienteLido.SaldoContacorrenteCliente)
         clienteDoSistema.CanalDeNotificacaoCliente = comboCanalNotificacao.Text
-        clienteDoSistema.DataRegistoCliente = dataAtual
+        clienteDoSistema.DataRegistoCliente = If(ClienteLido Is Nothing, dataAtual, ClienteLido.DataRegistoCliente)
         clienteDoSistema.EstadoDeActivoDocliente = "Activo"
 
         Dim _cliente1 As Object
@@ -367,9 +370,9 @@ Public Class FrmCliente
         Dim _valor2 As String
         _valor2 = ModuloBancoDedados.CodigoEmpresaLogada
 
-        'CONVERSÃO DA CATEGORIA
+        'CONVERSÃO DA CATEGORIA (DA EMPRESA LOGADA)
         Dim valorDoCodigo As String
-        valorDoCodigo = ClasseParaComboBoxNivel1.BUSCAR_CODIGO_POR_NOME(_nomeDaTabela, _coluna, _valorDoNome, _colunaDoCodigo)
+        valorDoCodigo = ClasseParaComboBoxNivel1.BUSCAR_CODIGO_POR_NOME(_nomeDaTabela, _coluna, _valorDoNome, _colunaDoCodigo, _coluna2, _valor2)
 
         rodapeCodigoCategoria.Text = valorDoCodigo
 
@@ -408,7 +411,8 @@ Public Class FrmCliente
     End Sub
 
     ''' <summary>
-    ''' Stores the code of the chosen municipality in the footer, and the save sends it from there.
+    ''' Stores the code of the chosen municipality, of the chosen province, in the footer, and the
+    ''' save sends it from there.
     ''' </summary>
     Private Sub comboMunicipio_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboMunicipio.SelectedIndexChanged
 
@@ -422,16 +426,16 @@ Public Class FrmCliente
         _colunaDoCodigo = "CodigoMunicipio"
 
         Dim _coluna1 As String
-        _coluna1 = "Vazio"
+        _coluna1 = "CodigoProvinciaNosMunicipios"
 
         Dim _valor1 As String
-        _valor1 = "Vazio"
+        _valor1 = rodapeCodigoProvincia.Text
 
 
         Dim _valorDoNomeMunicipio As String = comboMunicipio.Text
 
         'CONVERSÃO DO MUNICIPIO
-        Dim valorDoCodigo As String = ClasseParaComboBoxNivel1.BUSCAR_CODIGO_POR_NOME(_nomeDaTabela, _coluna, _valorDoNomeMunicipio, _colunaDoCodigo)
+        Dim valorDoCodigo As String = ClasseParaComboBoxNivel1.BUSCAR_CODIGO_POR_NOME(_nomeDaTabela, _coluna, _valorDoNomeMunicipio, _colunaDoCodigo, _coluna1, _valor1)
 
         rodapeCodigoMunicipio.Text = valorDoCodigo
 

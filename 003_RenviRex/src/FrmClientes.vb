@@ -1,6 +1,9 @@
 Imports VelnoRo
 Public Class FrmClientes
 
+    ' The client loaded for editing (Nothing for a new one); its purchase history is kept on save.
+    Private ClienteLido As ClientecompletoBusca
+
     ''' <summary>
     ''' Only names go into the combo. The code is looked up again by name on selection, so names
     ''' must be unique in the table.
@@ -100,6 +103,7 @@ Public Class FrmClientes
     Private Sub BUSCAR_EESCREVER_UM_CLIENTE(ByVal IdCliente50 As String)
         Dim ClienteB As New ClientecompletoBusca
         ClienteB = ClientecompletoBusca.BUSCAR_CLIENTE_POR_CODIGO(IdCliente50)
+        ClienteLido = ClienteB
         Dim Codigo As String = ClienteB.CodigoCliente
         Dim Nome As String = ClienteB.NomeDoCliente
         rodapeCodigoCliente.Text = ClienteB.CodigoCliente
@@ -146,9 +150,8 @@ Public Class FrmClientes
         ' This is the local clock formatted with the current culture. It is used for both the
         ' registration date and the first purchase date.
         Dim DataDoServidor As String = Now()
-        ' The credit limit text must convert to Double. Empty or non-numeric text throws here,
-        ' before any request is built.
-        Dim LimitedeCredito As Double = textoLimiteCredito.Text
+        ' Empty or non-numeric credit limit text counts as 0, as in FrmCliente.
+        Dim LimitedeCredito As Double = If(IsNumeric(textoLimiteCredito.Text), CDbl(textoLimiteCredito.Text), 0)
         Dim RuaCliente As String = textoRua.Text
         Dim NumeroDaPorta As String = textoNumeroPorta.Text
         Dim CidadeCliente As String = comboMunicipio.Text
@@ -191,16 +194,16 @@ Public Class FrmClientes
         NovoCliente.LimiteDeCredito = LimitedeCredito
         NovoCliente.CompanyNameCliente = textoNome.Text
         NovoCliente.EnderecoPadraoXML = "Vazio"
-        'Numeros de compras e volumes
-        NovoCliente.NumeroComprasDeProdutos = "0"
-        NovoCliente.NumeroComprasDeServicos = "0"
-        NovoCliente.VolumeDeComprasDeProdutos = "0"
-        NovoCliente.VolumeDeComprasDeServicos = "0"
-        NovoCliente.DataDaPrimeiraCompraCliente = DataDoServidor
-        NovoCliente.DataDaUltimaCompraCliente = "0"
-        NovoCliente.SaldoContacorrenteCliente = "0"
+        'Numeros de compras e volumes: zero for a new client, kept for an edited one
+        NovoCliente.NumeroComprasDeProdutos = If(ClienteLido Is Nothing, "0", ClienteLido.NumeroComprasDeProdutos)
+        NovoCliente.NumeroComprasDeServicos = If(ClienteLido Is Nothing, "0", ClienteLido.NumeroComprasDeServicos)
+        NovoCliente.VolumeDeComprasDeProdutos = If(ClienteLido Is Nothing, "0", ClienteLido.VolumeDeComprasDeProdutos)
+        NovoCliente.VolumeDeComprasDeServicos = If(ClienteLido Is Nothing, "0", ClienteLido.VolumeDeComprasDeServicos)
+        NovoCliente.DataDaPrimeiraCompraCliente = If(ClienteLido Is Nothing, DataDoServidor, ClienteLido.DataDaPrimeiraCompraCliente)
+        NovoCliente.DataDaUltimaCompraCliente = If(ClienteLido Is Nothing, "0", ClienteLido.DataDaUltimaCompraCliente)
+        NovoCliente.SaldoContacorrenteCliente = If(ClienteLido Is Nothing, "0", ClienteLido.SaldoContacorrenteCliente)
         NovoCliente.CanalDeNotificacaoCliente = comboCanalNotificacao.Text
-        NovoCliente.DataRegistoCliente = DataDoServidor
+        NovoCliente.DataRegistoCliente = If(ClienteLido Is Nothing, DataDoServidor, ClienteLido.DataRegistoCliente)
         NovoCliente.EstadoDeActivoDocliente = "Activo"
 
         'Envio por API
@@ -264,6 +267,7 @@ Public Class FrmClientes
         textoNome.Text = ""
         textoNIF.Text = ""
         rodapeCodigoCliente.Text = "Novo"
+        ClienteLido = Nothing
     End Sub
     Private Sub botaoNovo_Click(sender As Object, e As EventArgs) Handles botaoNovo.Click
         PREPARAR_PARA_NOVO_REGISTO()
@@ -288,7 +292,7 @@ Public Class FrmClientes
         Dim CamposAdicionais1 As String = "CodigoEmpresaNasCategoriasDeClientes"
         Dim CamposAdicionais2 As String = CodigoEmpresaLogada
 
-        Dim codigoDaOperacao As String = ClasseParaComboBoxNivel1.BUSCAR_CODIGO_POR_NOME(NomeTabela, NomeColuna1, Nome, NomeColuna2)
+        Dim codigoDaOperacao As String = ClasseParaComboBoxNivel1.BUSCAR_CODIGO_POR_NOME(NomeTabela, NomeColuna1, Nome, NomeColuna2, CamposAdicionais1, CamposAdicionais2)
         rodapeCodigoCategoria.Text = codigoDaOperacao
     End Sub
 
@@ -308,16 +312,16 @@ Public Class FrmClientes
     End Sub
 
     ''' <summary>
-    ''' Maps the chosen municipality name back to its code for saving.
+    ''' Maps the chosen municipality name, within the chosen province, back to its code for saving.
     ''' </summary>
     Private Sub comboMunicipio_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboMunicipio.SelectedIndexChanged
         Dim NomeTabela As String = "tb00municipios"
         Dim NomeColuna1 As String = "NomeMunicipio"
         Dim NomeColuna2 As String = "CodigoMunicipio"
-        Dim CamposAdicionais1 As String = "Vazio"
-        Dim CamposAdicionais2 As String = "Vazio"
+        Dim CamposAdicionais1 As String = "CodigoProvinciaNosMunicipios"
+        Dim CamposAdicionais2 As String = rodapeCodigoProvincia.Text
         Dim Nome As String = comboMunicipio.Text
-        Dim codigoDaOperacao As String = ClasseParaComboBoxNivel1.BUSCAR_CODIGO_POR_NOME(NomeTabela, NomeColuna1, Nome, NomeColuna2)
+        Dim codigoDaOperacao As String = ClasseParaComboBoxNivel1.BUSCAR_CODIGO_POR_NOME(NomeTabela, NomeColuna1, Nome, NomeColuna2, CamposAdicionais1, CamposAdicionais2)
         rodapeCodigoMunicipio.Text = codigoDaOperacao
     End Sub
     Private Sub editar()

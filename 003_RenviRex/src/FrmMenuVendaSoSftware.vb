@@ -4,6 +4,8 @@ Public Class FrmMenuVendaSoSftware
 
 #Region "METODOS PERMANENTES"
     Private Sub IR_PARA_LISTAR_VENDAS()
+        ' The view taken out of the panel is disposed, so switching views frees its window handles.
+        For Each tela As Control In panelSalaCentral.Controls.Cast(Of Control).ToList() : tela.Dispose() : Next
         panelSalaCentral.Controls.Clear()
         Dim tela_de_vendas As New FzMinhaVendasDeAplicativo
         tela_de_vendas.Dock = DockStyle.Fill
@@ -13,6 +15,7 @@ Public Class FrmMenuVendaSoSftware
     Private Sub IR_PARA_ABRIR_CAIXA()
         Dim FCA As New FrmCaixaAbertura
         FCA.ShowDialog()
+        FCA.Dispose()
         ' Reloads whether the dialog was confirmed or cancelled, so the labels and the
         ' Abrir/Fechar menu state always follow the current register state.
         CARREGAR_DADOS_INICIAIS()
@@ -21,10 +24,12 @@ Public Class FrmMenuVendaSoSftware
     Private Sub IR_PARA_FECHAR_CAIXA()
         Dim FCF As New FrmCaixaFecho
         FCF.ShowDialog()
+        FCF.Dispose()
         CARREGAR_DADOS_INICIAIS()
     End Sub
 
     Private Sub IR_PARA_LISTAR_licencas()
+        For Each tela As Control In panelSalaCentral.Controls.Cast(Of Control).ToList() : tela.Dispose() : Next
         panelSalaCentral.Controls.Clear()
         Dim tela_de_licencas As New FzMenuLicencas
         tela_de_licencas.Dock = DockStyle.Fill
@@ -67,6 +72,7 @@ Public Class FrmMenuVendaSoSftware
     End Sub
 
     Private Sub IR_PARA_GERIR_CLIENTES()
+        For Each tela As Control In panelSalaCentral.Controls.Cast(Of Control).ToList() : tela.Dispose() : Next
         panelSalaCentral.Controls.Clear()
         Dim tela_de_vendas As New FzMenuClientes
         tela_de_vendas.Dock = DockStyle.Fill
@@ -115,6 +121,7 @@ Public Class FrmMenuVendaSoSftware
     Private Sub Button2_Click(sender As Object, e As EventArgs) Handles Button2.Click
         Dim FC As New FrmClientes
         FC.ShowDialog()
+        FC.Dispose()
     End Sub
 
     Private Sub botaoAbrirCaixaIndividual_Click(sender As Object, e As EventArgs) Handles botaoAbrirCaixaIndividual.Click

@@ -130,8 +130,8 @@ Public Class FrmTeleVendasSoftware
     End Function
 
     ''' <summary>
-    ''' Needs a product and a client to have been chosen first. CDbl and CInt cannot convert a label
-    ''' still showing "Vazio".
+    ''' A label still showing "Vazio" (no product, amount or payment chosen yet) counts as zero, as
+    ''' in CALCULAR; the back-end then refuses a sale without a product or client.
     ''' </summary>
     Private Sub gravar_dados()
 
@@ -143,11 +143,11 @@ Public Class FrmTeleVendasSoftware
         Dim LocalDeEntrega As String = "Vazio"
         Dim EnderecoDeCargaXML As String = "Vazio"
         Dim EnderecoDeDescargaXML As String = "Vazio"
-        Dim ValorCaixa As Double = CDbl(rodapeValorCaixa.Text)
-        Dim ValorBanco As Double = CDbl(rodapeValorBanco.Text)
+        Dim ValorCaixa As Double = If(IsNumeric(rodapeValorCaixa.Text), CDbl(rodapeValorCaixa.Text), 0)
+        Dim ValorBanco As Double = If(IsNumeric(rodapeValorBanco.Text), CDbl(rodapeValorBanco.Text), 0)
         Dim ValorAdiantado As Double = 0
-        Dim ValorLiquidoEntregue As Double = CDbl(rodapeValorEntregue.Text)
-        Dim ValorLiquidoAPagar As Double = CDbl(rodapeValorLiquido.Text)
+        Dim ValorLiquidoEntregue As Double = If(IsNumeric(rodapeValorEntregue.Text), CDbl(rodapeValorEntregue.Text), 0)
+        Dim ValorLiquidoAPagar As Double = If(IsNumeric(rodapeValorLiquido.Text), CDbl(rodapeValorLiquido.Text), 0)
         Dim DescontoFinanceiro As Double = 0
         Dim CodigoCliente As String = rodapeCodigoCliente.Text
         Dim CodigoDaPreFactura As String = "Vazio"
@@ -156,7 +156,7 @@ Public Class FrmTeleVendasSoftware
         Dim Quantidade As String = CStr(1)
         ' Quantity is always one, matching the single line priced in
         ' comboProduto_SelectedIndexChanged.
-        Dim GeraLicenca As Integer = CInt(rodapeGeraLicenca.Text)
+        Dim GeraLicenca As Integer = If(IsNumeric(rodapeGeraLicenca.Text), CInt(rodapeGeraLicenca.Text), 0)
 
         Lista_de_Produtos = ProdutoParaVendaJson.CRIAR_LISTA_COM_APENAS_UM_PRODUTO(CodigoDoProdutoParaVenda,
                                                                                    Codigo_Do_Modulo,
@@ -186,11 +186,10 @@ Public Class FrmTeleVendasSoftware
         ' CStr(Now) formats the date with the current culture.
         EnvioEmJsonParaVenda.DataHoraVenda = CStr(Now)
         EnvioEmJsonParaVenda.ValorCaixa = CStr(ValorCaixa)
-        ' CInt rounds to a whole number, with halves going to the even neighbour (2.5 becomes 2).
-        ' ValorCaixa is sent as text with its decimals.
-        EnvioEmJsonParaVenda.ValorBanco = CInt(ValorBanco)
+        ' The bank amount and the amount handed over keep their cents, as ValorCaixa does.
+        EnvioEmJsonParaVenda.ValorBanco = ValorBanco
         EnvioEmJsonParaVenda.ValorAdiantado = CInt(ValorAdiantado)
-        EnvioEmJsonParaVenda.ValorLiquidoEntregue = CInt(ValorLiquidoEntregue)
+        EnvioEmJsonParaVenda.ValorLiquidoEntregue = ValorLiquidoEntregue
         EnvioEmJsonParaVenda.DescontoFinanceiro = CInt(DescontoFinanceiro)
         EnvioEmJsonParaVenda.PrazoEmDias = 0
         EnvioEmJsonParaVenda.NumeroDePrestacoes = 1

@@ -150,8 +150,8 @@ Public Class ImprimirFactura
             unit.GlobalValorLiquidoExtensao = Venda.GlobalValorLiquidoPorPagarExtenso
             unit.GlobalValorLiquidoExtrangeiro = Venda.GlobalValorLiquidoPorPagarExtrangeiroTexto
             unit.FacturaTextoMoeda = Venda.TextoNomeMoeda
-            ' Every row is marked as the original copy, whatever copy was requested.
-            unit.FacturaInfoOriginalidade = "Original"
+            ' The first copy is the original; a later one carries the copy name it was asked for.
+            unit.FacturaInfoOriginalidade = If(Numero_da_via50 > 1, Via50, "Original")
             unit.FacturaCodigoVendaAGT = Venda.CodigoDoDocumentoNoSaft
             unit.FacturaDataVenda = Venda.FacturaDataVendaTexto
             ' Both date fields get the same text, so the date-only and date-time fields print

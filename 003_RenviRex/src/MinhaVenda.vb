@@ -287,7 +287,7 @@ Public Class MinhaVenda
         Me.GlobalValorPorPagarDepois = documento50.TotaisDocumento.GlobalValorPorPagarDepois
         Me.GlobalValorResidual = documento50.TotaisDocumento.GlobalValorResidual
 
-        Me.AgtFoiSubmetidoNaFE = documento50.TotaisDocumento.GlobalValorResidual
+        Me.AgtFoiSubmetidoNaFE = documento50.EstadoDocumentoAGT
         Me.AgtCodigoRequisicaoNaFE = documento50.CodigoRequisicao
         ' Takes the sale code, so it must follow the CodigoVenda assignment.
         Me.AgtNumeroFacturaNaFE = CodigoVenda

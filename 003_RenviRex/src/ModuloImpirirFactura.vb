@@ -15,8 +15,9 @@ Module ModuloImpirirFactura
             FacturaA4.rodapeCodigoTamanho.Text = Impressora.Tamanho
             FacturaA4.rodapeCodigoTipoDocumento.Text = TipoDoc50
             FacturaA4.rodapeCodigoVendaAGT.Text = IdVendaAGT50
-            ' Modal: this call returns only after the invoice form closes.
+            ' Modal: this call returns only after the invoice form closes, then it is disposed.
             FacturaA4.ShowDialog()
+            FacturaA4.Dispose()
         Else
         End If
 

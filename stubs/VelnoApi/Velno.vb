@@ -292,10 +292,12 @@ Public Class Velno
         Return linhas.Select(Function(r) CObj(New With {.Codigo = r(colunaCodigo), .Nome = r(colunaNome)})).ToList()
     End Function
 
+    ''' <summary>
+    ''' The code of the first row, among those the filter pairs keep, whose name is the one asked.
+    ''' </summary>
     Private Function BUSCAR_CODIGO_POR_NOME(ByVal Pedido50 As JObject) As Object
-        Dim colunaNome As String = CStr(Pedido50("ColunaNome")).Trim
-        Dim linha = LINHAS_DA_TABELA(CStr(Pedido50("Tabela"))).FirstOrDefault(Function(r) r(colunaNome) = CStr(Pedido50("Nome")))
-        Return New With {.Codigo = If(linha Is Nothing, "Vazio", linha(CStr(Pedido50("ColunaCodigo")).Trim))}
+        Dim linha = LISTAR_TABELA(Pedido50).FirstOrDefault(Function(r) r.Nome = CStr(Pedido50("Nome")))
+        Return New With {.Codigo = If(linha Is Nothing, "Vazio", linha.Codigo)}
     End Function
 
     Private Function LINHAS_DA_TABELA(ByVal Tabela50 As String) As List(Of Registo)
@@ -406,8 +408,8 @@ Public Class Velno
             venda50.DescontoComercial = venda50.Linhas.Sum(Function(l) l.DescontoUnitario * l.Quantidade)
             venda50.ValorIva = venda50.Linhas.Sum(Function(l) l.IvaUnitario * l.Quantidade)
             venda50.ValorLiquido = venda50.Linhas.Sum(Function(l) l.TotalDaLinha)
-            ' The amount handed over travels as a whole number, rounded as the client rounds it.
-            If tipo50 = "FR" AndAlso Envio50.ValorLiquidoEntregue < CInt(venda50.ValorLiquido) Then falha = "O valor entregue é insuficiente"
+            ' The amount handed over keeps its cents; both are compared to the cent.
+            If tipo50 = "FR" AndAlso Math.Round(Envio50.ValorLiquidoEntregue, 2) < Math.Round(venda50.ValorLiquido, 2) Then falha = "O valor entregue é insuficiente"
         End If
         If falha <> "" Then Return New VendaCadastroResposta With {.Estado = "Erro", .Mensagem = falha, .CodigoVenda = "Vazio", .CodigoVendaAGT = "Vazio"}
 
