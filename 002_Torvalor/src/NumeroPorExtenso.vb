@@ -38,18 +38,20 @@ Public Class NumeroPorExtenso
             Numero_Decimal50 = Round(Numero_Decimal50, 2)
             Dim NumeroCentimo = Convert.ToInt32((Numero_Decimal50 - Int(Numero_Decimal50)) * 100) 'retorna cêntimo
             Numero_Decimal50 = Int(Numero_Decimal50) 'retorna se kwanza.
+            ' One cent takes the singular name.
+            Dim Moeda_pequena_desta_quantia80 As String = If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
 
             ' An integer part of exactly 1 takes the singular currency name; an integer part of 0
-            ' writes only the cents, e.g. 0.50 gives "Cinquenta Cêntimos". One cent is singular.
+            ' writes only the cents, e.g. 0.50 gives "Cinquenta Cêntimos".
             If (NumeroCentimo > 0) Then
                 If Numero_Decimal50 = 1 Then
-                    Return "Um " & Moeda_principal_singular80 & " e " & Me.getDecimal(NumeroCentimo) & " " & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
+                    Return "Um " & Moeda_principal_singular80 & " e " & Me.getDecimal(NumeroCentimo) & " " & Moeda_pequena_desta_quantia80
                 ElseIf Numero_Decimal50 = 0 Then
-                    Return Me.getDecimal(NumeroCentimo) & " " & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
+                    Return Me.getDecimal(NumeroCentimo) & " " & Moeda_pequena_desta_quantia80
                 End If
                 ' getDecimal output already ends in a space, so the empty separator still leaves a
                 ' gap before the cents name.
-                Return Me.getInteger(Numero_Decimal50) & " " & Moeda_principal_Plural80 & " e " & Me.getDecimal(NumeroCentimo) & "" & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
+                Return Me.getInteger(Numero_Decimal50) & " " & Moeda_principal_Plural80 & " e " & Me.getDecimal(NumeroCentimo) & "" & Moeda_pequena_desta_quantia80
             Else
                 If Numero_Decimal50 = 1 Then
                     Return "Um " & Moeda_principal_singular80
@@ -113,14 +115,16 @@ Public Class NumeroPorExtenso
             Numero_Decimal50 = Round(Numero_Decimal50, 2)
             Dim NumeroCentimo = Convert.ToInt32((Numero_Decimal50 - Int(Numero_Decimal50)) * 100) 'retorna cêntimo
             Numero_Decimal50 = Int(Numero_Decimal50) 'retorna se kwanza.
+            ' One cent takes the singular name.
+            Dim Moeda_pequena_desta_quantia80 As String = If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
 
             If (NumeroCentimo > 0) Then
                 If Numero_Decimal50 = 1 Then
-                    Return "Um " & Moeda_principal_singular80 & " e " & Me.getDecimal(NumeroCentimo) & " " & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
+                    Return "Um " & Moeda_principal_singular80 & " e " & Me.getDecimal(NumeroCentimo) & " " & Moeda_pequena_desta_quantia80
                 ElseIf Numero_Decimal50 = 0 Then
-                    Return Me.getDecimal(NumeroCentimo) & " " & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
+                    Return Me.getDecimal(NumeroCentimo) & " " & Moeda_pequena_desta_quantia80
                 End If
-                Return Me.getInteger(Numero_Decimal50) & " " & Moeda_principal_Plural80 & " e " & Me.getDecimal(NumeroCentimo) & "" & If(NumeroCentimo = 1, Moeda_pequena_singular80, Moeda_pequena_plural80)
+                Return Me.getInteger(Numero_Decimal50) & " " & Moeda_principal_Plural80 & " e " & Me.getDecimal(NumeroCentimo) & "" & Moeda_pequena_desta_quantia80
             Else
                 If Numero_Decimal50 = 1 Then
                     Return "Um " & Moeda_principal_singular80
