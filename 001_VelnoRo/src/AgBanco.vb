@@ -10,8 +10,7 @@ Public Class AgBanco
     ''' </summary>
     Public Shared Function CONVERTER_LISTA_PARA_JSON(ByVal Lista50 As List(Of AgBanco)) As String
         Try
-            Dim json As String = JsonConvert.SerializeObject(Lista50, Formatting.None)
-            Return json
+            Return JsonConvert.SerializeObject(Lista50, Formatting.None)
         Catch ex As Exception
             Throw New Exception($"Erro ao converter lista de bancos para JSON: {ex.Message}")
         End Try

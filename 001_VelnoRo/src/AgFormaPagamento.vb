@@ -29,8 +29,7 @@ Public Class AgFormaPagamento
     ''' </summary>
     Public Shared Function CONVERTER_LISTA_PARA_JSON(ByVal Lista50 As List(Of AgFormaPagamento)) As String
         Try
-            Dim json As String = JsonConvert.SerializeObject(Lista50, Formatting.None)
-            Return json
+            Return JsonConvert.SerializeObject(Lista50, Formatting.None)
         Catch ex As Exception
             Throw New Exception($"Erro ao converter lista de formas de pagamento para JSON: {ex.Message}")
         End Try

@@ -13,8 +13,7 @@ Public Class AgImposto
     ''' </summary>
     Public Shared Function CONVERTER_LISTA_PARA_JSON(ByVal Lista50 As List(Of AgImposto)) As String
         Try
-            Dim json As String = JsonConvert.SerializeObject(Lista50, Formatting.None)
-            Return json
+            Return JsonConvert.SerializeObject(Lista50, Formatting.None)
         Catch ex As Exception
             Throw New Exception($"Erro ao converter lista de impostos para JSON: {ex.Message}")
         End Try

@@ -14,8 +14,7 @@ Public Class AgMotivo
     ''' </summary>
     Public Shared Function CONVERTER_LISTA_PARA_JSON(ByVal Lista50 As List(Of AgMotivo)) As String
         Try
-            Dim json As String = JsonConvert.SerializeObject(Lista50, Formatting.None)
-            Return json
+            Return JsonConvert.SerializeObject(Lista50, Formatting.None)
         Catch ex As Exception
             Throw New Exception($"Erro ao converter lista de motivos para JSON: {ex.Message}")
         End Try
