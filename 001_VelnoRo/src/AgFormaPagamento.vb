@@ -11,14 +11,14 @@ Public Class AgFormaPagamento
     ''' </summary>
     Public Shared Function LISTAR() As List(Of AgFormaPagamento)
         Dim Lista50 As New List(Of AgFormaPagamento)
-        Dim Area As New AgFormaPagamento
-        Area.Numeracao = "1"
-        Area.CodigoFormaPagamento = "NU"
-        Area.Valor = "1000"
-        Area.NomeForma = "Numerário"
+        Dim FormaPagamento As New AgFormaPagamento
+        FormaPagamento.Numeracao = "1"
+        FormaPagamento.CodigoFormaPagamento = "NU"
+        FormaPagamento.Valor = "1000"
+        FormaPagamento.NomeForma = "Numerário"
 
-        Lista50.Add(Area)
-        Lista50.Add(Area)
+        Lista50.Add(FormaPagamento)
+        Lista50.Add(FormaPagamento)
 
         Return Lista50
     End Function

@@ -20,21 +20,21 @@ Public Class AgProdutos
     ''' </summary>
     Public Shared Function LISTAR() As List(Of AgProdutos)
         Dim Lista50 As New List(Of AgProdutos)
-        Dim Area As New AgProdutos
-        Area.CodigoProduto = "0001"
-        Area.Descricao = "Mandioca"
-        Area.Quantidade = "3"
-        Area.PrecoUnitario = "400"
-        Area.DescontoUnitario = "0"
-        Area.TaxaIva = "0"
-        Area.ValorIVA = "0"
+        Dim Produto As New AgProdutos
+        Produto.CodigoProduto = "0001"
+        Produto.Descricao = "Mandioca"
+        Produto.Quantidade = "3"
+        Produto.PrecoUnitario = "400"
+        Produto.DescontoUnitario = "0"
+        Produto.TaxaIva = "0"
+        Produto.ValorIVA = "0"
 
-        Area.TaxaRetencao = "0"
-        Area.ValorRetencao = "0"
-        Area.PrecoTotal = "1200"
+        Produto.TaxaRetencao = "0"
+        Produto.ValorRetencao = "0"
+        Produto.PrecoTotal = "1200"
 
-        Lista50.Add(Area)
-        Lista50.Add(Area)
+        Lista50.Add(Produto)
+        Lista50.Add(Produto)
 
         Return Lista50
     End Function

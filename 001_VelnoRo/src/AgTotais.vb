@@ -23,36 +23,36 @@ Public Class AgTotais
     ''' in the current culture and is read back the same way.
     ''' </summary>
     Public Shared Function CRIAR(TotalBruto50 As Double, DescontoCom50 As Double, DescontoFin50 As Double, Iva50 As Double, Adiantamento50 As Double, Retencao50 As Double) As AgTotais
-        Dim X As New AgTotais
+        Dim Totais As New AgTotais
 
 
-        X.GlobalValorVendaBruta = TotalBruto50
-        X.GlobalValorDescontoComercial = DescontoCom50
+        Totais.GlobalValorVendaBruta = TotalBruto50
+        Totais.GlobalValorDescontoComercial = DescontoCom50
 
         'Preencher
-        X.TotalSemIVA = X.GlobalValorVendaBruta - X.GlobalValorDescontoComercial
+        Totais.TotalSemIVA = Totais.GlobalValorVendaBruta - Totais.GlobalValorDescontoComercial
 
-        X.GlobalValorImpostoIva = Iva50
+        Totais.GlobalValorImpostoIva = Iva50
 
 
         ' CDbl is required here because plus on two Strings joins the text instead of adding, e.g.
         ' 900 + 126 must give 1026.
-        X.GlobalValorLiquidoComImposto = CDbl(X.TotalSemIVA) + CDbl(X.GlobalValorImpostoIva)
+        Totais.GlobalValorLiquidoComImposto = CDbl(Totais.TotalSemIVA) + CDbl(Totais.GlobalValorImpostoIva)
 
-        X.GlobalValorDescontoFinanceiro = DescontoFin50
-        X.Adiantamentos = Adiantamento50
+        Totais.GlobalValorDescontoFinanceiro = DescontoFin50
+        Totais.Adiantamentos = Adiantamento50
 
-        X.GlobalValorRetencaoNaFonte = Retencao50
+        Totais.GlobalValorRetencaoNaFonte = Retencao50
 
 
         ' E.g. 1026 - 26 - 200 - 50 leaves 750 to pay.
-        X.GlobalValorLiquidoPorPagar = X.GlobalValorLiquidoComImposto - X.GlobalValorDescontoFinanceiro - X.Adiantamentos - X.GlobalValorRetencaoNaFonte
+        Totais.GlobalValorLiquidoPorPagar = Totais.GlobalValorLiquidoComImposto - Totais.GlobalValorDescontoFinanceiro - Totais.Adiantamentos - Totais.GlobalValorRetencaoNaFonte
 
         'Estes foram precisou ter uma simulação
 
-        X.GlobalValorImpostoExtra = 777 : X.GlobalValorImpostoTotal = 777 : X.GlobalValorRetencaoExtra = 777 : X.GlobalValorRetencaoTotal = 777 : X.GlobalValorLiquidadoNaFactura = 777 : X.GlobalValorPorPagarDepois = 777 : X.GlobalValorResidual = 777 : X.GlobalValorLiquidoPorPagarExtrangeiro = 777 : X.GlobalValorLiquidoSemImposto = 777
+        Totais.GlobalValorImpostoExtra = 777 : Totais.GlobalValorImpostoTotal = 777 : Totais.GlobalValorRetencaoExtra = 777 : Totais.GlobalValorRetencaoTotal = 777 : Totais.GlobalValorLiquidadoNaFactura = 777 : Totais.GlobalValorPorPagarDepois = 777 : Totais.GlobalValorResidual = 777 : Totais.GlobalValorLiquidoPorPagarExtrangeiro = 777 : Totais.GlobalValorLiquidoSemImposto = 777
 
 
-        Return X
+        Return Totais
     End Function
 End Class
