@@ -14,11 +14,11 @@ Public Class AssinaturaDIgital
         'Vamos usar uma chave para 1024 bits
         Dim rsaKey As New System.Security.Cryptography.RSACryptoServiceProvider(1024)
         rsaKey.FromXmlString(ChavePrivadaXML50) 'Isto define a chave privada para assinar os dados
-        Dim SHA1Convertido As New System.Security.Cryptography.SHA1Managed()
-        Dim umMetodoDeHash As Byte() = SHA1Convertido.ComputeHash(System.Text.Encoding.UTF8.GetBytes(data))
-        Dim Assinatura As Byte() = rsaKey.SignHash(umMetodoDeHash, CryptoConfig.MapNameToOID("SHA1"))
+        Dim CalculadorSHA1 As New System.Security.Cryptography.SHA1Managed()
+        Dim HashDoTexto As Byte() = CalculadorSHA1.ComputeHash(System.Text.Encoding.UTF8.GetBytes(data))
+        Dim Assinatura As Byte() = rsaKey.SignHash(HashDoTexto, CryptoConfig.MapNameToOID("SHA1"))
         rsaKey.FromXmlString(ChavePublicaXML50)
-        Dim verificarAssinatura As Boolean = rsaKey.VerifyHash(umMetodoDeHash, CryptoConfig.MapNameToOID("SHA1"), Assinatura)
+        Dim verificarAssinatura As Boolean = rsaKey.VerifyHash(HashDoTexto, CryptoConfig.MapNameToOID("SHA1"), Assinatura)
         If verificarAssinatura = True Then
             paridadeDeChaves = True
         Else
@@ -76,9 +76,9 @@ Public Class AssinaturaDIgital
         VARRSA.FromXmlString(Chave_Privada_XML)
         'agora vamos calcular o sinal. 
         Dim Hash As Byte()
-        Dim vASH256 As New SHA256CryptoServiceProvider
+        Dim VarSha256 As New SHA256CryptoServiceProvider
         Dim dados As Byte() = Encoding.UTF8.GetBytes(Texto_a_encriptar50)
-        Hash = vASH256.ComputeHash(dados)
+        Hash = VarSha256.ComputeHash(dados)
         Dim Sinal As Byte()
         Sinal = VARRSA.SignHash(Hash, CryptoConfig.MapNameToOID("SHA256"))
         Dim Resultado As String = Convert.ToBase64String(Sinal)
