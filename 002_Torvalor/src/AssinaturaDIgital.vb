@@ -29,51 +29,42 @@ Public Class AssinaturaDIgital
         Return paridadeDeChaves
     End Function
     Public Shared Function ASSINAT_ESTE_TEXTO_CHILCAT(Chave_Privada50 As String, Texto50 As String) As String
-        Dim Chave_toca As String = Chave_Privada50
         Dim rsa As New Chilkat.Rsa
         Dim success As Boolean
-        success = rsa.ImportPrivateKey(Chave_toca)
+        success = rsa.ImportPrivateKey(Chave_Privada50)
 
         If (success = False) Then
             MessageBox.Show("erro ao importar a chave privada!")
         End If
         rsa.EncodingMode = "base64"
         rsa.LittleEndian = False
-        Dim strSignature As String
-        strSignature = rsa.SignStringENC(Texto50, "sha-1")
-        Return strSignature
+        Return rsa.SignStringENC(Texto50, "sha-1")
     End Function
     Public Shared Function ASSINAT_ESTE_TEXTO11(ChavePrivada50 As String, Texto_a_encriptar50 As String) As String
-        Dim Chave_Privada_XML As String = ChavePrivada50
         Dim VARRSA As New RSACryptoServiceProvider
-        VARRSA.FromXmlString(Chave_Privada_XML)
+        VARRSA.FromXmlString(ChavePrivada50)
         Dim VarSha1 As New SHA1CryptoServiceProvider
         Dim Hash As Byte()
         Dim dados As Byte() = Encoding.UTF8.GetBytes(Texto_a_encriptar50)
         Hash = VarSha1.ComputeHash(dados)
         Dim Sinal As Byte()
         Sinal = VARRSA.SignHash(Hash, CryptoConfig.MapNameToOID("SHA1"))
-        Dim Resultado As String = Convert.ToBase64String(Sinal)
-        Return Resultado
+        Return Convert.ToBase64String(Sinal)
     End Function
     ''' <summary>
     ''' 4-validar assinatura
     ''' </summary>
     ''' <remarks></remarks>
     Public Shared Function VERIFICAR_ASSINATURA(TextoOriginal50 As String, TextoAssinado50 As String, ChavePublicaXML50 As String) As Boolean
-        Dim Chave_Publica_XML As String = ChavePublicaXML50
         Dim VARRSA As New RSACryptoServiceProvider
-        VARRSA.FromXmlString(Chave_Publica_XML)
-        Dim Assinatura As String = TextoAssinado50
-        Dim SinalConvertidoParaByte As Byte() = System.Convert.FromBase64String(Assinatura)
+        VARRSA.FromXmlString(ChavePublicaXML50)
+        Dim SinalConvertidoParaByte As Byte() = System.Convert.FromBase64String(TextoAssinado50)
         Dim DadosConvertidoParaByte As Byte() = System.Text.Encoding.UTF8.GetBytes(TextoOriginal50)
-        Dim Veryfica As Boolean = VARRSA.VerifyData(DadosConvertidoParaByte, "sha1", SinalConvertidoParaByte)
-        Return Veryfica
+        Return VARRSA.VerifyData(DadosConvertidoParaByte, "sha1", SinalConvertidoParaByte)
     End Function
     Public Shared Function ASSINAT_ESTE_TEXTO_SHA_256(ChavePrivada50 As String, Texto_a_encriptar50 As String) As String
-        Dim Chave_Privada_XML As String = ChavePrivada50
         Dim VARRSA As New RSACryptoServiceProvider
-        VARRSA.FromXmlString(Chave_Privada_XML)
+        VARRSA.FromXmlString(ChavePrivada50)
         'agora vamos calcular o sinal. 
         Dim Hash As Byte()
         Dim VarSha256 As New SHA256CryptoServiceProvider
@@ -81,30 +72,24 @@ Public Class AssinaturaDIgital
         Hash = VarSha256.ComputeHash(dados)
         Dim Sinal As Byte()
         Sinal = VARRSA.SignHash(Hash, CryptoConfig.MapNameToOID("SHA256"))
-        Dim Resultado As String = Convert.ToBase64String(Sinal)
-        Return Resultado
+        Return Convert.ToBase64String(Sinal)
     End Function
     Public Shared Function VERIFICAR_ASSINATURA_SHA_256(TextoOriginal50 As String, TextoAssinado50 As String, ChavePublicaXML50 As String) As Boolean
-        Dim Chave_Publica_XML As String = ChavePublicaXML50
         Dim VARRSA As New RSACryptoServiceProvider
-        VARRSA.FromXmlString(Chave_Publica_XML)
+        VARRSA.FromXmlString(ChavePublicaXML50)
         'o verificador deve corressponder ao signatário
         Dim SHA256 As New SHA256CryptoServiceProvider
         Dim dados As Byte() = Encoding.UTF8.GetBytes(TextoOriginal50)
         Dim HashDeVerificador As Byte() = SHA256.ComputeHash(dados)
-        Dim Assinatura As String = TextoAssinado50
-        Dim SinalConvertidoParaByte As Byte() = System.Convert.FromBase64String(Assinatura)
-        Dim Veryfica As Boolean
-        Veryfica = VARRSA.VerifyHash(HashDeVerificador, CryptoConfig.MapNameToOID("SHA256"), SinalConvertidoParaByte)
-        Return Veryfica
+        Dim SinalConvertidoParaByte As Byte() = System.Convert.FromBase64String(TextoAssinado50)
+        Return VARRSA.VerifyHash(HashDeVerificador, CryptoConfig.MapNameToOID("SHA256"), SinalConvertidoParaByte)
     End Function
     Public Shared Function ENCRIPTAR_COM_CHAVE_PUBLICA(Texto50 As String, ChavePublicaXML50 As String) As String
         Using rsa As New RSACryptoServiceProvider()
             rsa.FromXmlString(ChavePublicaXML50)
             Dim textoConvertido As Byte() = Encoding.UTF8.GetBytes(Texto50)
             Dim TextoCriptografadoEmByte As Byte() = rsa.Encrypt(textoConvertido, False)
-            Dim TextoCriptografadoEmString As String = Convert.ToBase64String(TextoCriptografadoEmByte)
-            Return TextoCriptografadoEmString
+            Return Convert.ToBase64String(TextoCriptografadoEmByte)
         End Using
     End Function
     Public Shared Function DESENCRIPTAR_COM_CHAVE_PRIVADA(TextoCriptografado As String, ChavePrivadaXML As String) As String
@@ -112,8 +97,7 @@ Public Class AssinaturaDIgital
             rsa.FromXmlString(ChavePrivadaXML)
             Dim TextoConvertidoParaByte As Byte() = Convert.FromBase64String(TextoCriptografado)
             Dim textoDesncriptadoEmByte As Byte() = rsa.Decrypt(TextoConvertidoParaByte, False)
-            Dim textoDesencriptadoEmString As String = Encoding.UTF8.GetString(textoDesncriptadoEmByte)
-            Return textoDesencriptadoEmString
+            Return Encoding.UTF8.GetString(textoDesncriptadoEmByte)
         End Using
     End Function
 End Class
