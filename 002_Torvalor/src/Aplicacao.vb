@@ -8,15 +8,15 @@ Public Class Aplicacao
 
 #Region " VARIÁVEIS DE SISTEMA "
     Public Shared Sub ACTUALIZAR_UMA_VARIAVEL_STRING_DO_SISTEMA(Nome_da_Variavel50 As String, Valor50 As String)
-        Dim TorvalorSystem_QuerImportarAPasta As String
+        Dim Caminho_do_TorvalorSystem As String
         Dim StringDeConexao As String
 
         '############################################################
 
-        TorvalorSystem_QuerImportarAPasta = Application.StartupPath & "/TorvalorSystem.accdb"
+        Caminho_do_TorvalorSystem = Application.StartupPath & "/TorvalorSystem.accdb"
 
         ' This needs the ACE OLE DB 12.0 provider to be registered on the machine.
-        StringDeConexao = "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='" & TorvalorSystem_QuerImportarAPasta & "'"
+        StringDeConexao = "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='" & Caminho_do_TorvalorSystem & "'"
         Dim Conecxao50 As New OleDbConnection
         Dim Comando50 As New OleDbCommand
         Dim Leitor50 As OleDbDataReader
@@ -47,17 +47,17 @@ Public Class Aplicacao
     ''' GetString throws.
     ''' </summary>
     Public Shared Function BUSCAR_VALOR_DE_UMA_VARIAVEL_DO_SISTEMA(Nome_da_Variavel50 As String) As String
-        Dim TorvalorSystem_QuerImportarAPasta As String
+        Dim Caminho_do_TorvalorSystem As String
         Dim StringDeConexao As String
-        TorvalorSystem_QuerImportarAPasta = Application.StartupPath & "/TorvalorSystem.accdb"
+        Caminho_do_TorvalorSystem = Application.StartupPath & "/TorvalorSystem.accdb"
 
-        StringDeConexao = "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='" & TorvalorSystem_QuerImportarAPasta & "'"
+        StringDeConexao = "Provider='Microsoft.ACE.OLEDB.12.0';Data Source='" & Caminho_do_TorvalorSystem & "'"
 
         Dim Conecxao50 As New OleDbConnection
         Dim Comando50 As New OleDbCommand
         Dim Leitor50 As OleDbDataReader
         Dim Sintaxe_SQL50 As String
-        Dim Novo_Valor50 As String
+        Dim Valor50 As String
 
         Conecxao50.ConnectionString = StringDeConexao
         Conecxao50.Open()
@@ -69,11 +69,11 @@ Public Class Aplicacao
         Leitor50 = Comando50.ExecuteReader
         Leitor50.Read()
         Try
-            Novo_Valor50 = Leitor50.GetString(0)
+            Valor50 = Leitor50.GetString(0)
         Finally
             Conecxao50.Close()
         End Try
-        Return Novo_Valor50
+        Return Valor50
     End Function
 #End Region
 
