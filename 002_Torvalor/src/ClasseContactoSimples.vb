@@ -6,19 +6,18 @@ Public Class GrandeContacto
     ''' column 1 becomes Valor, all inside one Contactos root.
     ''' </summary>
     Shared Function DE_GRID_PARA_XML(Tabela As System.Windows.Forms.DataGridView)
-        Dim test As New Xml.XmlDocument
-        test.LoadXml("<Contactos></Contactos>")
+        Dim DocumentoXml As New Xml.XmlDocument
+        DocumentoXml.LoadXml("<Contactos></Contactos>")
         For Each r As DataGridViewRow In Tabela.Rows
             Dim Tipo As String = r.Cells.Item(0).Value
             Dim Valor As String = r.Cells.Item(1).Value
-            Dim Newcontact As Xml.XmlElement = test.CreateElement("Contacto")
+            Dim Newcontact As Xml.XmlElement = DocumentoXml.CreateElement("Contacto")
             ' Cell text is escaped before InnerXml parses it, so "a<b" or "x & y" stay text. An
             ' empty (Nothing) cell gives an empty element.
-            Dim texte = "<Tipo>" & Security.SecurityElement.Escape(Tipo) & "</Tipo><Valor>" & Security.SecurityElement.Escape(Valor) & "</Valor>"
-            Newcontact.InnerXml = texte
-            test.DocumentElement.AppendChild(Newcontact)
+            Newcontact.InnerXml = "<Tipo>" & Security.SecurityElement.Escape(Tipo) & "</Tipo><Valor>" & Security.SecurityElement.Escape(Valor) & "</Valor>"
+            DocumentoXml.DocumentElement.AppendChild(Newcontact)
         Next
-        de_grid_para_xml = test.InnerXml
+        de_grid_para_xml = DocumentoXml.InnerXml
     End Function
     Shared Function DE_XML_PARA_LISTA(Forma_em_Texto0) As List(Of GrandeContacto)
         Dim Lista As New List(Of GrandeContacto)
@@ -30,12 +29,12 @@ Public Class GrandeContacto
             docu.LoadXml(Forma_em_Texto0)
 
             Dim nodeList As Xml.XmlNodeList = docu.SelectNodes("/Contactos/Contacto")
-            For Each doc As Xml.XmlNode In nodeList
+            For Each NoDoContacto As Xml.XmlNode In nodeList
                 Dim n_Contacto As GrandeContacto = New GrandeContacto
-                ' Every Contacto needs both Tipo and Valor. If either is missing, doc(...) returns
+                ' Every Contacto needs both Tipo and Valor. If either is missing, NoDoContacto(...) returns
                 ' Nothing and InnerText throws NullReferenceException.
-                n_Contacto.Tipo = doc("Tipo").InnerText
-                n_Contacto.Valor = doc("Valor").InnerText
+                n_Contacto.Tipo = NoDoContacto("Tipo").InnerText
+                n_Contacto.Valor = NoDoContacto("Valor").InnerText
                 Lista.Add(n_Contacto)
             Next
         End If
@@ -51,10 +50,10 @@ Public Class GrandeContacto
             docu.XmlResolver = Nothing
             docu.LoadXml(Forma_em_Texto0)
             Dim nodeList As Xml.XmlNodeList = docu.SelectNodes("/Contactos/Contacto")
-            For Each doc As Xml.XmlNode In nodeList
+            For Each NoDoContacto As Xml.XmlNode In nodeList
                 Dim n_Contacto As GrandeContacto = New GrandeContacto
-                n_Contacto.Tipo = doc("Tipo").InnerText
-                n_Contacto.Valor = doc("Valor").InnerText
+                n_Contacto.Tipo = NoDoContacto("Tipo").InnerText
+                n_Contacto.Valor = NoDoContacto("Valor").InnerText
                 Lista.Add(n_Contacto)
                 If UCase(n_Contacto.Tipo) = "TELEFONE" Then Telefone = n_Contacto.Valor
                 If UCase(n_Contacto.Tipo) = "EMAIL" Then Email = n_Contacto.Valor
