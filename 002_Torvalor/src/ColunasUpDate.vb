@@ -104,22 +104,22 @@ Public Class ColunasUpDate
         Dim DataReader1 As OleDb.OleDbDataReader = Comando.ExecuteReader
         Dim ListaDeVariaveisNaoUPD As New List(Of ColunasUpDate)
         DataReader1.Read()
-        Dim cu As New ColunasUpDate
+        Dim Atributo As New ColunasUpDate
         Try
-            cu.CodigoColuna = DataReader1(0)
-            cu.NomeTabela = DataReader1(1)
-            cu.NomeColuna = DataReader1(2)
-            cu.TipoDeDados = DataReader1(3)
-            cu.LetraTipoDeDados = DataReader1(4)
-            cu.TipoDeDadosDetalhe = DataReader1(5)
-            cu.VersaoDoAplicativo = DataReader1(6)
-            cu.ValorPadrao = DataReader1(7)
+            Atributo.CodigoColuna = DataReader1(0)
+            Atributo.NomeTabela = DataReader1(1)
+            Atributo.NomeColuna = DataReader1(2)
+            Atributo.TipoDeDados = DataReader1(3)
+            Atributo.LetraTipoDeDados = DataReader1(4)
+            Atributo.TipoDeDadosDetalhe = DataReader1(5)
+            Atributo.VersaoDoAplicativo = DataReader1(6)
+            Atributo.ValorPadrao = DataReader1(7)
         Finally
             Conecao.Close()
         End Try
 
         Dim func As Boolean = True
-        Return cu
+        Return Atributo
 
     End Function
     Public Shared Function LISTAR_VARIAVEIS_TODAS_VARIAVEIS(StConecaoLocalDaRAIZ50 As String) As List(Of ColunasUpDate)
@@ -136,17 +136,17 @@ Public Class ColunasUpDate
         Comando.CommandType = System.Data.CommandType.Text
         Comando.Connection = Conecao
         Dim DataReader1 As OleDb.OleDbDataReader = Comando.ExecuteReader
-        Dim ListaDeVariaveisNaoUPD As New List(Of ColunasUpDate)
+        Dim ListaDeVariaveis As New List(Of ColunasUpDate)
         Dim Contador As Integer = 0
         While DataReader1.Read()
             Contador = Contador + 1
             Dim CodigoAtributo As String = DataReader1(0)
             Dim Atributo As New ColunasUpDate
             Atributo = BUSCAR_UM_ATRIBUTO_POR_CODIGO(StConecaoLocalDaRAIZ50, CodigoAtributo)
-            ListaDeVariaveisNaoUPD.Add(Atributo)
+            ListaDeVariaveis.Add(Atributo)
         End While
         Conecao.Close()
-        Return ListaDeVariaveisNaoUPD
+        Return ListaDeVariaveis
     End Function
     Public Shared Function LISTAR_VARIAVEIS_ATRINUTO_INEXISTENTES(StConecaoLocalDaRAIZ50 As String) As List(Of ColunasUpDate)
         Dim Consulta As String
