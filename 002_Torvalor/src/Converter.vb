@@ -332,9 +332,9 @@ Public Class Converter
     ''' </summary>
     Public Shared Function COLOCAR_NO_FORMATO_CLIENTE(ByVal Numero_Decimal50 As Double, ByVal Mostrar_Moeda50 As Boolean, ByVal ApelidoDaMoeda50 As String, Optional ByVal CasasDecimais50 As Integer = 4) As String
         'este funciona em 2 sistemas, para imprimir ou para visualizar no carrinho
-        Dim DigitosAntesDaVirgula As Integer = 2
+        Dim CasasDecimaisAMostrar As Integer = 2
         Dim ZerosDecimais As String
-        Dim DigitosAposOIgual As Integer
+        Dim DigitosAposAVirgula As Integer
         Dim NumeroEmAsString As String
         Dim QuantasCasasPedidasPeloCliente As Integer
         '/////////////////////////////////////
@@ -350,10 +350,10 @@ Public Class Converter
         ' culture writes a comma decimal. Otherwise the mask stays at 2 zeros.
         If NumeroEmAsString.Contains(",") Then
             Dim num As String() = NumeroEmAsString.Split(",")
-            DigitosAposOIgual = num(1).ToString.Length
-            ' Despite its name, DigitosAntesDaVirgula holds the wanted decimal count. For example,
+            DigitosAposAVirgula = num(1).Length
+            ' CasasDecimaisAMostrar holds the wanted decimal count. For example,
             ' 2,125 has 3 decimals, which gives the mask "000" and the output "2,125".
-            If DigitosAposOIgual > 2 Then DigitosAntesDaVirgula = DigitosAposOIgual
+            If DigitosAposAVirgula > 2 Then CasasDecimaisAMostrar = DigitosAposAVirgula
         End If
         '/////////////////////////////////////////////////////////////////////////////////////////////////
         'O NOME DA MOEDA
@@ -362,7 +362,7 @@ Public Class Converter
         '/////
         ZerosDecimais = "00"
         '/////////////////////////////////////////////////////////////////////////////////////
-        While ZerosDecimais.Length < DigitosAntesDaVirgula And ZerosDecimais.Length < QuantasCasasPedidasPeloCliente
+        While ZerosDecimais.Length < CasasDecimaisAMostrar And ZerosDecimais.Length < QuantasCasasPedidasPeloCliente
             ZerosDecimais = ZerosDecimais & "0"
         End While
         'verificar se qhave necessidade de colocar virgula seguida de zeros decimais, se sim, fazer
