@@ -9,8 +9,7 @@ Public Class Converter
         Dim Ano86 As String = Data50.Year
         Dim Mes86 As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Data50.Month, 2)
         Dim Dia86 As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Data50.Day, 2)
-        Dim Resultado86 As String = Ano86 & "-" & Mes86 & "-" & Dia86
-        Return Resultado86
+        Return Ano86 & "-" & Mes86 & "-" & Dia86
     End Function
 
     Public Shared Function FORMATAR_MINUTO_EM_NUMERO_DE_HORAS_TEXTO(ByVal Minutos50 As Integer) As String
@@ -28,12 +27,10 @@ Public Class Converter
 
     Public Shared Function BUSCAR_IMPOSTO_DE_CONSUMO_INCLUIDO_NESTE_VALOR1(ByVal Valor50 As Double, ByVal Taxa_do_Imposto50 As Double) As Double
         'valor da retensao
-        Dim Valor86 As Double = Valor50
         ' The amount already includes the tax, so the base is taken out by division. For example,
         ' 114 at a 14 rate gives a base of 100 and a tax of 14.
-        Dim ValorSemImposto84 As Double = Valor86 / (1 + Taxa_do_Imposto50 / 100)
-        Dim ImpostoRetido77 As Double = Valor86 - ValorSemImposto84
-        Return ImpostoRetido77
+        Dim ValorSemImposto84 As Double = Valor50 / (1 + Taxa_do_Imposto50 / 100)
+        Return Valor50 - ValorSemImposto84
     End Function
 
     Public Shared Function BOLEANO_para_PORTUGUES(ByVal Valor_Boleano50 As String) As String
@@ -215,8 +212,7 @@ Public Class Converter
         Dim digito20 As String = Signature50.Substring(20, 1)
         Dim digito30 As String = Signature50.Substring(30, 1)
         ' Result is the characters at positions 0, 10, 20 and 30 joined in that order.
-        Dim LogNumProgramadorResultado69 As String = digito02 + digito11 + digito20 + digito30
-        Return LogNumProgramadorResultado69
+        Return digito02 + digito11 + digito20 + digito30
     End Function
 
     Public Shared Function DE_CODIGO_PARA_NOME_DO_TIPO_DE_DOCUMENTO(ByVal Codigo50 As String)
@@ -256,8 +252,7 @@ Public Class Converter
         Minuto87 = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Minuto50, 2)
         Segundo87 = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Segundo50, 2)
         'finalmente
-        Dim Resultado86 As String = Ano86 & "-" & Mes86 & "-" & Dia86 & "T" & Hora87 & ":" & Minuto87 & ":" & Segundo87
-        Return Resultado86
+        Return Ano86 & "-" & Mes86 & "-" & Dia86 & "T" & Hora87 & ":" & Minuto87 & ":" & Segundo87
     End Function
 
     ''' <summary>
@@ -282,8 +277,7 @@ Public Class Converter
         Dim minuto As String = Minuto50.ToString("00")
         Dim segundo As String = Segundo50.ToString("00")
         '////////////////////TEMPO/////////////////////////////
-        Dim Retorno As String = String.Format("{0}-{1}-{2}T{3}:{4}:{5}+01:00", ano, mes, dia, hora, minuto, segundo)
-        Return Retorno
+        Return String.Format("{0}-{1}-{2}T{3}:{4}:{5}+01:00", ano, mes, dia, hora, minuto, segundo)
     End Function
 
     ''' <summary>
@@ -298,8 +292,7 @@ Public Class Converter
         Dim Hora87 As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(DataHora50.Hour, 2)
         Dim Minuto87 As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(DataHora50.Minute, 2)
         'finalmente
-        Dim Resultado86 As String = Dia86 & "-" & Mes86 & "-" & Ano86 & "T" & Hora87 & ":" & Minuto87
-        Return Resultado86
+        Return Dia86 & "-" & Mes86 & "-" & Ano86 & "T" & Hora87 & ":" & Minuto87
     End Function
 
     Public Shared Function FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(ByVal Data50 As Date) As String
@@ -307,8 +300,7 @@ Public Class Converter
         Dim Ano86 As String = Data50.Year
         Dim Mes86 As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Data50.Month, 2)
         Dim Dia86 As String = Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Data50.Day, 2)
-        Dim Resultado86 As String = Dia86 & "-" & Mes86 & "-" & Ano86
-        Return Resultado86
+        Return Dia86 & "-" & Mes86 & "-" & Ano86
     End Function
 
     ''' <summary>
@@ -321,8 +313,7 @@ Public Class Converter
         'por exemplo, pegar em " 2013-01-15    11:33:49"    e fazer disto "15-01-2013  11:33:49"
         Dim DataDDMMAAAA84 As String = FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(Left(dATAcOMPLETAsaft50, 10))
         Dim Horas84 As String = Right(dATAcOMPLETAsaft50, 8)
-        Dim Resultado84 As String = DataDDMMAAAA84 & " " & Horas84
-        Return Resultado84
+        Return DataDDMMAAAA84 & " " & Horas84
     End Function
 
     ''' <summary>
@@ -386,27 +377,22 @@ Public Class Converter
     ''' 2 decimals, so 1234.5 gives "1234.50" on any machine.
     ''' </summary>
     Public Shared Function COLOCAR_NO_FORMATO_AGT(ByVal Numero_Decimal50 As Double) As String
-        Dim Resultado82 As String = Numero_Decimal50.ToString("0.00", Globalization.CultureInfo.InvariantCulture)
-        Return Resultado82
+        Return Numero_Decimal50.ToString("0.00", Globalization.CultureInfo.InvariantCulture)
     End Function
 
     Public Shared Function BUSCAR_IMPOSTO_DE_CONSUMO_INCLUIDO_NESTE_VALOR(ByVal Valor50 As Double, ByVal Taxa_do_Imposto50 As Double) As Double
         'valor da retensao
-        Dim Valor86 As Double = Valor50
         ' This is the same computation as BUSCAR_IMPOSTO_DE_CONSUMO_INCLUIDO_NESTE_VALOR1: 114 at
         ' 14 gives 14.
-        Dim ValorSemImposto84 As Double = Valor86 / (1 + Taxa_do_Imposto50 / 100)
-        Dim ImpostoRetido77 As Double = Valor86 - ValorSemImposto84
-        Return ImpostoRetido77
+        Dim ValorSemImposto84 As Double = Valor50 / (1 + Taxa_do_Imposto50 / 100)
+        Return Valor50 - ValorSemImposto84
     End Function
 
     Public Shared Function CALCULAR_IMPOSTO_DE_CONSUMO(ByVal Valor50 As Double, ByVal Taxa_do_Imposto50 As Double) As Double
         'valor da reteção
-        Dim Valor86 As Double = Valor50
         ' Here the tax is added on top of a base without tax. For example, 100 at a 14 rate gives
         ' 14.
-        Dim ImpostoRetido77 As Double = Valor86 * (Taxa_do_Imposto50 / 100)
-        Return ImpostoRetido77
+        Return Valor50 * (Taxa_do_Imposto50 / 100)
     End Function
 
     Public Shared Function DATA_APARA_NOME_DO_DIA_DE_SEMANA(ByVal Data50 As Date) As String
@@ -424,11 +410,9 @@ Public Class Converter
 
 
     Public Shared Function BUSCAR_PRECO_SEM_IMPOSTO_INCLUIDO_NESTE_VALOR(ByVal Valor50 As Double, ByVal Taxa_do_Imposto50 As Double) As Double
-        Dim Valor86 As Double = Valor50
         ' This returns the base inside a price that includes tax. For example, 114 at 14 gives
         ' 100, and a rate of 0 returns the value unchanged.
-        Dim ValorSemImposto84 As Double = Valor86 / (1 + Taxa_do_Imposto50 / 100)
-        Return ValorSemImposto84
+        Return Valor50 / (1 + Taxa_do_Imposto50 / 100)
     End Function
 
     ''' <summary>
