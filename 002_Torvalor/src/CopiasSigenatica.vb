@@ -17,16 +17,16 @@ Public Class CopiasSigenatica
     'A FUNCAO QUE SE ENCARREGA DE PEGAR UM NUMERO RANDONICO QUE NAO SE REPETE
     Public Shared Function Pegar_Numeracao_Nova() As Integer
 
-        Dim S As String
+        Dim Sintaxe_SQL As String
         Dim Conexao As New OleDbConnection
         Dim ComandoSQL As New OleDbCommand
 
         Conexao.ConnectionString = AGORAMEMO.String_de_Conexao80
         Conexao.Open()
 
-        S = "SELECT MAX(Numeracao) FROM BackUp"
+        Sintaxe_SQL = "SELECT MAX(Numeracao) FROM BackUp"
 
-        ComandoSQL.CommandText = S
+        ComandoSQL.CommandText = Sintaxe_SQL
         ComandoSQL.CommandType = CommandType.Text
         ComandoSQL.Connection = Conexao
 
@@ -48,23 +48,22 @@ Public Class CopiasSigenatica
     'A FUNCAO QUE SE ENCARREGA DE ADICIONAR UMA NOVA COPIA
     Public Shared Function ADICIONAR(ByVal Descricao50 As String, ByVal Nome_do_Ficheiro50 As String, ByVal DataCompra50 As String, ByVal HoraCompra50 As Integer, ByVal Minuto50 As Integer, ByVal Username50 As String, ByVal Eh_Externo50 As Boolean) As Boolean
 
-        Dim S As String
-        Dim NumeroComprovativo50 As Integer
-        NumeroComprovativo50 = Pegar_Numeracao_Nova()
-        Dim Codigo_Copia As String = "Cats0" + NumeroComprovativo50.ToString
+        Dim Sintaxe_SQL As String
+        Dim Numeracao_da_Copia50 As Integer
+        Numeracao_da_Copia50 = Pegar_Numeracao_Nova()
+        Dim Codigo_Copia As String = "Cats0" + Numeracao_da_Copia50.ToString
         Dim Conexao As New OleDbConnection
         Dim ComandoSQL As New OleDbCommand
         Conexao.ConnectionString = AGORAMEMO.String_de_Conexao80
         Conexao.Open()
         Dim Colunas As String = "Numeracao, CodigoCopia, Descricao, NomeFicheiro, DataCopia, HoraCopia, MinutoCopia, Username, EhCopiaExterna"
-        Dim Coluna1, Coluna2, Coluna3, Coluna4 As String
-        Coluna1 = "" + NumeroComprovativo50.ToString + ", '" + Codigo_Copia + "', ?, ?,"
-        Coluna2 = "'" + DataCompra50 + "', " + HoraCompra50.ToString + ", "
-        Coluna3 = "" + Minuto50.ToString + ", ?, " + Eh_Externo50.ToString + ""
-        Coluna4 = Coluna1 + Coluna2 + Coluna3
-        Dim Valores As String = "" + Coluna4 + ""
-        S = "INSERT INTO BackUp (" + Colunas + ") VALUES (" + Valores + ")"
-        ComandoSQL.CommandText = S
+        Dim Valores1, Valores2, Valores3 As String
+        Valores1 = "" + Numeracao_da_Copia50.ToString + ", '" + Codigo_Copia + "', ?, ?,"
+        Valores2 = "'" + DataCompra50 + "', " + HoraCompra50.ToString + ", "
+        Valores3 = "" + Minuto50.ToString + ", ?, " + Eh_Externo50.ToString + ""
+        Dim Valores As String = "" + Valores1 + Valores2 + Valores3 + ""
+        Sintaxe_SQL = "INSERT INTO BackUp (" + Colunas + ") VALUES (" + Valores + ")"
+        ComandoSQL.CommandText = Sintaxe_SQL
         ComandoSQL.Parameters.AddWithValue("?", If(Descricao50, ""))
         ComandoSQL.Parameters.AddWithValue("?", If(Nome_do_Ficheiro50, ""))
         ComandoSQL.Parameters.AddWithValue("?", If(Username50, ""))
@@ -82,16 +81,16 @@ Public Class CopiasSigenatica
     Public Shared Function ACTUALIZAR_Numero_de_restauros(ByVal Codigo_Copia50 As String, ByVal Descricao50 As String) As Boolean
 
 
-        Dim S As String
+        Dim Sintaxe_SQL As String
         Dim Conexao As New OleDbConnection
         Dim ComandoSQL As New OleDbCommand
 
         Conexao.ConnectionString = AGORAMEMO.String_de_Conexao80
         Conexao.Open()
 
-        S = "UPDATE BackUp SET Descricao = ? WHERE CodigoCopia = ?"
+        Sintaxe_SQL = "UPDATE BackUp SET Descricao = ? WHERE CodigoCopia = ?"
 
-        ComandoSQL.CommandText = S
+        ComandoSQL.CommandText = Sintaxe_SQL
         ComandoSQL.Parameters.AddWithValue("?", If(Descricao50, ""))
         ComandoSQL.Parameters.AddWithValue("?", If(Codigo_Copia50, ""))
         ComandoSQL.CommandType = CommandType.Text
@@ -114,7 +113,7 @@ Public Class CopiasSigenatica
     'FUNCAO QUE SE ENCARREGA DE BUSCAR UM REGISTO COMPLETO DE UM BACK UP
     Public Shared Function Buscar_uma_copia(ByVal Id_Copia50 As String) As CopiasSigenatica
 
-        Dim S As String
+        Dim Sintaxe_SQL As String
         Dim Conexao As New OleDbConnection
         Dim ComandoSQL As New OleDbCommand
 
@@ -122,8 +121,8 @@ Public Class CopiasSigenatica
         Conexao.Open()
 
         Dim Colunas As String = "CodigoCopia, Descricao, NomeFicheiro, DataCopia, HoraCopia, MinutoCopia, Username, NumeroRestauros, EhCopiaExterna"
-        S = "SELECT " + Colunas + " FROM BackUp WHERE CodigoCopia = ?"
-        ComandoSQL.CommandText = S
+        Sintaxe_SQL = "SELECT " + Colunas + " FROM BackUp WHERE CodigoCopia = ?"
+        ComandoSQL.CommandText = Sintaxe_SQL
         ComandoSQL.Parameters.AddWithValue("?", If(Id_Copia50, ""))
         ComandoSQL.CommandType = CommandType.Text
         ComandoSQL.Connection = Conexao
@@ -158,45 +157,45 @@ Public Class CopiasSigenatica
     'FUNCAO QUE SE ENCARREGA DE VER SE JA HOUVE OU NAO UM BACK UP
     Public Shared Function QUANTOS_BACK_UP_EXISTEM() As Integer
 
-        Dim S As String
+        Dim Sintaxe_SQL As String
         Dim Conexao As New OleDbConnection
         Dim ComandoSQL As New OleDbCommand
 
         Conexao.ConnectionString = AGORAMEMO.String_de_Conexao80
         Conexao.Open()
 
-        S = "SELECT COUNT(Numeracao) FROM BackUp"
+        Sintaxe_SQL = "SELECT COUNT(Numeracao) FROM BackUp"
 
-        ComandoSQL.CommandText = S
+        ComandoSQL.CommandText = Sintaxe_SQL
         ComandoSQL.CommandType = CommandType.Text
         ComandoSQL.Connection = Conexao
 
         Dim resultRdr As OleDbDataReader = ComandoSQL.ExecuteReader()
-        Dim Ultima_Numeracao As Integer
+        Dim Quantidade_de_Copias As Integer
         resultRdr.Read()
         Try
-            Ultima_Numeracao = CInt(resultRdr(0))
+            Quantidade_de_Copias = CInt(resultRdr(0))
         Catch
-            Ultima_Numeracao = 0
+            Quantidade_de_Copias = 0
         End Try
 
         Conexao.Close()
 
-        Return Ultima_Numeracao
+        Return Quantidade_de_Copias
 
     End Function
 
     'FUNCAO QUE SE ENCARREGA DE VER SE FOI FEITO UM BACK UP HOJE
     Public Shared Function ja_houve_back_up_hoje(ByVal Data50 As Date) As Boolean
 
-        Dim S As String
+        Dim Sintaxe_SQL As String
         Dim Conexao As New OleDbConnection
         Dim ComandoSQL As New OleDbCommand
 
         Conexao.ConnectionString = AGORAMEMO.String_de_Conexao80
         Conexao.Open()
-        S = "SELECT COUNT(Numeracao) FROM BackUp where CDATE(DataCopia) = CDATE('" + CStr(Data50) + "')"
-        ComandoSQL.CommandText = S
+        Sintaxe_SQL = "SELECT COUNT(Numeracao) FROM BackUp where CDATE(DataCopia) = CDATE('" + CStr(Data50) + "')"
+        ComandoSQL.CommandText = Sintaxe_SQL
         ComandoSQL.CommandType = CommandType.Text
         ComandoSQL.Connection = Conexao
 
@@ -231,10 +230,10 @@ Public Class CopiasSigenatica
             Conexao.ConnectionString = AGORAMEMO.String_de_Conexao80
             Conexao.Open()
 
-            Dim halt As String = " WHERE Numeracao = (SELECT MAX(Numeracao) FROM BackUp)"
+            Dim Condicao As String = " WHERE Numeracao = (SELECT MAX(Numeracao) FROM BackUp)"
             Dim ultimo_back_up As Date
 
-            ComandoSQL.CommandText = "SELECT DataCopia FROM BackUp" + halt + ""
+            ComandoSQL.CommandText = "SELECT DataCopia FROM BackUp" + Condicao + ""
             ComandoSQL.CommandType = CommandType.Text
             ComandoSQL.Connection = Conexao
 
@@ -257,15 +256,15 @@ Public Class CopiasSigenatica
     'FUNCAO QUE LISTA AS COPIAS RESUMIDAMENTE
     Public Shared Function LISTAR_SUBSSIDIOS_RESUMIDAMENTE() As List(Of CopiasSigenatica)
 
-        Dim S As String
+        Dim Sintaxe_SQL As String
         Dim Conexao As New OleDbConnection
         Dim ComandoSQL As New OleDbCommand
 
         Conexao.ConnectionString = AGORAMEMO.String_de_Conexao80
         Conexao.Open()
         Dim Colunas As String = "CodigoCopia, Descricao, NomeFicheiro, DataCopia, HoraCopia, MinutoCopia, Username, NumeroRestauros, EhCopiaExterna"
-        S = "SELECT " + Colunas + " FROM BackUp"
-        ComandoSQL.CommandText = S
+        Sintaxe_SQL = "SELECT " + Colunas + " FROM BackUp"
+        ComandoSQL.CommandText = Sintaxe_SQL
         ComandoSQL.CommandType = CommandType.Text
         ComandoSQL.Connection = Conexao
 
@@ -337,9 +336,9 @@ Public Class CopiasSigenatica
             Dim Segundos_copial As Integer = Now.Second
             Dim Hoje_e_mesmo_dia As Date = Now.Date
             Dim Data_copial As Date = Hoje_e_mesmo_dia.Date
-            Dim marbata As String = "" + Now.Year.ToString + "_" + Now.Month.ToString + "_" + Now.Day.ToString + "_" + Hora_copial.ToString + "_" + Minuto_copial.ToString + "_" + Segundos_copial.ToString + ""
+            Dim Marca_de_tempo As String = "" + Now.Year.ToString + "_" + Now.Month.ToString + "_" + Now.Day.ToString + "_" + Hora_copial.ToString + "_" + Minuto_copial.ToString + "_" + Segundos_copial.ToString + ""
             Dim Extensao_local As String = AGORAMEMO.Extensao_do_ficheiro_de_Back_up
-            Dim nome_do_ficheiro As String = "jalnevanCS_" + marbata + "." + Extensao_local + ""
+            Dim nome_do_ficheiro As String = "jalnevanCS_" + Marca_de_tempo + "." + Extensao_local + ""
 
             Nome_do_ficheiro_pasta = Pasta_onde_vai_salva + "/" + nome_do_ficheiro
 
