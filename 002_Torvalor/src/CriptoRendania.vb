@@ -20,9 +20,9 @@ Public NotInheritable Class CriptoRendania
     Private Function TruncateHash(ByVal Chave50 As String, ByVal Tamanho50 As Integer) As Byte()
 
         Dim sha1 As New SHA1CryptoServiceProvider()
-        Dim Hash_da_minha_chave() As Byte = Text.Encoding.Unicode.GetBytes(Chave50)
+        Dim Bytes_da_minha_chave() As Byte = Text.Encoding.Unicode.GetBytes(Chave50)
         Dim resposta_hash() As Byte
-        resposta_hash = sha1.ComputeHash(Hash_da_minha_chave)
+        resposta_hash = sha1.ComputeHash(Bytes_da_minha_chave)
         ReDim Preserve resposta_hash(Tamanho50 - 1)
         Return resposta_hash
     End Function
@@ -30,11 +30,11 @@ Public NotInheritable Class CriptoRendania
     'FUNCAO PARA ENCRIPTAR 
     Public Function EXCRIPTAR_TEXTO(ByVal TextoParaCriptografar50 As String) As String
 
-        Dim Texto_Encriptado() As Byte = Text.Encoding.Unicode.GetBytes(TextoParaCriptografar50)
+        Dim Texto_em_Bytes() As Byte = Text.Encoding.Unicode.GetBytes(TextoParaCriptografar50)
         Dim ms As MemoryStream = New MemoryStream()
-        Dim bois As CryptoStream = New CryptoStream(ms, Me.ProverDeSeguranca.CreateEncryptor(), CryptoStreamMode.Write)
-        bois.Write(Texto_Encriptado, 0, Texto_Encriptado.Length)
-        bois.FlushFinalBlock()
+        Dim FluxoDeEncriptacao As CryptoStream = New CryptoStream(ms, Me.ProverDeSeguranca.CreateEncryptor(), CryptoStreamMode.Write)
+        FluxoDeEncriptacao.Write(Texto_em_Bytes, 0, Texto_em_Bytes.Length)
+        FluxoDeEncriptacao.FlushFinalBlock()
 
         Return Convert.ToBase64String(ms.ToArray())
 
@@ -45,9 +45,9 @@ Public NotInheritable Class CriptoRendania
 
         Dim Texto_Encriptado() As Byte = Convert.FromBase64String(Texto_Encriptado50)
         Dim mems As New MemoryStream()
-        Dim boiser As New CryptoStream(mems, Me.ProverDeSeguranca.CreateDecryptor(), CryptoStreamMode.Write)
-        boiser.Write(Texto_Encriptado, 0, Texto_Encriptado.Length)
-        boiser.FlushFinalBlock()
+        Dim FluxoDeDesencriptacao As New CryptoStream(mems, Me.ProverDeSeguranca.CreateDecryptor(), CryptoStreamMode.Write)
+        FluxoDeDesencriptacao.Write(Texto_Encriptado, 0, Texto_Encriptado.Length)
+        FluxoDeDesencriptacao.FlushFinalBlock()
         Return Text.Encoding.Unicode.GetString(mems.ToArray())
 
     End Function
