@@ -24,8 +24,7 @@ Public Class CriptografiaGeral
         uuidBytes(8) = CByte((uuidBytes(8) And &H3F) Or &H80)
 
         ' retornar um novo GUID com os bytes de UUID.
-        Dim resultadoUUID As New Guid(uuidBytes)
-        Return resultadoUUID.ToString()
+        Return New Guid(uuidBytes).ToString()
     End Function
     '////////////////////////////////////
 
