@@ -76,8 +76,7 @@ Public Class DeclaracaoDeServico
         '____INSERIR IMAGEM DA FAIXA DO MINISTERIO____
         Dim MinisterioImagem As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(Application.StartupPath() + "/Insigna.png")
         MinisterioImagem.ScaleToFit(50, 70)
-        ' In iTextSharp, 1 is Element.ALIGN_CENTER. Below, 3 is ALIGN_JUSTIFIED.
-        MinisterioImagem.Alignment = 1
+        MinisterioImagem.Alignment = Element.ALIGN_CENTER
         Documento.Add(MinisterioImagem)
         'CRIAÇÃO DO CABEÇARIO
         Dim Cabeçalhao_A As New Paragraph(Cabecalho_A, Fonte_Texto)
@@ -106,11 +105,11 @@ Public Class DeclaracaoDeServico
         Documento.Add(Chunk.NEWLINE)
         Documento.Add(Chunk.NEWLINE)
         'SET CENTER
-        Cabeçalhao_A.Alignment = 1
-        Cabeçalhao_B.Alignment = 1
-        Cabeçalhao_C.Alignment = 1
-        Cabeçalhao_D.Alignment = 1
-        Cabecalho_Secundario.Alignment = 1
+        Cabeçalhao_A.Alignment = Element.ALIGN_CENTER
+        Cabeçalhao_B.Alignment = Element.ALIGN_CENTER
+        Cabeçalhao_C.Alignment = Element.ALIGN_CENTER
+        Cabeçalhao_D.Alignment = Element.ALIGN_CENTER
+        Cabecalho_Secundario.Alignment = Element.ALIGN_CENTER
         'adicionar ao PDF
         Documento.Add(Cabeçalhao_A)
         Documento.Add(Cabeçalhao_B)
@@ -186,11 +185,11 @@ Public Class DeclaracaoDeServico
         Paragrafo_Efeito.Add(New Phrase("               Nota: Esta Declaração, destina-se para efeitos de " & AuxEfeito & ".", Fonte_Texto))
         Paragrafo_Efeito.SpacingAfter = 8
 
-        Texto_TODO.Alignment = 3
+        Texto_TODO.Alignment = Element.ALIGN_JUSTIFIED
 
-        Paragrafo_10_E_11.Alignment = 3
-        Paragrafo_DE_Autenticação.Alignment = 3
-        Paragrafo_Efeito.Alignment = 3
+        Paragrafo_10_E_11.Alignment = Element.ALIGN_JUSTIFIED
+        Paragrafo_DE_Autenticação.Alignment = Element.ALIGN_JUSTIFIED
+        Paragrafo_Efeito.Alignment = Element.ALIGN_JUSTIFIED
         Texto_TODO.SpacingAfter = 8
 
 
@@ -210,10 +209,10 @@ Public Class DeclaracaoDeServico
         Dim CARGO_DO_CHEFE As New Paragraph(Me.Cargo_do_Chefe, Fonte_Texto)
         Dim Risco_assinatura As New Paragraph("________________________", Fonte_Texto)
         Dim Nome_Do_Director As New Paragraph(Nome_do_Chefe, Fonte_Texto)
-        Local_DATA.Alignment = 1
-        CARGO_DO_CHEFE.Alignment = 1
-        Risco_assinatura.Alignment = 1
-        Nome_Do_Director.Alignment = 1
+        Local_DATA.Alignment = Element.ALIGN_CENTER
+        CARGO_DO_CHEFE.Alignment = Element.ALIGN_CENTER
+        Risco_assinatura.Alignment = Element.ALIGN_CENTER
+        Nome_Do_Director.Alignment = Element.ALIGN_CENTER
         Documento.Add(Local_DATA)
         Documento.Add(Chunk.NEWLINE)
         Documento.Add(Chunk.NEWLINE)
