@@ -47,9 +47,9 @@ Public Class DeclaracaoDeServico
     Sub CRIAR_RELATORIO(ByVal Numero_da_Declaracao50 As Integer, Nome50 As String, Pai50 As String, Mae50 As String, Genero50 As String, Data_Nascimento50 As Date, BI50 As String, Data_BI50 As Date, LocalBI50 As String, Provincia50 As String, Municipio50 As String, Naturalidade50 As String, Nome_Categoria50 As String, Salario50 As Double, Numero_Agente80 As String, Tempo_de_servico50 As Integer)
         ' The relative path resolves against the current directory and must match the name opened
         ' below. FileMode.Create overwrites the previous certificate on every call.
-        Dim Caminho As New System.IO.FileStream("DalmeTor.pdf", IO.FileMode.Create)
+        Dim Fluxo_do_Ficheiro As New System.IO.FileStream("DalmeTor.pdf", IO.FileMode.Create)
         Dim Documento As New Document
-        Dim Permissao As PdfWriter = PdfWriter.GetInstance(Documento, Caminho)
+        Dim Escritor_PDF As PdfWriter = PdfWriter.GetInstance(Documento, Fluxo_do_Ficheiro)
         'recebe um objeto do tipo documento
         Documento.Open()
         Dim Cor_Texto As BaseColor = New BaseColor(Drawing.Color.Black)
@@ -65,7 +65,7 @@ Public Class DeclaracaoDeServico
         Dim Fonte_Data As Font = FontFactory.GetFont("Times New Roman", 10, Cor_Comum)
         Dim Fonte_Insignia As Font = FontFactory.GetFont("TORVALOR", 18, Font.BOLD, Cor_Insignia)
         '_____Desenhar retangulo na margem da pagina
-        Dim Desenho As PdfContentByte = Permissao.DirectContent
+        Dim Desenho As PdfContentByte = Escritor_PDF.DirectContent
         Desenho.SetLineWidth(4)
         ' Coordinates are in points from the bottom-left corner. On iTextSharp's default A4 page
         ' (595x842) the frame spans x 20–570 and y 30–810. It goes on the first page only, so text
@@ -90,8 +90,7 @@ Public Class DeclaracaoDeServico
         ' from the title, so that gap is lost when D is empty and skipped.
         Cabeçalhao_D.SpacingAfter = 20
         'DEFINIR A QUANTIDADES DE ZEROS DO NUMERO DO ATESTADO
-        Dim Numero_do_Atestado As Integer = Numero_da_Declaracao50
-        Dim Numero_do_Atestado_String As String = Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numero_do_Atestado, 3)
+        Dim Numero_do_Atestado_String As String = Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numero_da_Declaracao50, 3)
         Dim TExto2 As New Phrase("DECLARAÇÃO DE SERVÍÇO Nº ", Fonte_Titulo)
         Dim Numero As New Phrase(Numero_do_Atestado_String, Fonte_Subtitulo)
         ' The year suffix is read from the clock at generation time, not taken from any parameter.
@@ -222,7 +221,7 @@ Public Class DeclaracaoDeServico
         Documento.Add(Nome_Do_Director)
         ' The document must be closed before the stream so the PDF structure is written out first.
         Documento.Close()
-        Caminho.Close()
+        Fluxo_do_Ficheiro.Close()
         MessageBox.Show("RELATÓRIO GERADO COM SUCESSO!")
 
         If Abrir_Relatorio = True Then
