@@ -19,7 +19,7 @@ Public Class EmigracaoProdutos
         Dim CaminhodoArquivo As String = Caminho50
         ' The trailing $ makes Jet read the whole worksheet of that name rather than a named
         ' range.
-        Dim queryselect = "Produtos$"
+        Dim Nome_da_Folha = "Produtos$"
         ' query select
 
         Dim adap As OleDb.OleDbDataAdapter
@@ -30,7 +30,7 @@ Public Class EmigracaoProdutos
             conexao = New System.Data.OleDb.OleDbConnection(strConnection)
 
             ' executando nosso comando select
-            adap = New OleDb.OleDbDataAdapter("Select * from [" + queryselect + "]", conexao)
+            adap = New OleDb.OleDbDataAdapter("Select * from [" + Nome_da_Folha + "]", conexao)
             ' The grid binds by index through Tables(0), so this mapped name is only the
             ' DataTable's name.
             adap.TableMappings.Add("Table", "tabelaExcel")
@@ -71,19 +71,19 @@ Public Class EmigracaoProdutos
         ' This only ticks the read-only box in the dialog. The dialog never opens the file.
         ofd.ReadOnlyChecked = True
         ofd.ShowReadOnly = True
-        Dim IDENTIDADEDAMENSAGEM As String = "Vazio"
+        Dim Caminho_Escolhido As String = "Vazio"
         'define a variavel do Resultado do OpenFileDialog
         Dim RES As DialogResult = ofd.ShowDialog()
         If RES = DialogResult.OK Then
             Dim Caminho As String = ofd.FileName
             'Carrega Caminho em uma Variavel 
-            IDENTIDADEDAMENSAGEM = Caminho
+            Caminho_Escolhido = Caminho
             ' Opens the chosen file in the program associated with its extension before it is read
             ' below.
             Process.Start(Caminho)
             Dim strConnection As String = Criar_string_de_conexao(Caminho)
             Dim CaminhodoArquivo As String = Caminho
-            Dim queryselect = "Produtos$"
+            Dim Nome_da_Folha = "Produtos$"
             ' query select
 
             Dim adap As OleDb.OleDbDataAdapter
@@ -94,7 +94,7 @@ Public Class EmigracaoProdutos
                 conexao = New System.Data.OleDb.OleDbConnection(strConnection)
 
                 ' executando nosso comando select
-                adap = New OleDb.OleDbDataAdapter("Select * from [" + queryselect + "]", conexao)
+                adap = New OleDb.OleDbDataAdapter("Select * from [" + Nome_da_Folha + "]", conexao)
                 adap.TableMappings.Add("Table", "tabelaExcel")
 
                 'Obtendo resultado
@@ -114,11 +114,11 @@ Public Class EmigracaoProdutos
 
                     Dim CaminhodoArquivo2 As String = Caminho
                     ' Any failure on Produtos, not only a missing sheet, moves on to this name.
-                    Dim queryselect2 = "Serviços$"
+                    Dim Nome_da_Folha2 = "Serviços$"
                     conexao = New System.Data.OleDb.OleDbConnection(strConnection)
 
                     ' executando nosso comando select
-                    adap = New OleDb.OleDbDataAdapter("Select * from [" + queryselect2 + "]", conexao)
+                    adap = New OleDb.OleDbDataAdapter("Select * from [" + Nome_da_Folha2 + "]", conexao)
                     ' Each attempt builds a new adapter, so adding the "Table" mapping again does
                     ' not clash with the earlier one.
                     adap.TableMappings.Add("Table", "tabelaExcel")
@@ -138,11 +138,11 @@ Public Class EmigracaoProdutos
 
                         Dim CaminhodoArquivo2 As String = Caminho
                         ' Third attempt, reached only after both Produtos and Serviços failed.
-                        Dim queryselect2 = "Folha1$"
+                        Dim Nome_da_Folha2 = "Folha1$"
                         conexao = New System.Data.OleDb.OleDbConnection(strConnection)
 
                         ' executando nosso comando select
-                        adap = New OleDb.OleDbDataAdapter("Select * from [" + queryselect2 + "]", conexao)
+                        adap = New OleDb.OleDbDataAdapter("Select * from [" + Nome_da_Folha2 + "]", conexao)
                         adap.TableMappings.Add("Table", "tabelaExcel")
 
                         'Obtendo resultado
@@ -160,11 +160,11 @@ Public Class EmigracaoProdutos
 
                             Dim CaminhodoArquivo2 As String = Caminho
                             ' Last sheet name tried. If this fails too, the user is told why.
-                            Dim queryselect2 = "Planilha1$"
+                            Dim Nome_da_Folha2 = "Planilha1$"
                             conexao = New System.Data.OleDb.OleDbConnection(strConnection)
 
                             ' executando nosso comando select
-                            adap = New OleDb.OleDbDataAdapter("Select * from [" + queryselect2 + "]", conexao)
+                            adap = New OleDb.OleDbDataAdapter("Select * from [" + Nome_da_Folha2 + "]", conexao)
                             adap.TableMappings.Add("Table", "tabelaExcel")
 
                             'Obtendo resultado
@@ -179,18 +179,18 @@ Public Class EmigracaoProdutos
                             
                             ' QUINTA OPÇÃO
                             
-                            Dim VALIDADOR_S As String = ex4.Message
-                            Dim VALIDAROSNOMES_ As String = "Padrão"
+                            Dim Mensagem_do_Erro As String = ex4.Message
+                            Dim Tipo_de_Aviso As String = "Padrão"
 
                             ' The sheet-name advice appears only when the message contains this
                             ' Portuguese phrase. Any other wording falls through to the full
                             ' exception text.
-                            If VALIDADOR_S.Contains("não é um nome válido") Then
-                                VALIDAROSNOMES_ = "Nome"
+                            If Mensagem_do_Erro.Contains("não é um nome válido") Then
+                                Tipo_de_Aviso = "Nome"
                             Else
-                                VALIDAROSNOMES_ = "Padrão"
+                                Tipo_de_Aviso = "Padrão"
                             End If
-                            If VALIDAROSNOMES_ = "Nome" Then
+                            If Tipo_de_Aviso = "Nome" Then
 
                                 Dim MENSAGEM_1 As String = "" + _
                                                            "NOTAMOS QUE O NOME DA FOLHA QUE PRETENDE IMPORTAR NÃO É VÁLIDO!" + _
@@ -250,7 +250,7 @@ Public Class EmigracaoProdutos
 
         End If
         ' Fim Abertura segura e rapida de ficheiro CSV ou XLS ou XLSX
-        Return IDENTIDADEDAMENSAGEM
+        Return Caminho_Escolhido
     End Function
 
 
