@@ -72,9 +72,7 @@ Public Class EmigracaoProdutos
         ofd.ReadOnlyChecked = True
         ofd.ShowReadOnly = True
         Dim Caminho_Escolhido As String = "Vazio"
-        'define a variavel do Resultado do OpenFileDialog
-        Dim RES As DialogResult = ofd.ShowDialog()
-        If RES = DialogResult.OK Then
+        If ofd.ShowDialog() = DialogResult.OK Then
             Dim Caminho As String = ofd.FileName
             'Carrega Caminho em uma Variavel 
             Caminho_Escolhido = Caminho
