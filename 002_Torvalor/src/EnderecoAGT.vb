@@ -31,17 +31,17 @@ Public Class EnderecoAGT
             Dim nodeList As XmlNodeList = docu.SelectNodes("/Enderecos/Endereco")
             ' Each Endereco must hold all nine elements, or InnerText on the missing one throws.
             ' NomePais and EnderecoCompleto are left unset here.
-            For Each doc As XmlNode In nodeList
+            For Each NoDoEndereco As XmlNode In nodeList
                 Dim n_endereco As New EnderecoAGT
-                n_endereco.Porta = doc("NumeroDaPorta").InnerText
-                n_endereco.Rua = doc("NomeDaRua").InnerText
-                n_endereco.Cidade = doc("Cidade").InnerText
-                n_endereco.CodigoPostal = doc("CodigoPostal").InnerText
-                n_endereco.Bairro = doc("Bairro").InnerText
-                n_endereco.Referecia = doc("Referencia").InnerText
-                n_endereco.Municipio = doc("Municipio").InnerText
-                n_endereco.Provincia = doc("Provincia").InnerText
-                n_endereco.CodigoPais = doc("CodigoPais").InnerText
+                n_endereco.Porta = NoDoEndereco("NumeroDaPorta").InnerText
+                n_endereco.Rua = NoDoEndereco("NomeDaRua").InnerText
+                n_endereco.Cidade = NoDoEndereco("Cidade").InnerText
+                n_endereco.CodigoPostal = NoDoEndereco("CodigoPostal").InnerText
+                n_endereco.Bairro = NoDoEndereco("Bairro").InnerText
+                n_endereco.Referecia = NoDoEndereco("Referencia").InnerText
+                n_endereco.Municipio = NoDoEndereco("Municipio").InnerText
+                n_endereco.Provincia = NoDoEndereco("Provincia").InnerText
+                n_endereco.CodigoPais = NoDoEndereco("CodigoPais").InnerText
                 Endereco_Lista.Add(n_endereco)
             Next
             Return Endereco_Lista
@@ -58,8 +58,7 @@ Public Class EnderecoAGT
         ' An empty list gives "<Enderecos></Enderecos>" (23 characters), which reads back as an
         ' empty list.
         For Each no As EnderecoAGT In eNDERECOS_DE_eXPEDICAO50
-            Dim n_endereco = "<Endereco><CodigoPais>" & no.CodigoPais & "</CodigoPais><Provincia>" & no.Provincia & "</Provincia><Municipio>" & no.Municipio & "</Municipio><Cidade>" & no.Cidade & "</Cidade><Bairro>" & no.Bairro & "</Bairro><NomeDaRua>" & no.Rua & "</NomeDaRua><NumeroDaPorta>" & no.Porta & "</NumeroDaPorta><Referencia>" & no.Referecia & "</Referencia><CodigoPostal>" & no.CodigoPostal & "</CodigoPostal></Endereco>"
-            eNDERECO_XML &= n_endereco
+            eNDERECO_XML &= "<Endereco><CodigoPais>" & no.CodigoPais & "</CodigoPais><Provincia>" & no.Provincia & "</Provincia><Municipio>" & no.Municipio & "</Municipio><Cidade>" & no.Cidade & "</Cidade><Bairro>" & no.Bairro & "</Bairro><NomeDaRua>" & no.Rua & "</NomeDaRua><NumeroDaPorta>" & no.Porta & "</NumeroDaPorta><Referencia>" & no.Referecia & "</Referencia><CodigoPostal>" & no.CodigoPostal & "</CodigoPostal></Endereco>"
         Next
         eNDERECO_XML &= "</Enderecos>"
         Return eNDERECO_XML
@@ -74,18 +73,15 @@ Public Class EnderecoAGT
         REFERENCIA = "Desconhecido"
         PAIS = "AO"
         CPA = "Angola"
-        Dim Retorno = "<Endereco><CodigoPais>" & PAIS & "</CodigoPais><Provincia>" & NossaProvincia50 & "</Provincia><Municipio>" & MUNICIPIO & "</Municipio><Cidade>" & NossaCidade50 & "</Cidade><Bairro>" & BAIRRO & "</Bairro><NomeDaRua>" & RUA & "</NomeDaRua><NumeroDaPorta>" & PORTA & "</NumeroDaPorta><Referencia>" & REFERENCIA & "</Referencia><CodigoPostal>" & CPA & "</CodigoPostal></Endereco>"
-        Return Retorno
+        Return "<Endereco><CodigoPais>" & PAIS & "</CodigoPais><Provincia>" & NossaProvincia50 & "</Provincia><Municipio>" & MUNICIPIO & "</Municipio><Cidade>" & NossaCidade50 & "</Cidade><Bairro>" & BAIRRO & "</Bairro><NomeDaRua>" & RUA & "</NomeDaRua><NumeroDaPorta>" & PORTA & "</NumeroDaPorta><Referencia>" & REFERENCIA & "</Referencia><CodigoPostal>" & CPA & "</CodigoPostal></Endereco>"
     End Function
     Shared Function CRIAR_ENDERECO_XML_A_PARTIR_DOS_ATRIBUTOS(Porta505 As String, Rua505 As String, Cidade505 As String, CodigoPostal505 As String, Municipio505 As String, Provincia505 As String, NomeDoPais50 As String, Bairro50 As String, Referencia50 As String)
         ' Result is a single Endereco without an Enderecos root, so it is read by
         ' CONVERTER_DE_XML_PARA_AGT and not by the list reader.
-        Dim XML = "<Endereco><CodigoPais>" & Converter.BUSCAR_CODIGO_ISO_DO_PAIS_PELO_NOME(NomeDoPais50) & "</CodigoPais><Provincia>" & Provincia505 & "</Provincia><Municipio>" & Municipio505 & "</Municipio><Cidade>" & Cidade505 & "</Cidade><Bairro>" & Bairro50 & "</Bairro><NomeDaRua>" & Rua505 & "</NomeDaRua><NumeroDaPorta>" & Porta505 & "</NumeroDaPorta><Referencia>" & Referencia50 & "</Referencia><CodigoPostal>" & CodigoPostal505 & "</CodigoPostal></Endereco>"
-        Return XML
+        Return "<Endereco><CodigoPais>" & Converter.BUSCAR_CODIGO_ISO_DO_PAIS_PELO_NOME(NomeDoPais50) & "</CodigoPais><Provincia>" & Provincia505 & "</Provincia><Municipio>" & Municipio505 & "</Municipio><Cidade>" & Cidade505 & "</Cidade><Bairro>" & Bairro50 & "</Bairro><NomeDaRua>" & Rua505 & "</NomeDaRua><NumeroDaPorta>" & Porta505 & "</NumeroDaPorta><Referencia>" & Referencia50 & "</Referencia><CodigoPostal>" & CodigoPostal505 & "</CodigoPostal></Endereco>"
     End Function
     Shared Function CRIAR_ENDERECO_XML_A_PARTIR_Da_classe(ClasseEndereco0 As EnderecoAGT)
-        Dim XML = "<Endereco><CodigoPais>" & ClasseEndereco0.CodigoPais & "</CodigoPais><Provincia>" & ClasseEndereco0.Provincia & "</Provincia><Municipio>" & ClasseEndereco0.Municipio & "</Municipio><Cidade>" & ClasseEndereco0.Cidade & "</Cidade><Bairro>" & ClasseEndereco0.Bairro & "</Bairro><NomeDaRua>" & ClasseEndereco0.Rua & "</NomeDaRua><NumeroDaPorta>" & ClasseEndereco0.Porta & "</NumeroDaPorta><Referencia>" & ClasseEndereco0.Referecia & "</Referencia><CodigoPostal>" & ClasseEndereco0.CodigoPostal & "</CodigoPostal></Endereco>"
-        Return XML
+        Return "<Endereco><CodigoPais>" & ClasseEndereco0.CodigoPais & "</CodigoPais><Provincia>" & ClasseEndereco0.Provincia & "</Provincia><Municipio>" & ClasseEndereco0.Municipio & "</Municipio><Cidade>" & ClasseEndereco0.Cidade & "</Cidade><Bairro>" & ClasseEndereco0.Bairro & "</Bairro><NomeDaRua>" & ClasseEndereco0.Rua & "</NomeDaRua><NumeroDaPorta>" & ClasseEndereco0.Porta & "</NumeroDaPorta><Referencia>" & ClasseEndereco0.Referecia & "</Referencia><CodigoPostal>" & ClasseEndereco0.CodigoPostal & "</CodigoPostal></Endereco>"
 
     End Function
     ''' <summary>
