@@ -55,18 +55,18 @@ Public Class Ficheiro
 
         Dim Str50 As String
 
-        Dim aux1 As String = "/" & NomeComExtensaoDoFicheiro50
-        Dim aux2 As String = "\" & NomeComExtensaoDoFicheiro50
+        Dim Barra_e_Nome86 As String = "/" & NomeComExtensaoDoFicheiro50
+        Dim Barra_Inversa_e_Nome86 As String = "\" & NomeComExtensaoDoFicheiro50
         ' Replace removes every occurrence, not only the last one. A file name that also appears
         ' inside a folder name cuts that folder too.
-        Dim p1 As String = CaminhoCompletoDoFicheiro80.Replace(aux1, "")
-        Dim p2 As String = CaminhoCompletoDoFicheiro80.Replace(aux2, "")
+        Dim Pasta_pela_Barra86 As String = CaminhoCompletoDoFicheiro80.Replace(Barra_e_Nome86, "")
+        Dim Pasta_pela_Barra_Inversa86 As String = CaminhoCompletoDoFicheiro80.Replace(Barra_Inversa_e_Nome86, "")
 
         ''Barra Normal "/"
-        Str50 = p1
+        Str50 = Pasta_pela_Barra86
 
         ''Barra Inversa "\"
-        If p2 <> CaminhoCompletoDoFicheiro80 Then Str50 = p2
+        If Pasta_pela_Barra_Inversa86 <> CaminhoCompletoDoFicheiro80 Then Str50 = Pasta_pela_Barra_Inversa86
 
         ' The backslash result wins whenever it changed the path. For example,
         ' "C:\Docs\TabelaAssinados.pdf" returns "C:\Docs". If neither form matches, the path comes
