@@ -113,16 +113,14 @@ Public Class Ficheiro
         ff.RootFolder = Environment.SpecialFolder.Desktop
         ff.Description = "Seleccione uma pasta"
 
-        Dim dr As DialogResult = ff.ShowDialog
 
 
-        If dr = System.Windows.Forms.DialogResult.OK Then
+        If ff.ShowDialog = System.Windows.Forms.DialogResult.OK Then
 
             Resposta55 = ff.SelectedPath
         Else
 
-            Dim ResponsMsg50 As String = "O utilizador cancelou a operação!"
-            MessageBox.Show(ResponsMsg50, "JALNEVAN/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            MessageBox.Show("O utilizador cancelou a operação!", "JALNEVAN/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Resposta55 = "Vazio"
 
 
