@@ -47,9 +47,9 @@ Public Class DeclaracaoDeServico
     Sub CRIAR_RELATORIO(ByVal Numero_da_Declaracao50 As Integer, Nome50 As String, Pai50 As String, Mae50 As String, Genero50 As String, Data_Nascimento50 As Date, BI50 As String, Data_BI50 As Date, LocalBI50 As String, Provincia50 As String, Municipio50 As String, Naturalidade50 As String, Nome_Categoria50 As String, Salario50 As Double, Numero_Agente80 As String, Tempo_de_servico50 As Integer)
         ' The relative path resolves against the current directory and must match the name opened
         ' below. FileMode.Create overwrites the previous certificate on every call.
-        Dim Caminho As New System.IO.FileStream("DalmeTor.pdf", IO.FileMode.Create)
+        Dim Fluxo_do_Ficheiro As New System.IO.FileStream("DalmeTor.pdf", IO.FileMode.Create)
         Dim Documento As New Document
-        Dim Permissao As PdfWriter = PdfWriter.GetInstance(Documento, Caminho)
+        Dim Escritor_PDF As PdfWriter = PdfWriter.GetInstance(Documento, Fluxo_do_Ficheiro)
         'recebe um objeto do tipo documento
         Documento.Open()
         Dim Cor_Texto As BaseColor = New BaseColor(Drawing.Color.Black)
@@ -65,7 +65,7 @@ Public Class DeclaracaoDeServico
         Dim Fonte_Data As Font = FontFactory.GetFont("Times New Roman", 10, Cor_Comum)
         Dim Fonte_Insignia As Font = FontFactory.GetFont("TORVALOR", 18, Font.BOLD, Cor_Insignia)
         '_____Desenhar retangulo na margem da pagina
-        Dim Desenho As PdfContentByte = Permissao.DirectContent
+        Dim Desenho As PdfContentByte = Escritor_PDF.DirectContent
         Desenho.SetLineWidth(4)
         ' Coordinates are in points from the bottom-left corner. On iTextSharp's default A4 page
         ' (595x842) the frame spans x 20–570 and y 30–810. It goes on the first page only, so text
@@ -76,8 +76,7 @@ Public Class DeclaracaoDeServico
         '____INSERIR IMAGEM DA FAIXA DO MINISTERIO____
         Dim MinisterioImagem As iTextSharp.text.Image = iTextSharp.text.Image.GetInstance(Application.StartupPath() + "/Insigna.png")
         MinisterioImagem.ScaleToFit(50, 70)
-        ' In iTextSharp, 1 is Element.ALIGN_CENTER. Below, 3 is ALIGN_JUSTIFIED.
-        MinisterioImagem.Alignment = 1
+        MinisterioImagem.Alignment = Element.ALIGN_CENTER
         Documento.Add(MinisterioImagem)
         'CRIAÇÃO DO CABEÇARIO
         Dim Cabeçalhao_A As New Paragraph(Cabecalho_A, Fonte_Texto)
@@ -91,8 +90,7 @@ Public Class DeclaracaoDeServico
         ' from the title, so that gap is lost when D is empty and skipped.
         Cabeçalhao_D.SpacingAfter = 20
         'DEFINIR A QUANTIDADES DE ZEROS DO NUMERO DO ATESTADO
-        Dim Numero_do_Atestado As Integer = Numero_da_Declaracao50
-        Dim Numero_do_Atestado_String As String = Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numero_do_Atestado, 3)
+        Dim Numero_do_Atestado_String As String = Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Numero_da_Declaracao50, 3)
         Dim TExto2 As New Phrase("DECLARAÇÃO DE SERVÍÇO Nº ", Fonte_Titulo)
         Dim Numero As New Phrase(Numero_do_Atestado_String, Fonte_Subtitulo)
         ' The year suffix is read from the clock at generation time, not taken from any parameter.
@@ -106,11 +104,11 @@ Public Class DeclaracaoDeServico
         Documento.Add(Chunk.NEWLINE)
         Documento.Add(Chunk.NEWLINE)
         'SET CENTER
-        Cabeçalhao_A.Alignment = 1
-        Cabeçalhao_B.Alignment = 1
-        Cabeçalhao_C.Alignment = 1
-        Cabeçalhao_D.Alignment = 1
-        Cabecalho_Secundario.Alignment = 1
+        Cabeçalhao_A.Alignment = Element.ALIGN_CENTER
+        Cabeçalhao_B.Alignment = Element.ALIGN_CENTER
+        Cabeçalhao_C.Alignment = Element.ALIGN_CENTER
+        Cabeçalhao_D.Alignment = Element.ALIGN_CENTER
+        Cabecalho_Secundario.Alignment = Element.ALIGN_CENTER
         'adicionar ao PDF
         Documento.Add(Cabeçalhao_A)
         Documento.Add(Cabeçalhao_B)
@@ -186,11 +184,11 @@ Public Class DeclaracaoDeServico
         Paragrafo_Efeito.Add(New Phrase("               Nota: Esta Declaração, destina-se para efeitos de " & AuxEfeito & ".", Fonte_Texto))
         Paragrafo_Efeito.SpacingAfter = 8
 
-        Texto_TODO.Alignment = 3
+        Texto_TODO.Alignment = Element.ALIGN_JUSTIFIED
 
-        Paragrafo_10_E_11.Alignment = 3
-        Paragrafo_DE_Autenticação.Alignment = 3
-        Paragrafo_Efeito.Alignment = 3
+        Paragrafo_10_E_11.Alignment = Element.ALIGN_JUSTIFIED
+        Paragrafo_DE_Autenticação.Alignment = Element.ALIGN_JUSTIFIED
+        Paragrafo_Efeito.Alignment = Element.ALIGN_JUSTIFIED
         Texto_TODO.SpacingAfter = 8
 
 
@@ -210,10 +208,10 @@ Public Class DeclaracaoDeServico
         Dim CARGO_DO_CHEFE As New Paragraph(Me.Cargo_do_Chefe, Fonte_Texto)
         Dim Risco_assinatura As New Paragraph("________________________", Fonte_Texto)
         Dim Nome_Do_Director As New Paragraph(Nome_do_Chefe, Fonte_Texto)
-        Local_DATA.Alignment = 1
-        CARGO_DO_CHEFE.Alignment = 1
-        Risco_assinatura.Alignment = 1
-        Nome_Do_Director.Alignment = 1
+        Local_DATA.Alignment = Element.ALIGN_CENTER
+        CARGO_DO_CHEFE.Alignment = Element.ALIGN_CENTER
+        Risco_assinatura.Alignment = Element.ALIGN_CENTER
+        Nome_Do_Director.Alignment = Element.ALIGN_CENTER
         Documento.Add(Local_DATA)
         Documento.Add(Chunk.NEWLINE)
         Documento.Add(Chunk.NEWLINE)
@@ -223,7 +221,7 @@ Public Class DeclaracaoDeServico
         Documento.Add(Nome_Do_Director)
         ' The document must be closed before the stream so the PDF structure is written out first.
         Documento.Close()
-        Caminho.Close()
+        Fluxo_do_Ficheiro.Close()
         MessageBox.Show("RELATÓRIO GERADO COM SUCESSO!")
 
         If Abrir_Relatorio = True Then
