@@ -371,7 +371,7 @@ Public Class FrmTeleVendasSoftware
         Dim ProjectoFonte As String = NomeDoCliente
 
         Dim cliente As New ClienteResumoParaTelaDeVenda
-        cliente = ClienteResumoParaTelaDeVenda.BUSCAR_PRODUTO_POR_CODIGO(ProjectoFonte, NomeDoCliente)
+        cliente = ClienteResumoParaTelaDeVenda.BUSCAR_CLIENTE_POR_NOME(ProjectoFonte, NomeDoCliente)
 
         legendaNifCliente.Text = cliente.ContribuinteCliente
         rodapeCodigoCliente.Text = cliente.CodigoCliente
