@@ -311,7 +311,7 @@ Public Class FrmTeleVendasSoftware
         Dim ProjectoFonte As String = NomeDoProduto
 
         Dim produto As New ProdutoResumoParaTelaDevenda
-        produto = ProdutoResumoParaTelaDevenda.BUSCAR_PRODUTO_POR_CODIGO(ProjectoFonte, NomeDoProduto)
+        produto = ProdutoResumoParaTelaDevenda.BUSCAR_PRODUTO_POR_NOME(ProjectoFonte, NomeDoProduto)
 
         Dim PrecoDoProduto As Double = produto.PrecoDeVendaActual
         Dim DescontoPromocional As Double = produto.DescontoDePromocaoDoProduto

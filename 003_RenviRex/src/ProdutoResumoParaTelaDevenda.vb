@@ -19,7 +19,7 @@ Public Class ProdutoResumoParaTelaDevenda
     ''' The product named Nome50 in ModuloBancoDedados.Lista_de_Produtos, read from the back-end by
     ''' its code. An unknown name gives an empty product (price 0).
     ''' </summary>
-    Public Shared Function BUSCAR_PRODUTO_POR_CODIGO(ByVal ProjectoFonte50 As String, ByVal Nome50 As String) As ProdutoResumoParaTelaDevenda
+    Public Shared Function BUSCAR_PRODUTO_POR_NOME(ByVal ProjectoFonte50 As String, ByVal Nome50 As String) As ProdutoResumoParaTelaDevenda
         Dim produto50 = ModuloBancoDedados.Lista_de_Produtos.FirstOrDefault(Function(p) p.NomeDoProduto = Nome50)
         If produto50 Is Nothing Then Return New ProdutoResumoParaTelaDevenda
         Return JsonConvert.DeserializeObject(Of ProdutoResumoParaTelaDevenda)(Navegacao.BUSCAR_PRODUTO_POR_CODIGO(produto50.CodigoProduto))
