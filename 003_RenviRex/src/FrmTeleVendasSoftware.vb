@@ -308,10 +308,9 @@ Public Class FrmTeleVendasSoftware
     Private Sub comboProduto_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboProduto.SelectedIndexChanged
 
         Dim NomeDoProduto As String = comboProduto.Text
-        Dim ProjectoFonte As String = NomeDoProduto
 
         Dim produto As New ProdutoResumoParaTelaDevenda
-        produto = ProdutoResumoParaTelaDevenda.BUSCAR_PRODUTO_POR_NOME(ProjectoFonte, NomeDoProduto)
+        produto = ProdutoResumoParaTelaDevenda.BUSCAR_PRODUTO_POR_NOME(NomeDoProduto, NomeDoProduto)
 
         Dim PrecoDoProduto As Double = produto.PrecoDeVendaActual
         Dim DescontoPromocional As Double = produto.DescontoDePromocaoDoProduto
@@ -368,10 +367,9 @@ Public Class FrmTeleVendasSoftware
     Private Sub comboCliente_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboCliente.SelectedIndexChanged
 
         Dim NomeDoCliente As String = comboCliente.Text
-        Dim ProjectoFonte As String = NomeDoCliente
 
         Dim cliente As New ClienteResumoParaTelaDeVenda
-        cliente = ClienteResumoParaTelaDeVenda.BUSCAR_CLIENTE_POR_NOME(ProjectoFonte, NomeDoCliente)
+        cliente = ClienteResumoParaTelaDeVenda.BUSCAR_CLIENTE_POR_NOME(NomeDoCliente, NomeDoCliente)
 
         legendaNifCliente.Text = cliente.ContribuinteCliente
         rodapeCodigoCliente.Text = cliente.CodigoCliente
