@@ -236,10 +236,10 @@ Public Class FrmTeleVendasSoftware
                 Dim CodigoDaVenda As String = RespostaObjectoDeVenda.CodigoVenda
                 Dim CodigoVendaAGT As String = RespostaObjectoDeVenda.CodigoVendaAGT
 
-                ' The series is taken as the first two characters of the AGT code. Left returns a
-                ' shorter code unchanged.
-                Dim SerieFacturaAGT As String = Microsoft.VisualBasic.Left(CodigoVendaAGT, 2)
-                ModuloImpirirFactura.IMPRIMIR_DOCUMENTO_DE_VENDA(CodigoDaVenda, CodigoVendaAGT, SerieFacturaAGT)
+                ' The document type is taken as the first two characters of the AGT code ("FT" of
+                ' "FT 2026/1"). Left returns a shorter code unchanged.
+                Dim TipoDoDocumento As String = Microsoft.VisualBasic.Left(CodigoVendaAGT, 2)
+                ModuloImpirirFactura.IMPRIMIR_DOCUMENTO_DE_VENDA(CodigoDaVenda, CodigoVendaAGT, TipoDoDocumento)
                 ' The form closes only after printing. On failure it stays open so the operator
                 ' can try again.
                 Me.Close()
