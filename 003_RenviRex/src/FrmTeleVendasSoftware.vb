@@ -339,10 +339,10 @@ Public Class FrmTeleVendasSoftware
         Dim DiasDeLicenciamento As String = CStr(365)
         Dim SubTotal As Double = PrecoDoProduto - ValorDoDesconto
 
-        Dim ValorDoImposto As Double = produto.TaxaDoImpostoDoProduto
+        Dim TaxaDoImposto As Double = produto.TaxaDoImpostoDoProduto
         ' Tax is charged on the discounted price. For example, price 1000 with a 10% discount
         ' gives 900; 14% tax adds 126, for a total of 1026.
-        Dim Imposto As Double = (SubTotal * ValorDoImposto) / 100
+        Dim Imposto As Double = (SubTotal * TaxaDoImposto) / 100
         Dim Total As Double = SubTotal + Imposto
         Dim Quantidade As Integer = 1
         Dim TotalDaLinha As Double = Total * Quantidade
