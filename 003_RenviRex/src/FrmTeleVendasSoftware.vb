@@ -246,24 +246,19 @@ Public Class FrmTeleVendasSoftware
 
             Else
 
-                Dim MensagemDeRegistoDeClienteEErro As String =
-                "FALHA AO GRAVAR OS DADOS"
-                MessageBox.Show(MensagemDeRegistoDeClienteEErro, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("FALHA AO GRAVAR OS DADOS", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End If
 
         Else
 
-            Dim MensagemDeRegistoDeClienteEErro As String =
+            Dim MensagemDeErro As String =
                 "ATENÇÃO!" & vbCrLf & vbCrLf
 
-            Dim MensagemDeRegistoDeClienteEErro2 As String =
+            Dim MensagemDeErro2 As String =
                 "O VALOR ENTREGUE É ISUFICIENTE!"
 
-            Dim MensagemDeRegistoDeClienteEErro3 As String =
-                MensagemDeRegistoDeClienteEErro & MensagemDeRegistoDeClienteEErro2
-
-            MessageBox.Show(MensagemDeRegistoDeClienteEErro3, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(MensagemDeErro & MensagemDeErro2, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End If
 
