@@ -12,7 +12,7 @@ Public Class FacturaBancos
 
 
     Public Sub New(Json50 As String)
-        Dim aux = JArray.Parse(Json50)
+        Dim Linhas = JArray.Parse(Json50)
         Dim nums As New List(Of String)
         Dim CodigosNomes As New List(Of String)
         Dim NomesContas As New List(Of String)
@@ -21,7 +21,7 @@ Public Class FacturaBancos
 
         ' Each element must be a JSON object holding Apelido, ContaBancaria and Iban. Any other
         ' element fails the cast, and a missing key throws on ToString.
-        For Each itm As JObject In aux
+        For Each itm As JObject In Linhas
             nums.Add((nums.Count + 1).ToString)
             CodigosNomes.Add(itm("Apelido").ToString)
             NomesContas.Add(itm("ContaBancaria").ToString)
@@ -48,13 +48,13 @@ Public Class FacturaIsencoes
     Public Property TotalProdutosIsentos As String
 
     Public Sub New(Json50 As String)
-        Dim aux = JArray.Parse(Json50)
+        Dim Linhas = JArray.Parse(Json50)
         Dim Nums As New List(Of String)
         Dim CodigosMotivo As New List(Of String)
         Dim NomesMotivo As New List(Of String)
         Dim ComentariosMotivo As New List(Of String)
         Dim count As Integer = 0
-        For Each itm As JObject In aux
+        For Each itm As JObject In Linhas
             Dim CodigoColetado = itm("CodigosMotivo").ToString
             If CodigoColetado <> "IVA" Then
 
@@ -92,9 +92,9 @@ Public Class FacturaIVA
         ' set from whatever the lists hold, so invalid JSON yields empty columns instead of an
         ' exception.
         Try
-            Dim aux = JArray.Parse(Json50)
+            Dim Linhas = JArray.Parse(Json50)
 
-            For Each itm As JObject In aux
+            For Each itm As JObject In Linhas
                 descricoes.Add(itm("DescricaoIva").ToString)
                 Dim valorTaxa As String = itm("TaxaIva")
                 ' CDbl reads the text with the current thread culture, so the decimal separators
@@ -138,13 +138,13 @@ Public Class FacturaPagamentos
 
         ' Unlike FacturaIVA, nothing is caught here. Invalid JSON or a non-numeric Valor throws
         ' out of the constructor.
-        Dim aux = JArray.Parse(Json50)
+        Dim Linhas = JArray.Parse(Json50)
         Dim nums As New List(Of String)
         Dim CodigoFormaPagamentos As New List(Of String)
         Dim NomeFormas As New List(Of String)
         Dim Valores As New List(Of String)
 
-        For Each itm As JObject In aux
+        For Each itm As JObject In Linhas
             nums.Add(itm("Numeracao").ToString)
             CodigoFormaPagamentos.Add(itm("CodigoFormaPagamento").ToString)
             NomeFormas.Add(itm("NomeForma").ToString)
@@ -178,14 +178,14 @@ Public Class FacturaRetencoes
 
     Public Sub New(Json50 As String)
 
-        Dim aux = JArray.Parse(Json50)
+        Dim Linhas = JArray.Parse(Json50)
 
         Dim DescricaoIpu As New List(Of String)
         Dim TaxaIpu As New List(Of String)
         Dim IncidenciaIpu As New List(Of String)
         Dim ValorIpu As New List(Of String)
 
-        For Each itm As JObject In aux
+        For Each itm As JObject In Linhas
             DescricaoIpu.Add(itm("DescricaoIpu").ToString)
 
             Dim valorTaxa As String = itm("TaxaIpu")
