@@ -99,18 +99,12 @@ Public Class FacturaIVA
                 Dim valorTaxa As String = itm("TaxaIva")
                 ' CDbl reads the text with the current thread culture, so the decimal separators
                 ' in the JSON must match that culture.
-                Dim taxa As Double = CDbl(valorTaxa)
                 ' Rates are shown as percentages, while bases and amounts are shown in kwanza.
-                Dim formatoT As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(taxa, False, "%", 4)
-                Taxas.Add(formatoT)
+                Taxas.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorTaxa), False, "%", 4))
                 Dim valorIncidencia As String = itm("IncidenciaIva")
-                Dim incidencia As Double = CDbl(valorIncidencia)
-                Dim formatoI As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(incidencia, False, "AOA", 4)
-                Incidencias.Add(formatoI)
+                Incidencias.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorIncidencia), False, "AOA", 4))
                 Dim valorValor As String = itm("ValorIva")
-                Dim valor As Double = CDbl(valorValor)
-                Dim formatoV As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(valor, False, "AOA", 4)
-                Valores.Add(formatoV)
+                Valores.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorValor), False, "AOA", 4))
             Next
 
         Catch ex As Exception
@@ -149,9 +143,7 @@ Public Class FacturaPagamentos
             CodigoFormaPagamentos.Add(itm("CodigoFormaPagamento").ToString)
             NomeFormas.Add(itm("NomeForma").ToString)
             Dim valor As String = itm("Valor")
-            Dim valorNumeros As Double = CDbl(valor)
-            Dim valorString = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(valorNumeros, False, "AOA", 4)
-            Valores.Add(valorString)
+            Valores.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valor), False, "AOA", 4))
         Next
 
         Me.Numeracao = String.Join(vbNewLine, nums)
@@ -189,17 +181,11 @@ Public Class FacturaRetencoes
             DescricaoIpu.Add(itm("DescricaoIpu").ToString)
 
             Dim valorTaxa As String = itm("TaxaIpu")
-            Dim taxa As Double = CDbl(valorTaxa)
-            Dim formatoT As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(taxa, False, "%", 4)
-            TaxaIpu.Add(formatoT)
+            TaxaIpu.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorTaxa), False, "%", 4))
             Dim valorIncidencia As String = itm("IncidenciaIpu")
-            Dim incidencia As Double = CDbl(valorIncidencia)
-            Dim formatoI As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(incidencia, False, "AOA", 4)
-            IncidenciaIpu.Add(formatoI)
+            IncidenciaIpu.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorIncidencia), False, "AOA", 4))
             Dim valorValor As String = itm("ValorIpu")
-            Dim valor As Double = CDbl(valorValor)
-            Dim formatoV As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(valor, False, "AOA", 4)
-            ValorIpu.Add(formatoV)
+            ValorIpu.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorValor), False, "AOA", 4))
         Next
 
         Me.DescricaoIpu = String.Join(vbNewLine, DescricaoIpu)
