@@ -226,10 +226,8 @@ Public Class MinhaVenda
 
         ' The company header gets tax id, phone, email, country, province and address in this
         ' order.
-        Dim cabecalhoEmpresa50 As String = Factura.CRIAR_CABECALHO_DA_EMPRESA(empresa50.NifEmpresa, empresa50.TefoneEmpresa, empresa50.EmailEmpresa,
+        Me.CabecalhoEmpresa = Factura.CRIAR_CABECALHO_DA_EMPRESA(empresa50.NifEmpresa, empresa50.TefoneEmpresa, empresa50.EmailEmpresa,
                                                                               empresa50.PaisEmpresa, empresa50.ProvinciaEmpresa, empresa50.EnderecoEmpresa)
-
-        Me.CabecalhoEmpresa = cabecalhoEmpresa50
 
         '2 - Desspejar outras informações que não vão para a tabela de itens 
         Me.CodigoVenda = documento50.CodigoDocumento
@@ -398,9 +396,7 @@ Public Class MinhaVenda
         Dim NumeroExtenso50 As New NumeroPorExtenso
         ' Always computed in AOA from the Double total. For foreign currencies it is replaced
         ' further down.
-        Dim ValorLiquidoExtenso50 As String = NumeroExtenso50.CONVERTER_PARA_EXTENSO_AOA(Me.GlobalValorLiquidoPorPagar)
-
-        Me.GlobalValorLiquidoPorPagarExtenso = ValorLiquidoExtenso50
+        Me.GlobalValorLiquidoPorPagarExtenso = NumeroExtenso50.CONVERTER_PARA_EXTENSO_AOA(Me.GlobalValorLiquidoPorPagar)
 
         '5.1.2 - Dependendo do ´[Tipo de emissao - FR] Alterar o texto Total a pgar 
         Me.TextoNomeMoeda = "TOTAL À PAGAR (AOA):"
@@ -428,8 +424,7 @@ Public Class MinhaVenda
             Me.GlobalValorLiquidoPorPagarTexto = GlobalValorLiquidoPorPagarTexto50 & vbNewLine & GlobalValorLiquidoPorPagarExtrangeiroTexto50
 
             '5.1.3.1.3 - Valor em extenso 
-            Dim NumeroExtensoMoedaEstrangeira50 As String = NumeroExtenso50.CONVERTER_PARA_EXTENSO_AOA_USD_EUR(GlobalValorLiquidoPorPagarExtrangeiroTexto50, Me.CodigoMoeda)
-            Me.GlobalValorLiquidoPorPagarExtenso = NumeroExtensoMoedaEstrangeira50
+            Me.GlobalValorLiquidoPorPagarExtenso = NumeroExtenso50.CONVERTER_PARA_EXTENSO_AOA_USD_EUR(GlobalValorLiquidoPorPagarExtrangeiroTexto50, Me.CodigoMoeda)
 
         End If
 
