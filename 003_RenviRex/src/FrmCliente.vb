@@ -293,20 +293,20 @@ Public Class FrmCliente
         clienteDoSistema.DataRegistoCliente = If(ClienteLido Is Nothing, dataAtual, ClienteLido.DataRegistoCliente)
         clienteDoSistema.EstadoDeActivoDocliente = "Activo"
 
-        Dim _cliente1 As Object
+        Dim _clienteEmJson As Object
         ' The record is turned into JSON before it goes to the service. The reply is JSON too, and
         ' is turned back into an object below.
-        _cliente1 = Cliente.ConverterParaJson(clienteDoSistema)
-        Dim _respostaParaMostrar As Object
+        _clienteEmJson = Cliente.ConverterParaJson(clienteDoSistema)
+        Dim _respostaEmJson As Object
 
-        _respostaParaMostrar = Cliente.CADASTRAR_CLIENTE(_cliente1)
+        _respostaEmJson = Cliente.CADASTRAR_CLIENTE(_clienteEmJson)
 
         ' CONVERSÃO DOS DADOS PARA OBJECTO
-        Dim _respostaParaCombo As New ClienteCadastroResposta
-        _respostaParaCombo = Cliente.CONVERTER_JSON_DE_RESPOSTA_PARA_OBJECTO(_respostaParaMostrar)
+        Dim _resposta As New ClienteCadastroResposta
+        _resposta = Cliente.CONVERTER_JSON_DE_RESPOSTA_PARA_OBJECTO(_respostaEmJson)
 
-        Dim _estado As String = _respostaParaCombo.EstadoDaOperacao
-        Dim _msg As String = _respostaParaCombo.MensagemResultante
+        Dim _estado As String = _resposta.EstadoDaOperacao
+        Dim _msg As String = _resposta.MensagemResultante
 
 
         ' VERIFICAR  SE FOI GRAVADO COM SUCESSO
