@@ -313,17 +313,13 @@ Public Class FrmCliente
 
         If _estado = "Sucesso" Then
 
-            Dim formmsg As String
-            formmsg = "DADOS GRAVADOS COM SUCESSO"
-            MessageBox.Show(formmsg, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
+            MessageBox.Show("DADOS GRAVADOS COM SUCESSO", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Information)
             ' The form closes only after a successful save.
             Me.Close()
 
         Else
 
-            Dim formmsg As String
-            formmsg = "FALHA AO GRAVAR OS DADOS"
-            MessageBox.Show(formmsg, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show("FALHA AO GRAVAR OS DADOS", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End If
 
