@@ -42,15 +42,15 @@ Public Class FrmClientes
         Dim CriterioOpcionalDePesquisa As String = IdProvincia50
         Dim CriterioOpcional2 As String = "Vazio"
 
-        Dim MinhaListaDeProvincias As New List(Of ClasseParaComboBoxNivel1)
-        MinhaListaDeProvincias = ClasseParaComboBoxNivel1.LISTAR_NORMAL(NomeTabela, NomeColunaParaOCombobBox, NomeColunaParaPesquisa, NomeColunaParaPesquisaOpcional, CriterioOpcionalDePesquisa, CriterioOpcional2, CriterioOpcional2)
+        Dim MinhaListaDeMunicipios As New List(Of ClasseParaComboBoxNivel1)
+        MinhaListaDeMunicipios = ClasseParaComboBoxNivel1.LISTAR_NORMAL(NomeTabela, NomeColunaParaOCombobBox, NomeColunaParaPesquisa, NomeColunaParaPesquisaOpcional, CriterioOpcionalDePesquisa, CriterioOpcional2, CriterioOpcional2)
         comboMunicipio.Items.Clear()
         Dim contador As Integer = 0
-        For Each Provincia In MinhaListaDeProvincias
+        For Each Municipio In MinhaListaDeMunicipios
             contador += 1
-            Dim codigoDaProvincia As String = Provincia.Codigo
-            Dim NomeDaProvincia As String = Provincia.Nome
-            comboMunicipio.Items.Add(NomeDaProvincia)
+            Dim codigoDoMunicipio As String = Municipio.Codigo
+            Dim NomeDoMunicipio As String = Municipio.Nome
+            comboMunicipio.Items.Add(NomeDoMunicipio)
         Next
     End Sub
     ''' <summary>
@@ -65,14 +65,14 @@ Public Class FrmClientes
         Dim NomeColunaParaPesquisaOpcional2 As String = "CodigoEmpresaNasCategoriasDeClientes "
         Dim CriterioOpcional200 As String = CodigoEmpresaLogada
 
-        Dim MinhaListaDeProvincias As New List(Of ClasseParaComboBoxNivel1)
-        MinhaListaDeProvincias = ClasseParaComboBoxNivel1.LISTAR_NORMAL(NomeTabela, NomeColunaParaOCombobBox, NomeColunaParaPesquisa, NomeColunaParaPesquisaOpcional, CriterioOpcionalDePesquisa, NomeColunaParaPesquisaOpcional2, CriterioOpcional200)
+        Dim MinhaListaDeCategorias As New List(Of ClasseParaComboBoxNivel1)
+        MinhaListaDeCategorias = ClasseParaComboBoxNivel1.LISTAR_NORMAL(NomeTabela, NomeColunaParaOCombobBox, NomeColunaParaPesquisa, NomeColunaParaPesquisaOpcional, CriterioOpcionalDePesquisa, NomeColunaParaPesquisaOpcional2, CriterioOpcional200)
         comboCategoria.Items.Clear()
         Dim contador As Integer = 0
-        For Each Provincia In MinhaListaDeProvincias
+        For Each Categoria In MinhaListaDeCategorias
             contador += 1
-            Dim codigoDaCategoria As String = Provincia.Codigo
-            Dim NomeDaCategoria As String = Provincia.Nome
+            Dim codigoDaCategoria As String = Categoria.Codigo
+            Dim NomeDaCategoria As String = Categoria.Nome
             comboCategoria.Items.Add(NomeDaCategoria)
         Next
     End Sub
