@@ -86,7 +86,7 @@ Public Class FrmClientes
             ' The row counter is display only. The client code goes into the hidden second column.
             Dim ContadorString As String = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Contador, 3)
             Dim codigoDocliente As String = MinhaLinha.CodigoCliente
-            Dim N0me As String = MinhaLinha.NomeCliente
+            Dim Nome As String = MinhaLinha.NomeCliente
             Dim NIF As String = MinhaLinha.NifCliente
             Dim Telefone As String = MinhaLinha.TelefoneCliente1
             ' The second phone number is appended only when it is longer than 5 characters, for
@@ -95,7 +95,7 @@ Public Class FrmClientes
                 Telefone = MinhaLinha.TelefoneCliente1 + "/" + MinhaLinha.TelefoneCliente2
             End If
             Dim eSTADO As String = MinhaLinha.EstadoDeActivoPT
-            tabelaDeClientes.Rows.Add(ContadorString, codigoDocliente, N0me, NIF, Telefone, eSTADO)
+            tabelaDeClientes.Rows.Add(ContadorString, codigoDocliente, Nome, NIF, Telefone, eSTADO)
         Next
         ' With no row selected, editar does nothing until the user picks a row.
         tabelaDeClientes.ClearSelection()
