@@ -149,7 +149,7 @@ Public Class FrmClientes
         Dim Nome As String = textoNome.Text
         ' This is the local clock formatted with the current culture. It is used for both the
         ' registration date and the first purchase date.
-        Dim DataDoServidor As String = Now()
+        Dim DataAtual As String = Now()
         ' Empty or non-numeric credit limit text counts as 0, as in FrmCliente.
         Dim LimitedeCredito As Double = If(IsNumeric(textoLimiteCredito.Text), CDbl(textoLimiteCredito.Text), 0)
         Dim RuaCliente As String = textoRua.Text
@@ -199,11 +199,11 @@ Public Class FrmClientes
         NovoCliente.NumeroComprasDeServicos = If(ClienteLido Is Nothing, "0", ClienteLido.NumeroComprasDeServicos)
         NovoCliente.VolumeDeComprasDeProdutos = If(ClienteLido Is Nothing, "0", ClienteLido.VolumeDeComprasDeProdutos)
         NovoCliente.VolumeDeComprasDeServicos = If(ClienteLido Is Nothing, "0", ClienteLido.VolumeDeComprasDeServicos)
-        NovoCliente.DataDaPrimeiraCompraCliente = If(ClienteLido Is Nothing, DataDoServidor, ClienteLido.DataDaPrimeiraCompraCliente)
+        NovoCliente.DataDaPrimeiraCompraCliente = If(ClienteLido Is Nothing, DataAtual, ClienteLido.DataDaPrimeiraCompraCliente)
         NovoCliente.DataDaUltimaCompraCliente = If(ClienteLido Is Nothing, "0", ClienteLido.DataDaUltimaCompraCliente)
         NovoCliente.SaldoContacorrenteCliente = If(ClienteLido Is Nothing, "0", ClienteLido.SaldoContacorrenteCliente)
         NovoCliente.CanalDeNotificacaoCliente = comboCanalNotificacao.Text
-        NovoCliente.DataRegistoCliente = If(ClienteLido Is Nothing, DataDoServidor, ClienteLido.DataRegistoCliente)
+        NovoCliente.DataRegistoCliente = If(ClienteLido Is Nothing, DataAtual, ClienteLido.DataRegistoCliente)
         NovoCliente.EstadoDeActivoDocliente = "Activo"
 
         'Envio por API
