@@ -254,9 +254,9 @@ Public Class FrmClientes
     ''' True shows the edit panel and hides the top toolbar, so New, Edit, Delete and Close cannot
     ''' be used while editing. False reverses this.
     ''' </summary>
-    Private Sub MOSTRAR_ESCONDER_FORMULARIO(ByVal Codigo50 As Boolean)
-        painelTabelacadastro.Visible = Codigo50
-        painelTopo.Visible = Not Codigo50
+    Private Sub MOSTRAR_ESCONDER_FORMULARIO(ByVal Mostrar50 As Boolean)
+        painelTabelacadastro.Visible = Mostrar50
+        painelTopo.Visible = Not Mostrar50
     End Sub
     ''' <summary>
     ''' Only the name and NIF are cleared. Other fields and the status bar codes carry over from
