@@ -98,11 +98,11 @@ Public Class FzMinhaVendasDeAplicativo
         Dim totalItems As Integer = tabelaVendas.SelectedRows.Count
         If (totalItems = 1) Then
             Dim IdInterno As String = tabelaVendas.SelectedRows(0).Cells(1).Value
-            Dim IdDocISO As String = tabelaVendas.SelectedRows(0).Cells(2).Value
+            Dim IdDocAGT As String = tabelaVendas.SelectedRows(0).Cells(2).Value
             Dim IdTipoDoc As String = tabelaVendas.SelectedRows(0).Cells(7).Value
 
 
-            ModuloImpirirFactura.IMPRIMIR_DOCUMENTO_DE_VENDA(IdInterno, IdDocISO, IdTipoDoc)
+            ModuloImpirirFactura.IMPRIMIR_DOCUMENTO_DE_VENDA(IdInterno, IdDocAGT, IdTipoDoc)
             LISTAR_TODAS_VENDAS()
 
         Else
@@ -185,12 +185,12 @@ Public Class FzMinhaVendasDeAplicativo
         Dim totalItems As Integer = tabelaVendas.SelectedRows.Count
         If (totalItems = 1) Then
             Dim IdInterno As String = tabelaVendas.SelectedRows(0).Cells(1).Value
-            Dim IdDocISO As String = tabelaVendas.SelectedRows(0).Cells(2).Value
+            Dim IdDocAGT As String = tabelaVendas.SelectedRows(0).Cells(2).Value
             Dim IdTipoDoc As String = tabelaVendas.SelectedRows(0).Cells(7).Value
 
             Dim tipoMensagemAGT As String = "AG"
-            MessageBox.Show("ID VENDA: " & IdInterno & vbNewLine & vbNewLine & "DOC AGT: " & IdDocISO)
-            Dim jSON_DE_RETORNO As String = Venda.BUSCAR_JSON_DE_UMA_FACTURA(tipoMensagemAGT, IdInterno, IdDocISO, IdTipoDoc)
+            MessageBox.Show("ID VENDA: " & IdInterno & vbNewLine & vbNewLine & "DOC AGT: " & IdDocAGT)
+            Dim jSON_DE_RETORNO As String = Venda.BUSCAR_JSON_DE_UMA_FACTURA(tipoMensagemAGT, IdInterno, IdDocAGT, IdTipoDoc)
             ' InputBox shows the returned JSON in a text field that can be copied; whatever it
             ' returns is discarded.
             InputBox("RETORNO: ", "", jSON_DE_RETORNO, -1, -1)
