@@ -6,14 +6,14 @@ Public Class FrmFacturaA4
         'Via50 = Número de vias:1= Cliente; 2= Empresa; 3 = Consumidor
         'NumeroDaVia50 = Número de vias
         Dim Caminho As String = Navegacao.PastaDeDados80
-        Dim TipoSerie As String = "AG"
+        Dim codigoDaLoja As String = "AG"
         Dim Documento As String = "FT"
         ' The invoice is looked up by the footer label texts, not by the method's parameters, so
         ' the caller must set these labels before the form loads.
         Dim CodigoJalnevan = rodapeCodigoVendaJalnevan.Text
         Dim CodigoAGT = rodapeCodigoVendaAGT.Text
 
-        Dim Json As String = Venda.BUSCAR_JSON_DE_UMA_FACTURA(TipoSerie, CodigoJalnevan, CodigoAGT, Documento)
+        Dim Json As String = Venda.BUSCAR_JSON_DE_UMA_FACTURA(codigoDaLoja, CodigoJalnevan, CodigoAGT, Documento)
 
         Dim TipoDocumento As String
         Dim TipoVia As String = "01"

@@ -188,9 +188,9 @@ Public Class FzMinhaVendasDeAplicativo
             Dim IdDocAGT As String = tabelaVendas.SelectedRows(0).Cells(2).Value
             Dim IdTipoDoc As String = tabelaVendas.SelectedRows(0).Cells(7).Value
 
-            Dim tipoMensagemAGT As String = "AG"
+            Dim codigoDaLoja As String = "AG"
             MessageBox.Show("ID VENDA: " & IdInterno & vbNewLine & vbNewLine & "DOC AGT: " & IdDocAGT)
-            Dim jSON_DE_RETORNO As String = Venda.BUSCAR_JSON_DE_UMA_FACTURA(tipoMensagemAGT, IdInterno, IdDocAGT, IdTipoDoc)
+            Dim jSON_DE_RETORNO As String = Venda.BUSCAR_JSON_DE_UMA_FACTURA(codigoDaLoja, IdInterno, IdDocAGT, IdTipoDoc)
             ' InputBox shows the returned JSON in a text field that can be copied; whatever it
             ' returns is discarded.
             InputBox("RETORNO: ", "", jSON_DE_RETORNO, -1, -1)
