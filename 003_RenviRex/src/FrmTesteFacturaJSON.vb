@@ -10,7 +10,7 @@ Public Class FrmTesteFacturaJSON
 
         Dim codigoEmpresa As String = "AG"
         Dim codigoSerie As String = "FT"
-        Dim nomeFicheiroJSON As String = Torvalor.Ficheiro.LER_FICHEIRO("C:\Wimdows/factura001.json")
+        Dim conteudoJSON As String = Torvalor.Ficheiro.LER_FICHEIRO("C:\Wimdows/factura001.json")
 
         Dim prefixoTipoDocumento As String = "FT"
         Dim sufixoTipoDocumento As String = "01"
@@ -28,7 +28,7 @@ Public Class FrmTesteFacturaJSON
             Dim classeImprimir As New ImprimirFactura
             Dim dataSource As New List(Of ImprimirFactura)
 
-            dataSource = classeImprimir.LISTAR_APARTIR_DO_JSON(nomeFicheiroJSON, pastaPrincipal, 1, 1)
+            dataSource = classeImprimir.LISTAR_APARTIR_DO_JSON(conteudoJSON, pastaPrincipal, 1, 1)
 
             ReportViewer1.LocalReport.DataSources.Clear()
             ' Lets the report load images from paths outside the embedded resources.
