@@ -74,9 +74,9 @@ Public Class FrmMenuVendaSoSftware
     Private Sub IR_PARA_GERIR_CLIENTES()
         For Each tela As Control In panelSalaCentral.Controls.Cast(Of Control).ToList() : tela.Dispose() : Next
         panelSalaCentral.Controls.Clear()
-        Dim tela_de_vendas As New FzMenuClientes
-        tela_de_vendas.Dock = DockStyle.Fill
-        panelSalaCentral.Controls.Add(tela_de_vendas)
+        Dim tela_de_clientes As New FzMenuClientes
+        tela_de_clientes.Dock = DockStyle.Fill
+        panelSalaCentral.Controls.Add(tela_de_clientes)
     End Sub
 
     Private Sub CONTROLO_DE_CAIXA()
