@@ -80,9 +80,9 @@ Public Class FrmMenuVendaSoSftware
     End Sub
 
     Private Sub CONTROLO_DE_CAIXA()
-        Dim Codigocaixa As String = UCase(Navegacao.CodigoCaixaIndividual)
+        Dim CodigoDoCaixaIndividual As String = UCase(Navegacao.CodigoCaixaIndividual)
         ' Only the text "VAZIO", in any case, opens the dialog. An empty code does not.
-        If Codigocaixa = "VAZIO" Then
+        If CodigoDoCaixaIndividual = "VAZIO" Then
             IR_PARA_ABRIR_CAIXA()
         End If
     End Sub
