@@ -92,8 +92,7 @@ Public Class FrmMenuVendaSoSftware
     ''' before any of its values are shown.
     ''' </summary>
     Private Sub CARREGAR_DADOS_INICIAIS()
-        Dim codigo_loja As String = textoCodigoLoja.Text
-        Navegacao.INICIALIZAR_TUDO_MESMO(codigo_loja)
+        Navegacao.INICIALIZAR_TUDO_MESMO(textoCodigoLoja.Text)
         MOSTRAR_DADOS_DO_UTILIZADOR()
         ' Runs after the data is loaded. Shrinking the left container to the toolbar's own width
         ' (124 in the designer, against 219) gives the freed space to the docked central panel.
