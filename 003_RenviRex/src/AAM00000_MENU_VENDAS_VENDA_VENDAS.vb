@@ -65,8 +65,8 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
         Dim Empresa As String = "NOME EMPRESA: " & NomeEmpresa & vbCrLf
         Dim Caixa_iND As String = "CAIXA IND: " & CodigoCaixaIndividual & vbCrLf
         Dim Caixa As String = "CAIXA GERAL: " & Codigocaixa & vbCrLf
-        Dim DDD0 As String = "NOME: " & NomeDoUtilizador & vbCrLf
-        Dim DDD1 As String = "DIÁRIO: " & CodigoDiario & vbCrLf
+        Dim Nome As String = "NOME: " & NomeDoUtilizador & vbCrLf
+        Dim Diario As String = "DIÁRIO: " & CodigoDiario & vbCrLf
         Dim ANO As String = "ANO FISCAL: " & CodigoAnoEconomico & vbCrLf
         Dim MODULE_code As String = "MÓDULO: " & CodigoModulo & vbCrLf
         Dim CAE As String = "CAE RENDANIA: " & CaeRendania & vbCrLf
@@ -75,7 +75,7 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
         Dim parte_1 As String
         Dim parte_2 As String
 
-        parte_1 = USER + Empresa_id + Empresa + Loja + DDD1 + Caixa + Caixa_iND
+        parte_1 = USER + Empresa_id + Empresa + Loja + Diario + Caixa + Caixa_iND
         parte_2 = ANO + MODULE_code + CAE + CAE_AGT
 
         Dim total As String
