@@ -94,10 +94,10 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
         Dim cod_venda As String = "xxxx"
         Dim cod_licenca As String = "xxxx"
 
-        Dim TeleVendaSoftware As New FrmDetalheDaLicenca
-        TeleVendaSoftware.rodapeCodigoVenda.Text = cod_venda
-        TeleVendaSoftware.rodapeCodigoLicenca.Text = cod_licenca
-        TeleVendaSoftware.ShowDialog()
+        Dim DetalheDaLicenca As New FrmDetalheDaLicenca
+        DetalheDaLicenca.rodapeCodigoVenda.Text = cod_venda
+        DetalheDaLicenca.rodapeCodigoLicenca.Text = cod_licenca
+        DetalheDaLicenca.ShowDialog()
     End Sub
     Private Sub botaoAbrirCaixa_Click(sender As Object, e As EventArgs) Handles botaoAbrirCaixa.Click
         Dim cod_loja As String
@@ -186,9 +186,9 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
     End Sub
 
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
-        Dim TeleVendaSoftware As New FrmMenuVendaSoSftware
+        Dim MenuVendas As New FrmMenuVendaSoSftware
 
-        TeleVendaSoftware.ShowDialog()
+        MenuVendas.ShowDialog()
     End Sub
 
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
@@ -222,9 +222,9 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
 
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
 
-        Dim TeleVendaSoftware As New FrmTesteFacturaJSON
+        Dim TesteFactura As New FrmTesteFacturaJSON
 
-        TeleVendaSoftware.ShowDialog()
+        TesteFactura.ShowDialog()
     End Sub
 
     Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click
