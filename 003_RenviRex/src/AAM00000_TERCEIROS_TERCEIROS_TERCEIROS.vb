@@ -120,9 +120,9 @@ Public Class AAM00000_TERCEIROS_TERCEIROS_TERCEIROS
         For Each tela As Control In panelSalaCentral.Controls.Cast(Of Control).ToList() : tela.Dispose() : Next
         panelSalaCentral.Controls.Clear()
 
-        Dim telaServicosSegurador As New FzMenuClientes
-        telaServicosSegurador.Dock = DockStyle.Fill
-        panelSalaCentral.Controls.Add(telaServicosSegurador)
+        Dim telaDeClientes As New FzMenuClientes
+        telaDeClientes.Dock = DockStyle.Fill
+        panelSalaCentral.Controls.Add(telaDeClientes)
 
     End Sub
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
