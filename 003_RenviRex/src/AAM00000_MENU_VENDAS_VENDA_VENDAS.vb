@@ -65,8 +65,8 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
         Dim Empresa As String = "NOME EMPRESA: " & NomeEmpresa & vbCrLf
         Dim Caixa_iND As String = "CAIXA IND: " & CodigoCaixaIndividual & vbCrLf
         Dim Caixa As String = "CAIXA GERAL: " & Codigocaixa & vbCrLf
-        Dim DDD0 As String = "NOME: " & NomeDoUtilizador & vbCrLf
-        Dim DDD1 As String = "DIÁRIO: " & CodigoDiario & vbCrLf
+        Dim Nome As String = "NOME: " & NomeDoUtilizador & vbCrLf
+        Dim Diario As String = "DIÁRIO: " & CodigoDiario & vbCrLf
         Dim ANO As String = "ANO FISCAL: " & CodigoAnoEconomico & vbCrLf
         Dim MODULE_code As String = "MÓDULO: " & CodigoModulo & vbCrLf
         Dim CAE As String = "CAE RENDANIA: " & CaeRendania & vbCrLf
@@ -75,7 +75,7 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
         Dim parte_1 As String
         Dim parte_2 As String
 
-        parte_1 = USER + Empresa_id + Empresa + Loja + DDD1 + Caixa + Caixa_iND
+        parte_1 = USER + Empresa_id + Empresa + Loja + Diario + Caixa + Caixa_iND
         parte_2 = ANO + MODULE_code + CAE + CAE_AGT
 
         Dim total As String
@@ -94,10 +94,10 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
         Dim cod_venda As String = "xxxx"
         Dim cod_licenca As String = "xxxx"
 
-        Dim TeleVendaSoftware As New FrmDetalheDaLicenca
-        TeleVendaSoftware.rodapeCodigoVenda.Text = cod_venda
-        TeleVendaSoftware.rodapeCodigoLicenca.Text = cod_licenca
-        TeleVendaSoftware.ShowDialog()
+        Dim DetalheDaLicenca As New FrmDetalheDaLicenca
+        DetalheDaLicenca.rodapeCodigoVenda.Text = cod_venda
+        DetalheDaLicenca.rodapeCodigoLicenca.Text = cod_licenca
+        DetalheDaLicenca.ShowDialog()
     End Sub
     Private Sub botaoAbrirCaixa_Click(sender As Object, e As EventArgs) Handles botaoAbrirCaixa.Click
         Dim cod_loja As String
@@ -186,9 +186,9 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
     End Sub
 
     Private Sub Button12_Click(sender As Object, e As EventArgs) Handles Button12.Click
-        Dim TeleVendaSoftware As New FrmMenuVendaSoSftware
+        Dim MenuVendas As New FrmMenuVendaSoSftware
 
-        TeleVendaSoftware.ShowDialog()
+        MenuVendas.ShowDialog()
     End Sub
 
     Private Sub Button13_Click(sender As Object, e As EventArgs) Handles Button13.Click
@@ -222,9 +222,9 @@ Public Class AAM00000_MENU_VENDAS_VENDA_VENDAS
 
     Private Sub Button16_Click(sender As Object, e As EventArgs) Handles Button16.Click
 
-        Dim TeleVendaSoftware As New FrmTesteFacturaJSON
+        Dim TesteFactura As New FrmTesteFacturaJSON
 
-        TeleVendaSoftware.ShowDialog()
+        TesteFactura.ShowDialog()
     End Sub
 
     Private Sub Button18_Click(sender As Object, e As EventArgs) Handles Button18.Click

@@ -12,7 +12,7 @@ Public Class FacturaBancos
 
 
     Public Sub New(Json50 As String)
-        Dim aux = JArray.Parse(Json50)
+        Dim Linhas = JArray.Parse(Json50)
         Dim nums As New List(Of String)
         Dim CodigosNomes As New List(Of String)
         Dim NomesContas As New List(Of String)
@@ -21,7 +21,7 @@ Public Class FacturaBancos
 
         ' Each element must be a JSON object holding Apelido, ContaBancaria and Iban. Any other
         ' element fails the cast, and a missing key throws on ToString.
-        For Each itm As JObject In aux
+        For Each itm As JObject In Linhas
             nums.Add((nums.Count + 1).ToString)
             CodigosNomes.Add(itm("Apelido").ToString)
             NomesContas.Add(itm("ContaBancaria").ToString)
@@ -48,13 +48,13 @@ Public Class FacturaIsencoes
     Public Property TotalProdutosIsentos As String
 
     Public Sub New(Json50 As String)
-        Dim aux = JArray.Parse(Json50)
+        Dim Linhas = JArray.Parse(Json50)
         Dim Nums As New List(Of String)
         Dim CodigosMotivo As New List(Of String)
         Dim NomesMotivo As New List(Of String)
         Dim ComentariosMotivo As New List(Of String)
         Dim count As Integer = 0
-        For Each itm As JObject In aux
+        For Each itm As JObject In Linhas
             Dim CodigoColetado = itm("CodigosMotivo").ToString
             If CodigoColetado <> "IVA" Then
 
@@ -92,25 +92,19 @@ Public Class FacturaIVA
         ' set from whatever the lists hold, so invalid JSON yields empty columns instead of an
         ' exception.
         Try
-            Dim aux = JArray.Parse(Json50)
+            Dim Linhas = JArray.Parse(Json50)
 
-            For Each itm As JObject In aux
+            For Each itm As JObject In Linhas
                 descricoes.Add(itm("DescricaoIva").ToString)
                 Dim valorTaxa As String = itm("TaxaIva")
                 ' CDbl reads the text with the current thread culture, so the decimal separators
                 ' in the JSON must match that culture.
-                Dim taxa As Double = CDbl(valorTaxa)
                 ' Rates are shown as percentages, while bases and amounts are shown in kwanza.
-                Dim formatoT As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(taxa, False, "%", 4)
-                Taxas.Add(formatoT)
+                Taxas.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorTaxa), False, "%", 4))
                 Dim valorIncidencia As String = itm("IncidenciaIva")
-                Dim incidencia As Double = CDbl(valorIncidencia)
-                Dim formatoI As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(incidencia, False, "AOA", 4)
-                Incidencias.Add(formatoI)
+                Incidencias.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorIncidencia), False, "AOA", 4))
                 Dim valorValor As String = itm("ValorIva")
-                Dim valor As Double = CDbl(valorValor)
-                Dim formatoV As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(valor, False, "AOA", 4)
-                Valores.Add(formatoV)
+                Valores.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorValor), False, "AOA", 4))
             Next
 
         Catch ex As Exception
@@ -138,20 +132,18 @@ Public Class FacturaPagamentos
 
         ' Unlike FacturaIVA, nothing is caught here. Invalid JSON or a non-numeric Valor throws
         ' out of the constructor.
-        Dim aux = JArray.Parse(Json50)
+        Dim Linhas = JArray.Parse(Json50)
         Dim nums As New List(Of String)
         Dim CodigoFormaPagamentos As New List(Of String)
         Dim NomeFormas As New List(Of String)
         Dim Valores As New List(Of String)
 
-        For Each itm As JObject In aux
+        For Each itm As JObject In Linhas
             nums.Add(itm("Numeracao").ToString)
             CodigoFormaPagamentos.Add(itm("CodigoFormaPagamento").ToString)
             NomeFormas.Add(itm("NomeForma").ToString)
             Dim valor As String = itm("Valor")
-            Dim valorNumeros As Double = CDbl(valor)
-            Dim valorString = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(valorNumeros, False, "AOA", 4)
-            Valores.Add(valorString)
+            Valores.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valor), False, "AOA", 4))
         Next
 
         Me.Numeracao = String.Join(vbNewLine, nums)
@@ -178,28 +170,22 @@ Public Class FacturaRetencoes
 
     Public Sub New(Json50 As String)
 
-        Dim aux = JArray.Parse(Json50)
+        Dim Linhas = JArray.Parse(Json50)
 
         Dim DescricaoIpu As New List(Of String)
         Dim TaxaIpu As New List(Of String)
         Dim IncidenciaIpu As New List(Of String)
         Dim ValorIpu As New List(Of String)
 
-        For Each itm As JObject In aux
+        For Each itm As JObject In Linhas
             DescricaoIpu.Add(itm("DescricaoIpu").ToString)
 
             Dim valorTaxa As String = itm("TaxaIpu")
-            Dim taxa As Double = CDbl(valorTaxa)
-            Dim formatoT As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(taxa, False, "%", 4)
-            TaxaIpu.Add(formatoT)
+            TaxaIpu.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorTaxa), False, "%", 4))
             Dim valorIncidencia As String = itm("IncidenciaIpu")
-            Dim incidencia As Double = CDbl(valorIncidencia)
-            Dim formatoI As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(incidencia, False, "AOA", 4)
-            IncidenciaIpu.Add(formatoI)
+            IncidenciaIpu.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorIncidencia), False, "AOA", 4))
             Dim valorValor As String = itm("ValorIpu")
-            Dim valor As Double = CDbl(valorValor)
-            Dim formatoV As String = Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(valor, False, "AOA", 4)
-            ValorIpu.Add(formatoV)
+            ValorIpu.Add(Torvalor.Converter.COLOCAR_NO_FORMATO_CLIENTE(CDbl(valorValor), False, "AOA", 4))
         Next
 
         Me.DescricaoIpu = String.Join(vbNewLine, DescricaoIpu)

@@ -42,15 +42,15 @@ Public Class FrmClientes
         Dim CriterioOpcionalDePesquisa As String = IdProvincia50
         Dim CriterioOpcional2 As String = "Vazio"
 
-        Dim MinhaListaDeProvincias As New List(Of ClasseParaComboBoxNivel1)
-        MinhaListaDeProvincias = ClasseParaComboBoxNivel1.LISTAR_NORMAL(NomeTabela, NomeColunaParaOCombobBox, NomeColunaParaPesquisa, NomeColunaParaPesquisaOpcional, CriterioOpcionalDePesquisa, CriterioOpcional2, CriterioOpcional2)
+        Dim MinhaListaDeMunicipios As New List(Of ClasseParaComboBoxNivel1)
+        MinhaListaDeMunicipios = ClasseParaComboBoxNivel1.LISTAR_NORMAL(NomeTabela, NomeColunaParaOCombobBox, NomeColunaParaPesquisa, NomeColunaParaPesquisaOpcional, CriterioOpcionalDePesquisa, CriterioOpcional2, CriterioOpcional2)
         comboMunicipio.Items.Clear()
         Dim contador As Integer = 0
-        For Each Provincia In MinhaListaDeProvincias
+        For Each Municipio In MinhaListaDeMunicipios
             contador += 1
-            Dim codigoDaProvincia As String = Provincia.Codigo
-            Dim NomeDaProvincia As String = Provincia.Nome
-            comboMunicipio.Items.Add(NomeDaProvincia)
+            Dim codigoDoMunicipio As String = Municipio.Codigo
+            Dim NomeDoMunicipio As String = Municipio.Nome
+            comboMunicipio.Items.Add(NomeDoMunicipio)
         Next
     End Sub
     ''' <summary>
@@ -65,14 +65,14 @@ Public Class FrmClientes
         Dim NomeColunaParaPesquisaOpcional2 As String = "CodigoEmpresaNasCategoriasDeClientes "
         Dim CriterioOpcional200 As String = CodigoEmpresaLogada
 
-        Dim MinhaListaDeProvincias As New List(Of ClasseParaComboBoxNivel1)
-        MinhaListaDeProvincias = ClasseParaComboBoxNivel1.LISTAR_NORMAL(NomeTabela, NomeColunaParaOCombobBox, NomeColunaParaPesquisa, NomeColunaParaPesquisaOpcional, CriterioOpcionalDePesquisa, NomeColunaParaPesquisaOpcional2, CriterioOpcional200)
+        Dim MinhaListaDeCategorias As New List(Of ClasseParaComboBoxNivel1)
+        MinhaListaDeCategorias = ClasseParaComboBoxNivel1.LISTAR_NORMAL(NomeTabela, NomeColunaParaOCombobBox, NomeColunaParaPesquisa, NomeColunaParaPesquisaOpcional, CriterioOpcionalDePesquisa, NomeColunaParaPesquisaOpcional2, CriterioOpcional200)
         comboCategoria.Items.Clear()
         Dim contador As Integer = 0
-        For Each Provincia In MinhaListaDeProvincias
+        For Each Categoria In MinhaListaDeCategorias
             contador += 1
-            Dim codigoDaCategoria As String = Provincia.Codigo
-            Dim NomeDaCategoria As String = Provincia.Nome
+            Dim codigoDaCategoria As String = Categoria.Codigo
+            Dim NomeDaCategoria As String = Categoria.Nome
             comboCategoria.Items.Add(NomeDaCategoria)
         Next
     End Sub
@@ -86,7 +86,7 @@ Public Class FrmClientes
             ' The row counter is display only. The client code goes into the hidden second column.
             Dim ContadorString As String = Torvalor.Converter.Converter_Numero_inteiro_em_String_e_definir_o_Comprimento(Contador, 3)
             Dim codigoDocliente As String = MinhaLinha.CodigoCliente
-            Dim N0me As String = MinhaLinha.NomeCliente
+            Dim Nome As String = MinhaLinha.NomeCliente
             Dim NIF As String = MinhaLinha.NifCliente
             Dim Telefone As String = MinhaLinha.TelefoneCliente1
             ' The second phone number is appended only when it is longer than 5 characters, for
@@ -95,7 +95,7 @@ Public Class FrmClientes
                 Telefone = MinhaLinha.TelefoneCliente1 + "/" + MinhaLinha.TelefoneCliente2
             End If
             Dim eSTADO As String = MinhaLinha.EstadoDeActivoPT
-            tabelaDeClientes.Rows.Add(ContadorString, codigoDocliente, N0me, NIF, Telefone, eSTADO)
+            tabelaDeClientes.Rows.Add(ContadorString, codigoDocliente, Nome, NIF, Telefone, eSTADO)
         Next
         ' With no row selected, editar does nothing until the user picks a row.
         tabelaDeClientes.ClearSelection()
@@ -149,7 +149,7 @@ Public Class FrmClientes
         Dim Nome As String = textoNome.Text
         ' This is the local clock formatted with the current culture. It is used for both the
         ' registration date and the first purchase date.
-        Dim DataDoServidor As String = Now()
+        Dim DataAtual As String = Now()
         ' Empty or non-numeric credit limit text counts as 0, as in FrmCliente.
         Dim LimitedeCredito As Double = If(IsNumeric(textoLimiteCredito.Text), CDbl(textoLimiteCredito.Text), 0)
         Dim RuaCliente As String = textoRua.Text
@@ -199,11 +199,11 @@ Public Class FrmClientes
         NovoCliente.NumeroComprasDeServicos = If(ClienteLido Is Nothing, "0", ClienteLido.NumeroComprasDeServicos)
         NovoCliente.VolumeDeComprasDeProdutos = If(ClienteLido Is Nothing, "0", ClienteLido.VolumeDeComprasDeProdutos)
         NovoCliente.VolumeDeComprasDeServicos = If(ClienteLido Is Nothing, "0", ClienteLido.VolumeDeComprasDeServicos)
-        NovoCliente.DataDaPrimeiraCompraCliente = If(ClienteLido Is Nothing, DataDoServidor, ClienteLido.DataDaPrimeiraCompraCliente)
+        NovoCliente.DataDaPrimeiraCompraCliente = If(ClienteLido Is Nothing, DataAtual, ClienteLido.DataDaPrimeiraCompraCliente)
         NovoCliente.DataDaUltimaCompraCliente = If(ClienteLido Is Nothing, "0", ClienteLido.DataDaUltimaCompraCliente)
         NovoCliente.SaldoContacorrenteCliente = If(ClienteLido Is Nothing, "0", ClienteLido.SaldoContacorrenteCliente)
         NovoCliente.CanalDeNotificacaoCliente = comboCanalNotificacao.Text
-        NovoCliente.DataRegistoCliente = If(ClienteLido Is Nothing, DataDoServidor, ClienteLido.DataRegistoCliente)
+        NovoCliente.DataRegistoCliente = If(ClienteLido Is Nothing, DataAtual, ClienteLido.DataRegistoCliente)
         NovoCliente.EstadoDeActivoDocliente = "Activo"
 
         'Envio por API
@@ -254,9 +254,9 @@ Public Class FrmClientes
     ''' True shows the edit panel and hides the top toolbar, so New, Edit, Delete and Close cannot
     ''' be used while editing. False reverses this.
     ''' </summary>
-    Private Sub MOSTRAR_ESCONDER_FORMULARIO(ByVal Codigo50 As Boolean)
-        painelTabelacadastro.Visible = Codigo50
-        painelTopo.Visible = Not Codigo50
+    Private Sub MOSTRAR_ESCONDER_FORMULARIO(ByVal Mostrar50 As Boolean)
+        painelTabelacadastro.Visible = Mostrar50
+        painelTopo.Visible = Not Mostrar50
     End Sub
     ''' <summary>
     ''' Only the name and NIF are cleared. Other fields and the status bar codes carry over from

@@ -74,15 +74,15 @@ Public Class FrmMenuVendaSoSftware
     Private Sub IR_PARA_GERIR_CLIENTES()
         For Each tela As Control In panelSalaCentral.Controls.Cast(Of Control).ToList() : tela.Dispose() : Next
         panelSalaCentral.Controls.Clear()
-        Dim tela_de_vendas As New FzMenuClientes
-        tela_de_vendas.Dock = DockStyle.Fill
-        panelSalaCentral.Controls.Add(tela_de_vendas)
+        Dim tela_de_clientes As New FzMenuClientes
+        tela_de_clientes.Dock = DockStyle.Fill
+        panelSalaCentral.Controls.Add(tela_de_clientes)
     End Sub
 
     Private Sub CONTROLO_DE_CAIXA()
-        Dim Codigocaixa As String = UCase(Navegacao.CodigoCaixaIndividual)
+        Dim CodigoDoCaixaIndividual As String = UCase(Navegacao.CodigoCaixaIndividual)
         ' Only the text "VAZIO", in any case, opens the dialog. An empty code does not.
-        If Codigocaixa = "VAZIO" Then
+        If CodigoDoCaixaIndividual = "VAZIO" Then
             IR_PARA_ABRIR_CAIXA()
         End If
     End Sub
@@ -92,8 +92,7 @@ Public Class FrmMenuVendaSoSftware
     ''' before any of its values are shown.
     ''' </summary>
     Private Sub CARREGAR_DADOS_INICIAIS()
-        Dim codigo_loja As String = textoCodigoLoja.Text
-        Navegacao.INICIALIZAR_TUDO_MESMO(codigo_loja)
+        Navegacao.INICIALIZAR_TUDO_MESMO(textoCodigoLoja.Text)
         MOSTRAR_DADOS_DO_UTILIZADOR()
         ' Runs after the data is loaded. Shrinking the left container to the toolbar's own width
         ' (124 in the designer, against 219) gives the freed space to the docked central panel.

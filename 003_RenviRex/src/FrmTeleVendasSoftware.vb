@@ -236,34 +236,29 @@ Public Class FrmTeleVendasSoftware
                 Dim CodigoDaVenda As String = RespostaObjectoDeVenda.CodigoVenda
                 Dim CodigoVendaAGT As String = RespostaObjectoDeVenda.CodigoVendaAGT
 
-                ' The series is taken as the first two characters of the AGT code. Left returns a
-                ' shorter code unchanged.
-                Dim SerieFacturaAGT As String = Microsoft.VisualBasic.Left(CodigoVendaAGT, 2)
-                ModuloImpirirFactura.IMPRIMIR_DOCUMENTO_DE_VENDA(CodigoDaVenda, CodigoVendaAGT, SerieFacturaAGT)
+                ' The document type is taken as the first two characters of the AGT code ("FT" of
+                ' "FT 2026/1"). Left returns a shorter code unchanged.
+                Dim TipoDoDocumento As String = Microsoft.VisualBasic.Left(CodigoVendaAGT, 2)
+                ModuloImpirirFactura.IMPRIMIR_DOCUMENTO_DE_VENDA(CodigoDaVenda, CodigoVendaAGT, TipoDoDocumento)
                 ' The form closes only after printing. On failure it stays open so the operator
                 ' can try again.
                 Me.Close()
 
             Else
 
-                Dim MensagemDeRegistoDeClienteEErro As String =
-                "FALHA AO GRAVAR OS DADOS"
-                MessageBox.Show(MensagemDeRegistoDeClienteEErro, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                MessageBox.Show("FALHA AO GRAVAR OS DADOS", "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
             End If
 
         Else
 
-            Dim MensagemDeRegistoDeClienteEErro As String =
+            Dim MensagemDeErro As String =
                 "ATENÇÃO!" & vbCrLf & vbCrLf
 
-            Dim MensagemDeRegistoDeClienteEErro2 As String =
+            Dim MensagemDeErro2 As String =
                 "O VALOR ENTREGUE É ISUFICIENTE!"
 
-            Dim MensagemDeRegistoDeClienteEErro3 As String =
-                MensagemDeRegistoDeClienteEErro & MensagemDeRegistoDeClienteEErro2
-
-            MessageBox.Show(MensagemDeRegistoDeClienteEErro3, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            MessageBox.Show(MensagemDeErro & MensagemDeErro2, "Jalnevan/Notificação", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         End If
 
@@ -308,10 +303,9 @@ Public Class FrmTeleVendasSoftware
     Private Sub comboProduto_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboProduto.SelectedIndexChanged
 
         Dim NomeDoProduto As String = comboProduto.Text
-        Dim ProjectoFonte As String = NomeDoProduto
 
         Dim produto As New ProdutoResumoParaTelaDevenda
-        produto = ProdutoResumoParaTelaDevenda.BUSCAR_PRODUTO_POR_CODIGO(ProjectoFonte, NomeDoProduto)
+        produto = ProdutoResumoParaTelaDevenda.BUSCAR_PRODUTO_POR_NOME(NomeDoProduto, NomeDoProduto)
 
         Dim PrecoDoProduto As Double = produto.PrecoDeVendaActual
         Dim DescontoPromocional As Double = produto.DescontoDePromocaoDoProduto
@@ -340,10 +334,10 @@ Public Class FrmTeleVendasSoftware
         Dim DiasDeLicenciamento As String = CStr(365)
         Dim SubTotal As Double = PrecoDoProduto - ValorDoDesconto
 
-        Dim ValorDoImposto As Double = produto.TaxaDoImpostoDoProduto
+        Dim TaxaDoImposto As Double = produto.TaxaDoImpostoDoProduto
         ' Tax is charged on the discounted price. For example, price 1000 with a 10% discount
         ' gives 900; 14% tax adds 126, for a total of 1026.
-        Dim Imposto As Double = (SubTotal * ValorDoImposto) / 100
+        Dim Imposto As Double = (SubTotal * TaxaDoImposto) / 100
         Dim Total As Double = SubTotal + Imposto
         Dim Quantidade As Integer = 1
         Dim TotalDaLinha As Double = Total * Quantidade
@@ -368,10 +362,9 @@ Public Class FrmTeleVendasSoftware
     Private Sub comboCliente_SelectedIndexChanged(sender As Object, e As EventArgs) Handles comboCliente.SelectedIndexChanged
 
         Dim NomeDoCliente As String = comboCliente.Text
-        Dim ProjectoFonte As String = NomeDoCliente
 
         Dim cliente As New ClienteResumoParaTelaDeVenda
-        cliente = ClienteResumoParaTelaDeVenda.BUSCAR_PRODUTO_POR_CODIGO(ProjectoFonte, NomeDoCliente)
+        cliente = ClienteResumoParaTelaDeVenda.BUSCAR_CLIENTE_POR_NOME(NomeDoCliente, NomeDoCliente)
 
         legendaNifCliente.Text = cliente.ContribuinteCliente
         rodapeCodigoCliente.Text = cliente.CodigoCliente
