@@ -6,23 +6,17 @@ Public Class MeuMes
 
     Sub New(Ano50 As Integer, Mes50 As Integer)
 
-        Dim AXX As Date = ObterPrimeiroDiaDoMes(Mes50, Ano50)
-        Dim BXX As Date = ObterUltimoDiaDoMes(Mes50, Ano50)
-
-        PrimeiroDIA = AXX
-        UltimoDIA = BXX
+        PrimeiroDIA = ObterPrimeiroDiaDoMes(Mes50, Ano50)
+        UltimoDIA = ObterUltimoDiaDoMes(Mes50, Ano50)
         NomeDoMes = Ngonde.BUSCAR_NOME_APARTIR_DO_NUMERO(Mes50)
 
     End Sub
     Private Function ObterPrimeiroDiaDoMes(mes As Integer, ano As Integer) As Date
-        Dim primeiroDia As Date = New Date(ano, mes, 1)
-        Return primeiroDia
+        Return New Date(ano, mes, 1)
     End Function
     Private Function ObterUltimoDiaDoMes(mes As Integer, ano As Integer) As Date
         Dim ultimoDia As Integer = Date.DaysInMonth(ano, mes)
-        Dim ultimoDiaDate As Date = New Date(ano, mes, ultimoDia)
-
-        Return ultimoDiaDate
+        Return New Date(ano, mes, ultimoDia)
     End Function
 
 End Class
