@@ -4,8 +4,7 @@ Public Class Temporizador
         Dim DataTuda As New List(Of DateTime)
         For A = 1 To 31
             Try
-                Dim PrimeiroDia As DateTime = New DateTime(Ano50, Mes50, A)
-                DataTuda.Add(PrimeiroDia)
+                DataTuda.Add(New DateTime(Ano50, Mes50, A))
             Catch ex As Exception
 
             End Try
