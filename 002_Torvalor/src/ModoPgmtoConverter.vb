@@ -25,8 +25,7 @@ Public Class ModoPgmtoConverter
                 Texto_XML.DocumentElement.AppendChild(novoLINHA)
             End If
         Next
-        Dim Preferences As Object = Texto_XML.InnerXml
-        Return Preferences
+        Return Texto_XML.InnerXml
     End Function
 
     Public Shared Function DE_GRID_PARA_XML_E_TOTAL(Tabela As DataGridView) As FormaDePgmtDaFacturaresumo
@@ -62,9 +61,9 @@ Public Class ModoPgmtoConverter
                 TotalGeral = TotalGeral + Valor
             End If
         Next
-        Dim Preferences As Object = Texto_XML.InnerXml
+        Dim Formas_em_XML As Object = Texto_XML.InnerXml
         Dim Manipulador_daResumo As New FormaDePgmtDaFacturaresumo
-        Manipulador_daResumo.Texto = Preferences
+        Manipulador_daResumo.Texto = Formas_em_XML
         Manipulador_daResumo.Valor_Caixa = TotalCaixa
         Manipulador_daResumo.Valor_Banco = TotalBanco
         Manipulador_daResumo.Valor_a_prazo = TotalPrazo
@@ -73,7 +72,7 @@ Public Class ModoPgmtoConverter
     End Function
 
     Public Shared Function DE_NUMEROS_PARA_XML_E_TOTAIS(Nome_da_Forma50 As String, Codigo_da_Forma50 As String, Conta50 As String, Valor50 As Double) As FormaDePgmtDaFacturaresumo
-        Dim Preferences As Object = "<FormasdePagamento>" &
+        Dim Formas_em_XML As Object = "<FormasdePagamento>" &
             "<Forma>" &
             "<Codigo>" & Security.SecurityElement.Escape(Codigo_da_Forma50) & "</Codigo>" &
             "<Nome>" & Security.SecurityElement.Escape(Nome_da_Forma50) & "</Nome>" &
@@ -93,7 +92,7 @@ Public Class ModoPgmtoConverter
         End If
 
         Dim Manipulador_daResumo As New FormaDePgmtDaFacturaresumo
-        Manipulador_daResumo.Texto = Preferences
+        Manipulador_daResumo.Texto = Formas_em_XML
         Manipulador_daResumo.Valor_Caixa = TotalCaixa
         Manipulador_daResumo.Valor_Banco = TotalBanco
         Manipulador_daResumo.Valor_a_prazo = TotalPrazo
