@@ -122,10 +122,8 @@ Public Class FotografiaBD
             Return Imagem50
 
         Catch ex As Exception
-            Dim Bitmap50 As Bitmap
             ' If 100Foto.png is also missing, this New Bitmap throws out of the function.
-            Bitmap50 = New Bitmap(Application.StartupPath & "/100Foto.png")
-            Return Bitmap50
+            Return New Bitmap(Application.StartupPath & "/100Foto.png")
         Finally
             If Conexao50 IsNot Nothing Then Conexao50.Close()
         End Try
@@ -204,9 +202,7 @@ Public Class FotografiaBD
             Return Imagem50
 
         Catch ex As Exception
-            Dim Bitmap50 As Bitmap
-            Bitmap50 = New Bitmap(Application.StartupPath & "/100Foto.png")
-            Return Bitmap50
+            Return New Bitmap(Application.StartupPath & "/100Foto.png")
         Finally
             If Conexao50 IsNot Nothing Then Conexao50.Close()
         End Try
