@@ -61,11 +61,7 @@ Public Class Fotografia
         Janela.Filter = "Arquivos de Imagem|*.jpg; *.jpeg; *.png; *.gif; *.tif"
         '#####################################################
         If Janela.ShowDialog = Windows.Forms.DialogResult.OK Then
-            Dim Caminho As String
-            Caminho = Janela.FileName()
-            Dim mAPA As Bitmap
-            mAPA = New Bitmap(Caminho)
-            Quadro.Image = mAPA
+            Quadro.Image = New Bitmap(Janela.FileName())
         Else
             MessageBox.Show("A operação foi cancelada!", "Relato: Operação cancelada pelo usuário")
         End If
