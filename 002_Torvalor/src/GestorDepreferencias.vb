@@ -65,7 +65,7 @@ Public Class GestorDepreferencias
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
-        Dim ResultadoStr As Integer
+        Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
         Mconn = String_de_conexao_local50
@@ -82,9 +82,9 @@ Public Class GestorDepreferencias
         ' The reader returns no rows for an UPDATE; RecordsAffected carries the count of changed
         ' rows.
         Resultado = ObjComando.ExecuteReader
-        ResultadoStr = Resultado.RecordsAffected
+        Registos_Alterados = Resultado.RecordsAffected
         ObjConexao.Close()
-        If ResultadoStr >= 1 Then
+        If Registos_Alterados >= 1 Then
             resultado1 = True
         End If
         Return resultado1
@@ -103,7 +103,7 @@ Public Class GestorDepreferencias
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
-        Dim ResultadoStr As Integer
+        Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
         Mconn = String_de_conexao_local50
@@ -117,9 +117,9 @@ Public Class GestorDepreferencias
         ObjComando.Parameters.AddWithValue("?", Novo_Valor50)
         ObjComando.Parameters.AddWithValue("?", Nome_da_Constante50 & "")
         Resultado = ObjComando.ExecuteReader
-        ResultadoStr = Resultado.RecordsAffected
+        Registos_Alterados = Resultado.RecordsAffected
         ObjConexao.Close()
-        If ResultadoStr >= 1 Then
+        If Registos_Alterados >= 1 Then
             resultado1 = True
         End If
         Return resultado1
@@ -279,7 +279,7 @@ Public Class GestorDepreferencias
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
-        Dim ResultadoStr As Integer
+        Dim Registos_Alterados As Integer
         Mconn = String_de_conexao_local50
 
         ObjConexao.ConnectionString = (Mconn)
@@ -291,9 +291,9 @@ Public Class GestorDepreferencias
         ObjComando.Parameters.AddWithValue("?", Novo_Valor50)
         ObjComando.Parameters.AddWithValue("?", Nome_da_Constante50 & "")
         Resultado = ObjComando.ExecuteReader
-        ResultadoStr = Resultado.RecordsAffected
+        Registos_Alterados = Resultado.RecordsAffected
         ObjConexao.Close()
-        If ResultadoStr >= 1 Then
+        If Registos_Alterados >= 1 Then
             Return True
         Else
             Return False
@@ -314,7 +314,7 @@ Public Class GestorDepreferencias
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
-        Dim ResultadoStr As Integer
+        Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
         Mconn = String_de_conexao_local50
@@ -329,9 +329,9 @@ Public Class GestorDepreferencias
         ObjComando.Parameters.AddWithValue("?", Novo_Valor50 & "")
         ObjComando.Parameters.AddWithValue("?", Nome_da_Constante50 & "")
         Resultado = ObjComando.ExecuteReader
-        ResultadoStr = Resultado.RecordsAffected
+        Registos_Alterados = Resultado.RecordsAffected
         ObjConexao.Close()
-        If ResultadoStr >= 1 Then
+        If Registos_Alterados >= 1 Then
             resultado1 = True
         End If
         Return resultado1
@@ -350,7 +350,7 @@ Public Class GestorDepreferencias
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
-        Dim ResultadoStr As Integer
+        Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
         Mconn = String_de_conexao_local50
@@ -364,9 +364,9 @@ Public Class GestorDepreferencias
         ObjComando.Parameters.AddWithValue("?", Novo_Valor50 & "")
         ObjComando.Parameters.AddWithValue("?", Nome_grupo50 & "")
         Resultado = ObjComando.ExecuteReader
-        ResultadoStr = Resultado.RecordsAffected
+        Registos_Alterados = Resultado.RecordsAffected
         ObjConexao.Close()
-        If ResultadoStr >= 1 Then
+        If Registos_Alterados >= 1 Then
             resultado1 = True
         End If
         Return resultado1
@@ -388,7 +388,7 @@ Public Class GestorDepreferencias
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
-        Dim ResultadoStr As Integer
+        Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
         Mconn = String_de_conexao_local50
@@ -402,9 +402,9 @@ Public Class GestorDepreferencias
         ObjComando.Parameters.AddWithValue("?", CStr(Novo_Valor50 & ""))
         ObjComando.Parameters.AddWithValue("?", Nome_da_Constante50 & "")
         Resultado = ObjComando.ExecuteReader
-        ResultadoStr = Resultado.RecordsAffected
+        Registos_Alterados = Resultado.RecordsAffected
         ObjConexao.Close()
-        If ResultadoStr >= 1 Then
+        If Registos_Alterados >= 1 Then
             resultado1 = True
         End If
         Return resultado1
@@ -423,7 +423,7 @@ Public Class GestorDepreferencias
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
-        Dim ResultadoStr As Integer
+        Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
         Mconn = String_de_conexao_local50
@@ -437,9 +437,9 @@ Public Class GestorDepreferencias
         ObjComando.Parameters.AddWithValue("?", CStr(Novo_Valor50 & ""))
         ObjComando.Parameters.AddWithValue("?", Nome_grupo50 & "")
         Resultado = ObjComando.ExecuteReader
-        ResultadoStr = Resultado.RecordsAffected
+        Registos_Alterados = Resultado.RecordsAffected
         ObjConexao.Close()
-        If ResultadoStr >= 1 Then
+        If Registos_Alterados >= 1 Then
             resultado1 = True
         End If
         Return resultado1
@@ -458,7 +458,7 @@ Public Class GestorDepreferencias
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
-        Dim ResultadoStr As Integer
+        Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
         Mconn = String_de_conexao_local50
@@ -470,9 +470,9 @@ Public Class GestorDepreferencias
         ObjComando.CommandType = CommandType.Text
         ObjComando.Connection = ObjConexao
         Resultado = ObjComando.ExecuteReader
-        ResultadoStr = Resultado.RecordsAffected
+        Registos_Alterados = Resultado.RecordsAffected
         ObjConexao.Close()
-        If ResultadoStr >= 1 Then
+        If Registos_Alterados >= 1 Then
             resultado1 = True
         End If
         Return resultado1
@@ -487,7 +487,7 @@ Public Class GestorDepreferencias
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
-        Dim ResultadoStr As Integer
+        Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
         Mconn = String_de_conexao_local50
@@ -499,9 +499,9 @@ Public Class GestorDepreferencias
         ObjComando.CommandType = CommandType.Text
         ObjComando.Connection = ObjConexao
         Resultado = ObjComando.ExecuteReader
-        ResultadoStr = Resultado.RecordsAffected
+        Registos_Alterados = Resultado.RecordsAffected
         ObjConexao.Close()
-        If ResultadoStr >= 1 Then
+        If Registos_Alterados >= 1 Then
             resultado1 = True
         End If
         Return resultado1
