@@ -17,15 +17,13 @@ Public Class GestorDepreferencias
     Public Shared Function BUSCAR_VALO_DE_UMA_PREFERENCIA_DOUBLE(ByVal String_de_conexao_local50 As String, ByVal Nome_da_Preferencia50 As String) As Double
         ' Reads Valor from tb00PreferenciasGerais for the given Nome. The name must exist: if no
         ' row matches, Read finds nothing and GetDouble throws.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Resultado As OleDbDataReader
         Dim Registo_final As Double
         Dim Numero_Registros1 As Integer
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "SELECT Valor FROM tb00PreferenciasGerais where Nome = ?"
         vSql = vSql
@@ -61,16 +59,14 @@ Public Class GestorDepreferencias
         ' Writes to tb00PreferenciasGerais, the same table the Double reader uses. It returns True
         ' when at least one row changed and False when no row has that name; no new row is
         ' created.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "UPDATE tb00PreferenciasGerais SET Valor= ? where Nome = ?"
         ObjComando.CommandText = vSql
@@ -99,16 +95,14 @@ Public Class GestorDepreferencias
     Public Shared Function ACTUALIZAR_PREFERENCIA_Inteiras(ByVal String_de_conexao_local50 As String, ByVal Nome_da_Constante50 As String, ByVal Novo_Valor50 As Integer) As Boolean
         ' Writes to tbConfVariveisInteiras, the table BUSCAR_VALO_DE_UMA_PREFERENCIA_INTEIRAS
         ' reads. It returns True only if at least one row with that Nome was changed.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "UPDATE tbConfVariveisInteiras SET Valor= ? where Nome = ?"
         ObjComando.CommandText = vSql
@@ -133,15 +127,13 @@ Public Class GestorDepreferencias
     Public Shared Function BUSCAR_VALO_DE_UMA_PREFERENCIA_Booleana(ByVal String_de_conexao_local50 As String, ByVal Nome_da_Preferencia50 As String) As Boolean
         ' Reads from tbConfVariveisBoleanas, the table ACTUALIZAR_PREFERENCIA_booleana writes. The
         ' name must exist, or GetBoolean throws after an empty Read.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Resultado As OleDbDataReader
         Dim Registo_final As String
         Dim Numero_Registros1 As Integer
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "SELECT Valor FROM tbConfVariveisBoleanas where Nome = ?"
         vSql = vSql
@@ -169,15 +161,13 @@ Public Class GestorDepreferencias
     Public Shared Function BUSCAR_VALO_DE_UMA_PREFERENCIA_STRING(ByVal String_de_conexao_local50 As String, ByVal Nome_da_Preferencia50 As String) As String
         ' Reads from tbConfVariaveisstring. The row must exist and its Valor must not be Null,
         ' because GetString throws on DBNull.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Resultado As OleDbDataReader
         Dim Registo_final As String
         Dim Numero_Registros1 As Integer
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "SELECT Valor FROM tbConfVariaveisstring where Nome = ?"
         vSql = vSql
@@ -204,15 +194,13 @@ Public Class GestorDepreferencias
         ' Reads from tbConfVariaveisStringRich, the table ACTUALIZAR_PREFERENCIA_STRING_BIG
         ' writes. The raw field is returned unconverted, so a Null Valor comes back as
         ' DBNull.Value and callers must check for it.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Resultado As OleDbDataReader
         Dim Registo_final As System.Object
         Dim Numero_Registros1 As Integer
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "SELECT Valor FROM tbConfVariaveisStringRich where Nome = ?"
         vSql = vSql
@@ -238,15 +226,13 @@ Public Class GestorDepreferencias
     Public Shared Function BUSCAR_VALO_DE_UMA_PREFERENCIA_INTEIRAS(ByVal String_de_conexao_local50 As String, ByVal Nome_da_Preferencia50 As String) As Integer
         ' Reads from tbConfVariveisInteiras. GetInt32 does not convert, so Valor must be a 32-bit
         ' (Access Long Integer) field.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Resultado As OleDbDataReader
         Dim Registo_final As Integer
         Dim Numero_Registros1 As Integer
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "SELECT Valor FROM tbConfVariveisInteiras where Nome = ?"
         vSql = vSql
@@ -275,14 +261,12 @@ Public Class GestorDepreferencias
     Public Shared Function ACTUALIZAR_PREFERENCIA_booleana(ByVal String_de_conexao_local50 As String, ByVal Nome_da_Constante50 As String, ByVal Novo_Valor50 As Boolean) As Boolean
         ' Writes to tbConfVariveisBoleanas. It returns True when at least one row with that Nome
         ' changed and False otherwise.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Registos_Alterados As Integer
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "UPDATE tbConfVariveisBoleanas SET Valor= ? where Nome = ?"
         ObjComando.CommandText = vSql
@@ -310,16 +294,14 @@ Public Class GestorDepreferencias
     Public Shared Function ACTUALIZAR_PREFERENCIA_STRING(ByVal String_de_conexao_local50 As String, ByVal Nome_da_Constante50 As String, ByVal Novo_Valor50 As String) As Boolean
         ' Writes one named row of tbConfVariaveisstring. It returns False when the name is not
         ' present.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "UPDATE tbConfVariaveisstring SET Valor= ? where Nome = ?"
         ObjComando.CommandText = vSql
@@ -346,16 +328,14 @@ Public Class GestorDepreferencias
     Public Shared Function ZERRAR_GRUPO_DE_PREFERENCIAS_STRING(ByVal String_de_conexao_local50 As String, ByVal Nome_grupo50 As String, ByVal Novo_Valor50 As String) As Boolean
         ' Sets every row of tbConfVariaveisstring whose Grupo matches, keyed by Grupo instead of
         ' Nome. An unknown group changes nothing and returns False.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "UPDATE tbConfVariaveisstring SET Valor= ? where Grupo = ?"
         ObjComando.CommandText = vSql
@@ -384,16 +364,14 @@ Public Class GestorDepreferencias
         ' Stores any object as text in tbConfVariaveisStringRich. The & "" conversion uses the
         ' current culture, so a Double 2.5 is stored as "2,5" under a Portuguese locale, and
         ' Nothing becomes "".
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "UPDATE tbConfVariaveisStringRich SET Valor= ? where Nome = ?"
         ObjComando.CommandText = vSql
@@ -419,16 +397,14 @@ Public Class GestorDepreferencias
     Public Shared Function ZERRAR_PREFERENCIAS_BIG(ByVal String_de_conexao_local50 As String, ByVal Nome_grupo50 As String, ByVal Novo_Valor50 As Object) As Boolean
         ' Group form of ACTUALIZAR_PREFERENCIA_STRING_BIG: every row of tbConfVariaveisStringRich
         ' whose Grupo matches gets the same text value.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "UPDATE tbConfVariaveisStringRich SET Valor= ? where Grupo = ?"
         ObjComando.CommandText = vSql
@@ -454,16 +430,14 @@ Public Class GestorDepreferencias
     Public Shared Function ZERRAR_PREFERENCIAS_BOOLEANAS(ByVal String_de_conexao_local50 As String) As Boolean
         ' The group name is fixed in the SQL, so only rows of group 'Inicializacao' are set to
         ' False. It returns True if any row was changed.
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "UPDATE tbConfVariveisBoleanas SET Valor= False where Grupo = 'Inicializacao'"
         ObjComando.CommandText = vSql
@@ -483,16 +457,14 @@ Public Class GestorDepreferencias
     ''' changed.
     ''' </summary>
     Public Shared Function ZERRAR_PREFERENCIAS_BOOLEANAS_ACTIVAS1(ByVal String_de_conexao_local50 As String) As Boolean
-        Dim Mconn, vSql As String
+        Dim vSql As String
         Dim Resultado As OleDbDataReader
         Dim ObjConexao As New OleDbConnection
         Dim ObjComando As New OleDbCommand
         Dim Registos_Alterados As Integer
         Dim resultado1 As Boolean = False
 
-        Mconn = String_de_conexao_local50
-
-        ObjConexao.ConnectionString = (Mconn)
+        ObjConexao.ConnectionString = String_de_conexao_local50
         ObjConexao.Open()
         vSql = "UPDATE tbConfVariveisBoleanas SET Valor= True where Grupo = 'AutoActivas'"
         ObjComando.CommandText = vSql
