@@ -17,7 +17,7 @@ Public Class Textos
         Dim Palavras_Nome As Array
         Dim CELADO_NOME_ABREV As String
         Dim CNT, QTD_PALAVRAS As Integer
-        Dim NaM, PalavraAbreviada, PreNoU As String
+        Dim Palavra, PalavraAbreviada, Separador As String
 
         NOME_ABREVIADO_OK = Nome50
 
@@ -30,20 +30,20 @@ Public Class Textos
             CELADO_NOME_ABREV = ""
             CNT = 0
 
-            For Each NaM In Palavras_Nome
-                PalavraAbreviada = NaM
+            For Each Palavra In Palavras_Nome
+                PalavraAbreviada = Palavra
                 CNT += 1
 
                 'Os nomes do meio ficam só com a inicial
                 If CNT <> 1 And CNT <> QTD_PALAVRAS Then
-                    PalavraAbreviada = UCase(Left(NaM, 1)) & "."
+                    PalavraAbreviada = UCase(Left(Palavra, 1)) & "."
                 End If
 
-                PreNoU = " "
+                Separador = " "
                 If CNT = 1 Then
                     CELADO_NOME_ABREV = PalavraAbreviada
                 Else
-                    CELADO_NOME_ABREV = CELADO_NOME_ABREV & PreNoU & PalavraAbreviada
+                    CELADO_NOME_ABREV = CELADO_NOME_ABREV & Separador & PalavraAbreviada
                 End If
             Next
 
@@ -61,11 +61,11 @@ Public Class Textos
 
         Dim TAM_INCIAL As Integer = Nome50.Length
         Dim NOME_ABREVIADO_OK As String = Nome50
-        Dim TXTV_ As Boolean = Validar.NomeDePessoa(Nome50)
+        Dim E_Nome_De_Pessoa As Boolean = Validar.NomeDePessoa(Nome50)
 
         ' Shortening happens only when Validar.NomeDePessoa returns True. Otherwise the input
         ' comes back as it was.
-        If TXTV_ = True Then
+        If E_Nome_De_Pessoa = True Then
 
             Dim PALAVRAS_DA_STRING854 As Array = Nome50.Split(" "c)
             Dim TAMANHO_TOTAL_PALAVRAS891 As Integer = PALAVRAS_DA_STRING854.Length
