@@ -136,11 +136,10 @@ Public Class Textos
         'o cargo, o traço de assinatura e o nome
         'O traço tem sempre mais 4 caracteres que o maior dos dois textos
 
-        Dim TXXZ As String
         Dim n1, n2 As Integer
 
         Dim DEFINIR_Cargo_esperado As String = "ASSINATURA DO " & UCase(NomeDoCargo50) 'TEXTO PRIMEIRA LINHA 
-        Dim TAXT_R As String = ""
+        Dim Traco_de_Assinatura As String = ""
 
         'O texto deve ser diferente de ACORDO COM O GÉNERO
         If UCase(Genero50) = "M" Or UCase(Genero50) = "MASCULINO" Then
@@ -156,26 +155,23 @@ Public Class Textos
 
         ' TRAÇOS DE ASSINATURA (NO MEIO) COM NÚMERO COERENTE DE CARACTERES
         Dim DEFINIR_Nome_esperado As String = UCase(TituloHonorifico50) & " " & UCase(NomeDoChefe50) 'TEXTO SEGUNDA LINHA
-        Dim DefinirN As Integer
+        Dim Tamanho_do_Traco As Integer
         n1 = DEFINIR_Nome_esperado.Length
         n2 = DEFINIR_Cargo_esperado.Length
         ' The underscore line is always 4 characters longer than the longer text line. Example: a
         ' name line of 20 and a title line of 12 give 24 underscores.
         If n1 >= n2 Then 'em caso de tamanho igual nas duas linhas decide o nome
-            DefinirN = n1 + 4
+            Tamanho_do_Traco = n1 + 4
         Else
-            DefinirN = n2 + 4
+            Tamanho_do_Traco = n2 + 4
         End If
 
-        Do While (TAXT_R.Length < DefinirN)
-            Dim x As String = "_"
-            TAXT_R += x
+        Do While (Traco_de_Assinatura.Length < Tamanho_do_Traco)
+            Traco_de_Assinatura += "_"
         Loop
 
         'TRATAMENTO NO RETORNO DE VALOR
-        TXXZ = DEFINIR_Cargo_esperado & vbNewLine & TAXT_R & vbNewLine & DEFINIR_Nome_esperado
-
-        Return (TXXZ)
+        Return (DEFINIR_Cargo_esperado & vbNewLine & Traco_de_Assinatura & vbNewLine & DEFINIR_Nome_esperado)
 
     End Function
 
