@@ -20,10 +20,10 @@ Public Class ValidacaoCamposNumericos
         Dim vaio_passar As Boolean
         Dim Resultado As Double = 0
         If TemVirgula Then
-            Dim AX As Array = tEXTO50.Split(",")
-            Parte1 = AX(0)
-            Parte2 = AX(1)
-            vaio_passar = AX.Length > 2
+            Dim Partes_Pela_Virgula As Array = tEXTO50.Split(",")
+            Parte1 = Partes_Pela_Virgula(0)
+            Parte2 = Partes_Pela_Virgula(1)
+            vaio_passar = Partes_Pela_Virgula.Length > 2
         Else
             Parte1 = tEXTO50
             Parte2 = "0"
@@ -34,11 +34,11 @@ Public Class ValidacaoCamposNumericos
         Resultado = Val(Parte1.Replace(".", "") & "." & Parte2)
         Dim Resultado_da_Analise = ""
         If TemPonto Then
-            Dim XX As Array = Parte1.Split(".")
+            Dim Grupos_Pelo_Ponto As Array = Parte1.Split(".")
             Dim Total_de_pontos = 0
-            Dim Total_de_pontos_Aceites = XX.Length
+            Dim Total_de_pontos_Aceites = Grupos_Pelo_Ponto.Length
             Dim Total_de_intrusos_aceites = 0
-            For Each item As String In XX
+            For Each item As String In Grupos_Pelo_Ponto
                 Total_de_pontos = Total_de_pontos + 1
                 If item.Length <> 3 Then
                     If Total_de_pontos = 1 And (item.Length = 1 Or item.Length = 2) Then
