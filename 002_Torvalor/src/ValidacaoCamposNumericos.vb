@@ -84,8 +84,7 @@ Public Class ValidacaoCamposNumericos
     End Sub
 
     Public Shared Function Desmascarar_Numero(Numero_Em_String50 As String) As Double
-        Dim Sem_Separador_milhares As String = Numero_Em_String50.Replace(".", "").Replace(" ", "")
-        Return CDbl(Sem_Separador_milhares)
+        Return CDbl(Numero_Em_String50.Replace(".", "").Replace(" ", ""))
     End Function
 
 End Class
