@@ -12,23 +12,23 @@ Public Class Validar
 
         '-------------Validando Nome completo
         Dim TEXTO50OK As Boolean
-        Dim codigo8OK As Boolean
+        Dim Sem_Pares_Proibidos As Boolean
         Dim Expressao50 As New Regex("\w{4}", RegexOptions.IgnoreCase)
 
         'Verifica se é um nome
         TEXTO50OK = Expressao50.IsMatch(Texto50)
 
         'verificar se nega os casos de ""
-        codigo8OK = Not (Texto50.Contains("xx") _
+        Sem_Pares_Proibidos = Not (Texto50.Contains("xx") _
                                Or Texto50.Contains("XX") _
                                Or Texto50.Contains("  ") _
                                Or Texto50.Contains("kk") _
                                Or Texto50.Contains("KK") _
                                )
 
-        ' = binds tighter than And, so this reads TEXTO50OK And (codigo8OK = True). Both flags are
+        ' = binds tighter than And, so this reads TEXTO50OK And (Sem_Pares_Proibidos = True). Both flags are
         ' always computed before this test.
-        If TEXTO50OK And codigo8OK = True Then
+        If TEXTO50OK And Sem_Pares_Proibidos = True Then
             Return True
         Else
             Return False
@@ -44,21 +44,21 @@ Public Class Validar
 
         '-------------Validando Nome completo
         Dim TEXTO50OK As Boolean
-        Dim codigo8OK As Boolean
+        Dim Sem_Pares_Proibidos As Boolean
         Dim Expressao50 As New Regex("\w{4}", RegexOptions.IgnoreCase)
 
         'Verifica se é um nome
         TEXTO50OK = Expressao50.IsMatch(Texto50)
 
         'verificar se nega os casos de ""
-        codigo8OK = Not (Texto50.Contains("xx") _
+        Sem_Pares_Proibidos = Not (Texto50.Contains("xx") _
                                Or Texto50.Contains("XX") _
                                Or Texto50.Contains("  ") _
                                Or Texto50.Contains("kk") _
                                Or Texto50.Contains("KK") _
                                )
 
-        If TEXTO50OK And codigo8OK = True Then
+        If TEXTO50OK And Sem_Pares_Proibidos = True Then
             Return True
         Else
             Return False
@@ -73,7 +73,7 @@ Public Class Validar
 
         '-------------Validando Nome completo
         Dim TEXTO50OK As Boolean
-        Dim codigo8OK As Boolean
+        Dim Sem_Pares_Proibidos As Boolean
 
         Dim Expressao50 As New Regex("\w{2}", RegexOptions.IgnoreCase)
 
@@ -81,14 +81,14 @@ Public Class Validar
         TEXTO50OK = Expressao50.IsMatch(Texto50)
 
         'verificar se nega os casos de ""
-        codigo8OK = Not (Texto50.Contains("xx") _
+        Sem_Pares_Proibidos = Not (Texto50.Contains("xx") _
                                Or Texto50.Contains("XX") _
                                Or Texto50.Contains("  ") _
                                Or Texto50.Contains("kk") _
                                Or Texto50.Contains("KK") _
                                )
 
-        If TEXTO50OK And codigo8OK = True Then
+        If TEXTO50OK And Sem_Pares_Proibidos = True Then
             Return True
         Else
             Return False
