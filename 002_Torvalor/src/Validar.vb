@@ -210,8 +210,7 @@ Public Class Validar
 
         Dim Expressao52 As New Regex("^[a-zA-Z][\w\.-]*[a-zA-Z0-9]@[a-zA-Z0-9][\w\.-]*[a-zA-Z0-9]\.[a-zA-Z][a-zA-Z\.]*[a-zA-Z]$")
 
-        Dim Verificador_EMAIL52 As Boolean = Expressao52.IsMatch(Texto50)
-        Return Verificador_EMAIL52
+        Return Expressao52.IsMatch(Texto50)
     End Function
 
     ''' <summary>
@@ -339,7 +338,6 @@ Public Class Validar
     Public Shared Function NumeroDoBilhete(ByVal Texto50 As String) As Boolean
 
         Dim TamanhoBI As Boolean
-        Dim Valido As Boolean
         Dim tamanho2 As Integer = 2
         Dim tamanho15 As Integer = 15
         Dim painel As Boolean
@@ -348,8 +346,7 @@ Public Class Validar
         TamanhoBI = (Texto50.Length > tamanho2 And Texto50.Length < tamanho15)
 
 
-        Valido = TamanhoBI
-        If Valido = True Then
+        If TamanhoBI = True Then
             painel = True
         Else
             painel = False
@@ -386,10 +383,7 @@ Public Class Validar
         Dim Idade50 As Integer = PRIMERIO.Days \ 365
 
 
-        Dim Resultado50 As Boolean = Idade50 >= ValorMin And Idade50 <= ValorMAx
-
-
-        Return Resultado50
+        Return Idade50 >= ValorMin And Idade50 <= ValorMAx
     End Function
     Public Shared Function RegistoComercial(ByVal Texto50 As String) As Boolean
         If Texto50.Length > 0 Then Return True Else Return False
@@ -400,8 +394,7 @@ Public Class Validar
     ''' left for IsNumeric to judge under the current culture. An empty string fails.
     ''' </summary>
     Public Shared Function CapitalSocial(ByVal Texto50 As String) As Boolean
-        Dim Novo_Capital_Social As String = Texto50.Replace(".", "")
-        If IsNumeric(Novo_Capital_Social) Then Return True Else Return False
+        If IsNumeric(Texto50.Replace(".", "")) Then Return True Else Return False
     End Function
 
     Public Shared Function SedeDaEmpresa(ByVal Texto50 As String) As Boolean
@@ -478,16 +471,12 @@ Public Class Validar
 
         ' Windows file calls accept "/" as a separator. The file must be named Logo.png directly
         ' inside the given folder.
-        Dim Caminho_da_logo_da_empresa As String = Caminho_da_foto_da_empresa50 & "/Logo.png"
-
-        If My.Computer.FileSystem.FileExists(Caminho_da_logo_da_empresa) Then Return True Else Return False
+        If My.Computer.FileSystem.FileExists(Caminho_da_foto_da_empresa50 & "/Logo.png") Then Return True Else Return False
     End Function
 
     Public Shared Function Validar_Foto_do_fundo_da_empresa(ByVal Caminho_da_foto_da_empresa50 As String) As Boolean
 
-        Dim Caminho_da_logo_de_fundo_da_empresa As String = Caminho_da_foto_da_empresa50 & "/Fundo.png"
-
-        If My.Computer.FileSystem.FileExists(Caminho_da_logo_de_fundo_da_empresa) Then Return True Else Return False
+        If My.Computer.FileSystem.FileExists(Caminho_da_foto_da_empresa50 & "/Fundo.png") Then Return True Else Return False
     End Function
     ''' <summary>
     ''' Adds the character-set check, so "USD" passes and "US$" fails on "$".
