@@ -340,18 +340,18 @@ Public Class Validar
         Dim TamanhoBI As Boolean
         Dim tamanho2 As Integer = 2
         Dim tamanho15 As Integer = 15
-        Dim painel As Boolean
+        Dim Resultado As Boolean
 
         'verificar se há retrição de tamanho
         TamanhoBI = (Texto50.Length > tamanho2 And Texto50.Length < tamanho15)
 
 
         If TamanhoBI = True Then
-            painel = True
+            Resultado = True
         Else
-            painel = False
+            Resultado = False
         End If
-        Return painel
+        Return Resultado
 
     End Function
 
@@ -376,11 +376,11 @@ Public Class Validar
 
         ' Takes today's date without the time. Any time part of DataNasc50 shortens the span, and
         ' Days keeps only whole days.
-        Dim MOSTRO As DateTime = Now.Date
-        Dim PRIMERIO As TimeSpan = MOSTRO.Subtract(DataNasc50)
+        Dim Hoje As DateTime = Now.Date
+        Dim Tempo_de_Vida As TimeSpan = Hoje.Subtract(DataNasc50)
 
         ' Whole years only: 6753 days (18.501) is still 18. Leap days are not accounted for.
-        Dim Idade50 As Integer = PRIMERIO.Days \ 365
+        Dim Idade50 As Integer = Tempo_de_Vida.Days \ 365
 
 
         Return Idade50 >= ValorMin And Idade50 <= ValorMAx
@@ -695,19 +695,19 @@ Public Class Validar
     ''' </summary>
     Public Shared Function TAXA(ByVal Numero_Em_String50 As String) As Boolean
 
-        Dim Resultado_preco As Boolean = False
+        Dim Resultado_taxa As Boolean = False
         Dim Numero_Valido As Boolean = False
-        Dim Preco_REAL As Double
+        Dim Taxa_REAL As Double
 
         If IsNumeric(Numero_Em_String50) = True Then
-            Preco_REAL = CDbl(Numero_Em_String50)
-            Numero_Valido = (Preco_REAL >= 0) And _
-                            (Preco_REAL <= 100)
-            If Numero_Valido = True Then Resultado_preco = True Else Resultado_preco = False
+            Taxa_REAL = CDbl(Numero_Em_String50)
+            Numero_Valido = (Taxa_REAL >= 0) And _
+                            (Taxa_REAL <= 100)
+            If Numero_Valido = True Then Resultado_taxa = True Else Resultado_taxa = False
         Else
-            Resultado_preco = False
+            Resultado_taxa = False
         End If
-        Return Resultado_preco
+        Return Resultado_taxa
 
     End Function
 
