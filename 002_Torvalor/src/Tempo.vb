@@ -12,24 +12,24 @@ Public Class Tempo
         'Essa função recebe uma DATA como argumento e retorna o dia de semana correspondente
         'Exemplo: ('09/06/2010') ---> 'Quarta' ou Quarta-feira.
 
-        Dim TldaSemana As Integer
-        TldaSemana = Data50.DayOfWeek
+        Dim DiaDaSemana As Integer
+        DiaDaSemana = Data50.DayOfWeek
 
         Dim Retorno_DIA_DA_Semana As String
 
-        If TldaSemana = 0 Then
+        If DiaDaSemana = 0 Then
             Retorno_DIA_DA_Semana = "Domingo"
-        ElseIf TldaSemana = 1 Then
+        ElseIf DiaDaSemana = 1 Then
             Retorno_DIA_DA_Semana = "Segunda"
-        ElseIf TldaSemana = 2 Then
+        ElseIf DiaDaSemana = 2 Then
             Retorno_DIA_DA_Semana = "Terça"
-        ElseIf TldaSemana = 3 Then
+        ElseIf DiaDaSemana = 3 Then
             Retorno_DIA_DA_Semana = "Quarta"
-        ElseIf TldaSemana = 4 Then
+        ElseIf DiaDaSemana = 4 Then
             Retorno_DIA_DA_Semana = "Quinta"
-        ElseIf TldaSemana = 5 Then
+        ElseIf DiaDaSemana = 5 Then
             Retorno_DIA_DA_Semana = "Sexta"
-        ElseIf TldaSemana = 6 Then
+        ElseIf DiaDaSemana = 6 Then
             Retorno_DIA_DA_Semana = "Sábado"
         Else
             Retorno_DIA_DA_Semana = "------"
@@ -37,7 +37,7 @@ Public Class Tempo
 
         ' Only Monday to Friday (1 to 5) take the " Feira" suffix. Saturday and Sunday keep their
         ' bare names even when the flag is set.
-        If Usar_o_apelido_FEIRA50 = True And TldaSemana > 0 And TldaSemana <= 5 Then
+        If Usar_o_apelido_FEIRA50 = True And DiaDaSemana > 0 And DiaDaSemana <= 5 Then
             Retorno_DIA_DA_Semana = Retorno_DIA_DA_Semana & " Feira"
         End If
 
@@ -130,16 +130,16 @@ Public Class Tempo
         'Recebe uma DATA COMO ARGUMENTO e RETORNA
         'a IDADE da pessoa em relação à data atual
 
-        Dim SOMATORIO_TOTAL_DIAS_DE_1_DAS_DATAS As Date = Now.Date 'Define a data atual obtida
+        Dim DATA_ACTUAL As Date = Now.Date 'Define a data atual obtida
         Dim IDADE_CALCULADA As Integer
 
         ' Subtracting the years gives the age the person reaches this year. The next check removes
         ' one year if that birthday is still ahead. Example: born in March, today is in February,
         ' 30 years apart, so the age is 29.
-        IDADE_CALCULADA = SOMATORIO_TOTAL_DIAS_DE_1_DAS_DATAS.Year - Data_Nascimento50.Year
+        IDADE_CALCULADA = DATA_ACTUAL.Year - Data_Nascimento50.Year
         ' For someone born on 29 February, AddYears lands on 28 February in a non-leap year, so
         ' the year is counted from that day.
-        If Data_Nascimento50.Date.AddYears(IDADE_CALCULADA) > SOMATORIO_TOTAL_DIAS_DE_1_DAS_DATAS Then
+        If Data_Nascimento50.Date.AddYears(IDADE_CALCULADA) > DATA_ACTUAL Then
             IDADE_CALCULADA -= 1
         End If
 
