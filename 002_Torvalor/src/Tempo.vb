@@ -195,8 +195,7 @@ Public Class Tempo
     Public Shared Function CRIAR_DATA_COMPLETA_COM_UMA_DATA(ByVal DataSoData50 As Date, ByVal Hora50 As Integer, ByVal Minuto50 As Integer, ByVal HorasEGUNDO50 As Integer) As Date
         ' Only the calendar day of DataSoData50 is kept and its time of day is replaced. Values
         ' out of range throw ArgumentOutOfRangeException.
-        Dim DataCompleta As New System.DateTime(DataSoData50.Year, DataSoData50.Month, DataSoData50.Day, Hora50, Minuto50, HorasEGUNDO50)
-        Return (DataCompleta)
+        Return (New System.DateTime(DataSoData50.Year, DataSoData50.Month, DataSoData50.Day, Hora50, Minuto50, HorasEGUNDO50))
     End Function
 
     Public Shared Function EXTRAIR_TEMPO_NUM_INTERVALO_DE_HORAS(ByVal DataAntiga50 As Date, ByVal DataRecente50 As Date, ByVal Unidade_de_Tempo_MM_DD_MN_HH_SS50 As String) As Integer
@@ -323,11 +322,7 @@ Public Class Tempo
 
         SoDa = Extrair_data_do_tempo(SoData50)
 
-        Dim MDATA, DATA_CONV As String
-
-        MDATA = SoDa & " " & Hora50 & ":" & Minuto50 & ":" & Segundo50
-        DATA_CONV = MDATA
-        Return (DATA_CONV)
+        Return (SoDa & " " & Hora50 & ":" & Minuto50 & ":" & Segundo50)
     End Function
 
     Public Shared Function Criar_data_Completa_Em_DATA(ByVal SoData50 As Date, ByVal Hora50 As Integer, ByVal Minuto50 As Integer, ByVal Segundo50 As Integer) As Date
@@ -337,9 +332,7 @@ Public Class Tempo
 
         ' The text is parsed again with the current culture, so it must be readable in the format
         ' Extrair_data_do_tempo produced.
-        Dim DataEmDate As Date = Convert.ToDateTime(SoDa & " " & Hora50 & ":" & Minuto50 & ":" & Segundo50)
-
-        Return (DataEmDate)
+        Return (Convert.ToDateTime(SoDa & " " & Hora50 & ":" & Minuto50 & ":" & Segundo50))
     End Function
 
     ''' <summary>
@@ -350,17 +343,12 @@ Public Class Tempo
         'Esta função extrai do tempo completo a parte pedida: "hora", "minuto" ou "segundo"
         'Retorna a hora, o minuto ou o segundo sem os DOIS PONTOS
 
-        Dim MINUTO_INT, HORA_INT, SEGUNDO_INT As Integer
-
         If UCase(Unidade_Hora_Minuto_Segundo50) = "HORA" Then
-            HORA_INT = CInt(Mid(tempoCompleto50, 12, 2))
-            Return (HORA_INT)
+            Return (CInt(Mid(tempoCompleto50, 12, 2)))
         ElseIf UCase(Unidade_Hora_Minuto_Segundo50) = "MINUTO" Then
-            MINUTO_INT = CInt(Mid(tempoCompleto50, 15, 2))
-            Return (MINUTO_INT)
+            Return (CInt(Mid(tempoCompleto50, 15, 2)))
         ElseIf UCase(Unidade_Hora_Minuto_Segundo50) = "SEGUNDO" Then
-            SEGUNDO_INT = CInt(Right(tempoCompleto50, 2))
-            Return (SEGUNDO_INT)
+            Return (CInt(Right(tempoCompleto50, 2)))
         Else
             Return (0)
         End If
@@ -373,29 +361,24 @@ Public Class Tempo
 #Region "Controle de datas do Ano"
 
     Public Shared Function DEFINIR_PRIMEIRA_DATA_DO_ANO(ByVal Ano50 As Integer) As Date
-        Dim Data_primeira_do_Ano As New Date(Ano50, 1, 1) '1 de Janeiro de Ano50
-        Return (Data_primeira_do_Ano)
+        Return (New Date(Ano50, 1, 1)) '1 de Janeiro de Ano50
     End Function
 
     Public Shared Function DEFINIR_ULTIMA_DATA_DO_ANO(ByVal Ano50 As Integer) As Date
-        Dim Data_ultma_do_Ano As New Date(Ano50, 12, 31)  '31 de Dezembro de Ano50
-        Return (Data_ultma_do_Ano)
+        Return (New Date(Ano50, 12, 31))  '31 de Dezembro de Ano50
     End Function
 
     Public Shared Function DEFINIR_PRIMEIRA_DATA_DO_MES1(ByVal Ano50 As Integer, ByVal Mes50 As String) As Date
         ' Mes50 is text converted with CInt. Non-numeric text throws, and numbers outside 1-12
         ' throw ArgumentOutOfRangeException.
-        Dim Data_primeira_do_Ano As New Date(Ano50, CInt(Mes50), 1)
-        Return (Data_primeira_do_Ano)
+        Return (New Date(Ano50, CInt(Mes50), 1))
     End Function
 
     Public Shared Function DEFINIR_ULTIMA_DATA_DO_MES1(ByVal Ano50 As Integer, ByVal Mes50 As String) As Date
-        Dim Data_ultima_do_Ano As Date
         Dim Primeira As New Date(Ano50, CInt(Mes50), 1)
         ' The first day of the next month minus one day gives the true month length (28, 29, 30 or
         ' 31). Example: month "2" in a leap year gives the 29th.
-        Data_ultima_do_Ano = Primeira.AddMonths(1).AddDays(-1)
-        Return (Data_ultima_do_Ano)
+        Return (Primeira.AddMonths(1).AddDays(-1))
     End Function
 
 #End Region
