@@ -48,8 +48,7 @@ Public Class TabelaDoBanco
                 Chaveprimaria = ""
             End If
 
-            Dim Inscricao As String = item.Nome & " " & item.Tipo & Chaveprimaria
-            Script &= Inscricao & semicolona
+            Script &= item.Nome & " " & item.Tipo & Chaveprimaria & semicolona
 
         Next
 
@@ -58,10 +57,7 @@ Public Class TabelaDoBanco
         Conecao.ConnectionString = StConecao50
         Conecao.Open()
 
-        Dim Texto50 As String
-        Texto50 = "CREATE TABLE " & Tabela50 & " (" & Script & ");"
-
-        Comando.CommandText = Texto50
+        Comando.CommandText = "CREATE TABLE " & Tabela50 & " (" & Script & ");"
         Comando.CommandType = CommandType.Text
         Comando.Connection = Conecao
         LeitorOleDb = Comando.ExecuteReader
@@ -73,10 +69,8 @@ Public Class TabelaDoBanco
         ' table to exist. An empty string skips it. ChaveEstrangeira50 must not be Nothing, since
         ' .Length is read.
         If ChaveEstrangeira50.Length > 0 Then
-            Dim ResultadoFinal As Boolean = ADICIONAR_INTEGRIDADE_REFERENCIAL(StConecao50, Tabela50, ChaveEstrangeira50, TabelaMae50)
-            If Not ResultadoFinal Then
-                Dim MensaemDeErro As String = "Falha ao tentar cria a relação entre tabelas" & ""
-                MessageBox.Show(MensaemDeErro)
+            If Not ADICIONAR_INTEGRIDADE_REFERENCIAL(StConecao50, Tabela50, ChaveEstrangeira50, TabelaMae50) Then
+                MessageBox.Show("Falha ao tentar cria a relação entre tabelas" & "")
             End If
 
         Else
@@ -102,9 +96,8 @@ Public Class TabelaDoBanco
         ' Cascading means a change or delete of a parent key in TabelaMae50 is carried into the
         ' matching child rows.
         Dim Resto = " ON UPDATE CASCADE ON DELETE CASCADE"
-        Dim texto = chaveprimaria & Resto
 
-        Comando.CommandText = texto
+        Comando.CommandText = chaveprimaria & Resto
         Comando.CommandType = CommandType.Text
         Comando.Connection = Conecao
         LeitorOleDb = Comando.ExecuteReader
@@ -200,9 +193,7 @@ Public Class TabelaDoBanco
         End While
         Conecao.Close()
 
-        Dim Resultado As Boolean = True
-
-        Return Resultado
+        Return True
     End Function
 
     Public Shared Function LISTAR_VARIAVEIS(ByVal StConecaoLocalDaRAIZ50 As String) As Boolean
@@ -230,9 +221,7 @@ Public Class TabelaDoBanco
         End While
         Conecao.Close()
 
-        Dim Resultado As Boolean = True
-
-        Return Resultado
+        Return True
     End Function
 
     Public Shared Function LISTAR_VARIAVEIS_ATRINUTO_INEXISTENTES(ByVal StConecaoLocalDaRAIZ50 As String, ByVal NomeTabela50 As String) As Boolean
