@@ -26,7 +26,7 @@ Public Class TabelaDoBanco
     Public Shared Function CRIAR_UMA_TABELA(ByVal StConecao50 As String, ByVal Tabela50 As String, ByVal ListaDeAtributos50 As List(Of ColunaBD), ByVal ChaveEstrangeira50 As String, ByVal TabelaMae50 As String) As Boolean
         Dim Script As String = ""
         Dim LeitorOleDb As System.Data.OleDb.OleDbDataReader
-        Dim semicolona As String = ""
+        Dim Separador As String = ""
         Dim Chaveprimaria As String = ""
 
         Dim numero As Integer = 0
@@ -36,9 +36,9 @@ Public Class TabelaDoBanco
             ' TEXT) give "Codigo INTEGER PRIMARY KEY,Nome TEXT". An empty list gives "CREATE TABLE
             ' X ();".
             If numero = ListaDeAtributos50.Count Then
-                semicolona = ""
+                Separador = ""
             Else
-                semicolona = ","
+                Separador = ","
             End If
 
 
@@ -48,7 +48,7 @@ Public Class TabelaDoBanco
                 Chaveprimaria = ""
             End If
 
-            Script &= item.Nome & " " & item.Tipo & Chaveprimaria & semicolona
+            Script &= item.Nome & " " & item.Tipo & Chaveprimaria & Separador
 
         Next
 
@@ -63,7 +63,7 @@ Public Class TabelaDoBanco
         LeitorOleDb = Comando.ExecuteReader
         Conecao.Close()
 
-        Dim Rertotno As Boolean = False
+        Dim Retorno As Boolean = False
 
         ' The foreign key is added only after CREATE TABLE has run, because ALTER TABLE needs the
         ' table to exist. An empty string skips it. ChaveEstrangeira50 must not be Nothing, since
@@ -74,7 +74,7 @@ Public Class TabelaDoBanco
             End If
 
         Else
-            Rertotno = True
+            Retorno = True
         End If
 
         ' The result is True whether or not the relation was created. A failed relation is
@@ -92,12 +92,12 @@ Public Class TabelaDoBanco
         ' "alter TABLE Filho add CONSTRAINT LigacaoFilhoMae FOREIGN KEY (Codigo) REFERENCES
         ' Mae(Codigo)". The key column must have the same name in both tables; the constraint is
         ' named after the two tables, as Access wants one name per relation.
-        Dim chaveprimaria As String = "alter TABLE " & Tabela50 & " add CONSTRAINT Ligacao" & Tabela50 & TabelaMae50 & " FOREIGN KEY " & "(" & ChaveEstrangeira50 & ")" & " REFERENCES " & TabelaMae50 & "(" & ChaveEstrangeira50 & ")"
+        Dim Restricao_da_Chave_Estrangeira As String = "alter TABLE " & Tabela50 & " add CONSTRAINT Ligacao" & Tabela50 & TabelaMae50 & " FOREIGN KEY " & "(" & ChaveEstrangeira50 & ")" & " REFERENCES " & TabelaMae50 & "(" & ChaveEstrangeira50 & ")"
         ' Cascading means a change or delete of a parent key in TabelaMae50 is carried into the
         ' matching child rows.
         Dim Resto = " ON UPDATE CASCADE ON DELETE CASCADE"
 
-        Comando.CommandText = chaveprimaria & Resto
+        Comando.CommandText = Restricao_da_Chave_Estrangeira & Resto
         Comando.CommandType = CommandType.Text
         Comando.Connection = Conecao
         LeitorOleDb = Comando.ExecuteReader
@@ -132,7 +132,7 @@ Public Class TabelaDoBanco
         Dim Comando As New System.Data.OleDb.OleDbCommand
         Conecao.ConnectionString = StConecao50
         Conecao.Open()
-        Dim Tabela As String = "Codigo, Designacao"
+        Dim Colunas As String = "Codigo, Designacao"
         Dim LeitorOleDb As System.Data.OleDb.OleDbDataReader
         Dim Texto As String
         Select Case UCase(Letra_Tipo_S_D_I_B50)
@@ -178,7 +178,7 @@ Public Class TabelaDoBanco
         Dim Comando As New System.Data.OleDb.OleDbCommand
         Conecao.ConnectionString = StConecaoLOCAL50
         Conecao.Open()
-        Dim Tabela As String = "Codigo, Designacao"
+        Dim Colunas As String = "Codigo, Designacao"
         Dim TextoSQL As String = ""
 
         TextoSQL = TextoSQL
@@ -202,13 +202,13 @@ Public Class TabelaDoBanco
         Dim Comando As New System.Data.OleDb.OleDbCommand
         Conecao.ConnectionString = StConecaoLocalDaRAIZ50
         Conecao.Open()
-        Dim Tabela As String = "CodigoAributo, NomeTabela, NomeAtributo, TipoDeDados,"
-        Dim Tabela2 As String = "CodigoTipoDeDados, VersaoDoAplicativo"
-        Dim Tabela3 As String = Tabela & Tabela2
+        Dim Colunas1 As String = "CodigoAributo, NomeTabela, NomeAtributo, TipoDeDados,"
+        Dim Colunas2 As String = "CodigoTipoDeDados, VersaoDoAplicativo"
+        Dim Colunas As String = Colunas1 & Colunas2
         Dim condicao As String = ""
         ' With condicao empty, every AtributosADD row is read. The rows are only counted, and the
         ' method returns True whatever the count.
-        Dim TextoSQL As String = " SELECT " & Tabela3 & " FROM AtributosADD" & condicao & ""
+        Dim TextoSQL As String = " SELECT " & Colunas & " FROM AtributosADD" & condicao & ""
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
         Comando.CommandType = CommandType.Text
@@ -252,11 +252,11 @@ Public Class TabelasUpDate
         Dim Comando As New System.Data.OleDb.OleDbCommand
         Conecao.ConnectionString = StConecaoLocalDaRAIZ50
         Conecao.Open()
-        Dim Tabela1 As String = "CodigoTabela, NomeTabela, CodigoSqlTabela, VersaoDoAplicativo,"
-        Dim Tabela2 As String = "JaExiste, NumeroOrdem, ValorPadrao"
-        Dim Tabela3 As String = Tabela1 & Tabela2
+        Dim Colunas1 As String = "CodigoTabela, NomeTabela, CodigoSqlTabela, VersaoDoAplicativo,"
+        Dim Colunas2 As String = "JaExiste, NumeroOrdem, ValorPadrao"
+        Dim Colunas As String = Colunas1 & Colunas2
         Dim condicao As String = " WHERE CodigoTabela = ?"
-        Dim TextoSQL As String = "SELECT " & Tabela3 & " FROM TabelasADD" & condicao & ""
+        Dim TextoSQL As String = "SELECT " & Colunas & " FROM TabelasADD" & condicao & ""
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
         Comando.CommandType = CommandType.Text
@@ -354,9 +354,9 @@ Public Class TabelasUpDate
         Conecao.ConnectionString = StConecaoLocalDaRAIZ50
         Conecao.Open()
         ' The Boolean becomes text here, giving "JaExiste = True" or "JaExiste = False".
-        Dim Tabela3 As String = "JaExiste = " & JaExiste50 & ""
+        Dim Atribuicao As String = "JaExiste = " & JaExiste50 & ""
         Dim condicao As String = " WHERE CodigoTabela = ?"
-        Dim TextoSQL As String = "UPDATE TabelasADD SET " & Tabela3 & "" & condicao & ""
+        Dim TextoSQL As String = "UPDATE TabelasADD SET " & Atribuicao & "" & condicao & ""
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
         Comando.CommandType = CommandType.Text
@@ -381,9 +381,9 @@ Public Class TabelasUpDate
         Dim Comando As New System.Data.OleDb.OleDbCommand
         Conecao.ConnectionString = StConecaoLocalDaRAIZ50
         Conecao.Open()
-        Dim Tabela3 As String = "JaExiste = False"
+        Dim Atribuicao As String = "JaExiste = False"
         ' No WHERE clause, so every row of TabelasADD is reset.
-        Dim TextoSQL As String = "UPDATE TabelasADD SET " & Tabela3 & ""
+        Dim TextoSQL As String = "UPDATE TabelasADD SET " & Atribuicao & ""
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
         Comando.CommandType = CommandType.Text
