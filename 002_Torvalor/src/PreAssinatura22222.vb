@@ -6,7 +6,6 @@ Public Class PreAssinatura22222
 
     Public Sub New(ChaveprivadaXML50 As String, Codigo_do_documento_Automatico50 As String, Codigo_do_documento_Manual50 As String, Data_da_emissao_do_comento_de_venda50 As String, Data_e_Hora_da_AssinaturaAGT50 As String, Valor_Total_Com_Imposto50 As Double, Assinatura_Anterior50 As String, Origem_P_ou_I_ou_M50 As String, Informacao_de_Manualidade50 As String, Usar_Assinatura_digital50 As Boolean, Estamos_em_Teste50 As Boolean)
         Dim ddata = Converter.FORMATAR_DATA_DD_MM_AAAA_SEPARADOR_TRACO(CDate(Data_da_emissao_do_comento_de_venda50))
-        Dim dataHORA As String = Data_e_Hora_da_AssinaturaAGT50
         Dim CodigoDoDocumento = Codigo_do_documento_Manual50
         Dim valor_a_mostrar As Double = CDbl(FormatNumber(Valor_Total_Com_Imposto50, 2))
         Dim Separador_Milhares = valor_a_mostrar.ToString("#,###.00")
@@ -21,7 +20,7 @@ Public Class PreAssinatura22222
             TextoExtra = ";" & Informacao_de_Manualidade50
             CodigoDoDocumento = Codigo_do_documento_Manual50
         End If
-        Dim TextoFinal = ddata & ";" & dataHORA & ";" & CodigoDoDocumento & ";" & Valor_final_AGT & ";" & Assinatura_Anterior50 & TextoExtra
+        Dim TextoFinal = ddata & ";" & Data_e_Hora_da_AssinaturaAGT50 & ";" & CodigoDoDocumento & ";" & Valor_final_AGT & ";" & Assinatura_Anterior50 & TextoExtra
         Dim assinado As String = AssinaturaDIgital.ASSINAT_ESTE_TEXTO_CHILCAT(ChaveprivadaXML50, TextoFinal)
         Dim S1 As String = assinado.Substring(0, 1)
         Dim S2 As String = assinado.Substring(10, 1)
