@@ -26,7 +26,7 @@ Public Class TabelaDoBanco
     Public Shared Function CRIAR_UMA_TABELA(ByVal StConecao50 As String, ByVal Tabela50 As String, ByVal ListaDeAtributos50 As List(Of ColunaBD), ByVal ChaveEstrangeira50 As String, ByVal TabelaMae50 As String) As Boolean
         Dim Script As String = ""
         Dim LeitorOleDb As System.Data.OleDb.OleDbDataReader
-        Dim semicolona As String = ""
+        Dim Separador As String = ""
         Dim Chaveprimaria As String = ""
 
         Dim numero As Integer = 0
@@ -36,9 +36,9 @@ Public Class TabelaDoBanco
             ' TEXT) give "Codigo INTEGER PRIMARY KEY,Nome TEXT". An empty list gives "CREATE TABLE
             ' X ();".
             If numero = ListaDeAtributos50.Count Then
-                semicolona = ""
+                Separador = ""
             Else
-                semicolona = ","
+                Separador = ","
             End If
 
 
@@ -48,8 +48,7 @@ Public Class TabelaDoBanco
                 Chaveprimaria = ""
             End If
 
-            Dim Inscricao As String = item.Nome & " " & item.Tipo & Chaveprimaria
-            Script &= Inscricao & semicolona
+            Script &= item.Nome & " " & item.Tipo & Chaveprimaria & Separador
 
         Next
 
@@ -58,29 +57,24 @@ Public Class TabelaDoBanco
         Conecao.ConnectionString = StConecao50
         Conecao.Open()
 
-        Dim Texto50 As String
-        Texto50 = "CREATE TABLE " & Tabela50 & " (" & Script & ");"
-
-        Comando.CommandText = Texto50
+        Comando.CommandText = "CREATE TABLE " & Tabela50 & " (" & Script & ");"
         Comando.CommandType = CommandType.Text
         Comando.Connection = Conecao
         LeitorOleDb = Comando.ExecuteReader
         Conecao.Close()
 
-        Dim Rertotno As Boolean = False
+        Dim Retorno As Boolean = False
 
         ' The foreign key is added only after CREATE TABLE has run, because ALTER TABLE needs the
         ' table to exist. An empty string skips it. ChaveEstrangeira50 must not be Nothing, since
         ' .Length is read.
         If ChaveEstrangeira50.Length > 0 Then
-            Dim ResultadoFinal As Boolean = ADICIONAR_INTEGRIDADE_REFERENCIAL(StConecao50, Tabela50, ChaveEstrangeira50, TabelaMae50)
-            If Not ResultadoFinal Then
-                Dim MensaemDeErro As String = "Falha ao tentar cria a relação entre tabelas" & ""
-                MessageBox.Show(MensaemDeErro)
+            If Not ADICIONAR_INTEGRIDADE_REFERENCIAL(StConecao50, Tabela50, ChaveEstrangeira50, TabelaMae50) Then
+                MessageBox.Show("Falha ao tentar cria a relação entre tabelas" & "")
             End If
 
         Else
-            Rertotno = True
+            Retorno = True
         End If
 
         ' The result is True whether or not the relation was created. A failed relation is
@@ -98,13 +92,12 @@ Public Class TabelaDoBanco
         ' "alter TABLE Filho add CONSTRAINT LigacaoFilhoMae FOREIGN KEY (Codigo) REFERENCES
         ' Mae(Codigo)". The key column must have the same name in both tables; the constraint is
         ' named after the two tables, as Access wants one name per relation.
-        Dim chaveprimaria As String = "alter TABLE " & Tabela50 & " add CONSTRAINT Ligacao" & Tabela50 & TabelaMae50 & " FOREIGN KEY " & "(" & ChaveEstrangeira50 & ")" & " REFERENCES " & TabelaMae50 & "(" & ChaveEstrangeira50 & ")"
+        Dim Restricao_da_Chave_Estrangeira As String = "alter TABLE " & Tabela50 & " add CONSTRAINT Ligacao" & Tabela50 & TabelaMae50 & " FOREIGN KEY " & "(" & ChaveEstrangeira50 & ")" & " REFERENCES " & TabelaMae50 & "(" & ChaveEstrangeira50 & ")"
         ' Cascading means a change or delete of a parent key in TabelaMae50 is carried into the
         ' matching child rows.
         Dim Resto = " ON UPDATE CASCADE ON DELETE CASCADE"
-        Dim texto = chaveprimaria & Resto
 
-        Comando.CommandText = texto
+        Comando.CommandText = Restricao_da_Chave_Estrangeira & Resto
         Comando.CommandType = CommandType.Text
         Comando.Connection = Conecao
         LeitorOleDb = Comando.ExecuteReader
@@ -139,7 +132,7 @@ Public Class TabelaDoBanco
         Dim Comando As New System.Data.OleDb.OleDbCommand
         Conecao.ConnectionString = StConecao50
         Conecao.Open()
-        Dim Tabela As String = "Codigo, Designacao"
+        Dim Colunas As String = "Codigo, Designacao"
         Dim LeitorOleDb As System.Data.OleDb.OleDbDataReader
         Dim Texto As String
         Select Case UCase(Letra_Tipo_S_D_I_B50)
@@ -185,7 +178,7 @@ Public Class TabelaDoBanco
         Dim Comando As New System.Data.OleDb.OleDbCommand
         Conecao.ConnectionString = StConecaoLOCAL50
         Conecao.Open()
-        Dim Tabela As String = "Codigo, Designacao"
+        Dim Colunas As String = "Codigo, Designacao"
         Dim TextoSQL As String = ""
 
         TextoSQL = TextoSQL
@@ -200,9 +193,7 @@ Public Class TabelaDoBanco
         End While
         Conecao.Close()
 
-        Dim Resultado As Boolean = True
-
-        Return Resultado
+        Return True
     End Function
 
     Public Shared Function LISTAR_VARIAVEIS(ByVal StConecaoLocalDaRAIZ50 As String) As Boolean
@@ -211,13 +202,13 @@ Public Class TabelaDoBanco
         Dim Comando As New System.Data.OleDb.OleDbCommand
         Conecao.ConnectionString = StConecaoLocalDaRAIZ50
         Conecao.Open()
-        Dim Tabela As String = "CodigoAributo, NomeTabela, NomeAtributo, TipoDeDados,"
-        Dim Tabela2 As String = "CodigoTipoDeDados, VersaoDoAplicativo"
-        Dim Tabela3 As String = Tabela & Tabela2
+        Dim Colunas1 As String = "CodigoAributo, NomeTabela, NomeAtributo, TipoDeDados,"
+        Dim Colunas2 As String = "CodigoTipoDeDados, VersaoDoAplicativo"
+        Dim Colunas As String = Colunas1 & Colunas2
         Dim condicao As String = ""
         ' With condicao empty, every AtributosADD row is read. The rows are only counted, and the
         ' method returns True whatever the count.
-        Dim TextoSQL As String = " SELECT " & Tabela3 & " FROM AtributosADD" & condicao & ""
+        Dim TextoSQL As String = " SELECT " & Colunas & " FROM AtributosADD" & condicao & ""
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
         Comando.CommandType = CommandType.Text
@@ -230,9 +221,7 @@ Public Class TabelaDoBanco
         End While
         Conecao.Close()
 
-        Dim Resultado As Boolean = True
-
-        Return Resultado
+        Return True
     End Function
 
     Public Shared Function LISTAR_VARIAVEIS_ATRINUTO_INEXISTENTES(ByVal StConecaoLocalDaRAIZ50 As String, ByVal NomeTabela50 As String) As Boolean
@@ -263,11 +252,11 @@ Public Class TabelasUpDate
         Dim Comando As New System.Data.OleDb.OleDbCommand
         Conecao.ConnectionString = StConecaoLocalDaRAIZ50
         Conecao.Open()
-        Dim Tabela1 As String = "CodigoTabela, NomeTabela, CodigoSqlTabela, VersaoDoAplicativo,"
-        Dim Tabela2 As String = "JaExiste, NumeroOrdem, ValorPadrao"
-        Dim Tabela3 As String = Tabela1 & Tabela2
+        Dim Colunas1 As String = "CodigoTabela, NomeTabela, CodigoSqlTabela, VersaoDoAplicativo,"
+        Dim Colunas2 As String = "JaExiste, NumeroOrdem, ValorPadrao"
+        Dim Colunas As String = Colunas1 & Colunas2
         Dim condicao As String = " WHERE CodigoTabela = ?"
-        Dim TextoSQL As String = "SELECT " & Tabela3 & " FROM TabelasADD" & condicao & ""
+        Dim TextoSQL As String = "SELECT " & Colunas & " FROM TabelasADD" & condicao & ""
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
         Comando.CommandType = CommandType.Text
@@ -365,9 +354,9 @@ Public Class TabelasUpDate
         Conecao.ConnectionString = StConecaoLocalDaRAIZ50
         Conecao.Open()
         ' The Boolean becomes text here, giving "JaExiste = True" or "JaExiste = False".
-        Dim Tabela3 As String = "JaExiste = " & JaExiste50 & ""
+        Dim Atribuicao As String = "JaExiste = " & JaExiste50 & ""
         Dim condicao As String = " WHERE CodigoTabela = ?"
-        Dim TextoSQL As String = "UPDATE TabelasADD SET " & Tabela3 & "" & condicao & ""
+        Dim TextoSQL As String = "UPDATE TabelasADD SET " & Atribuicao & "" & condicao & ""
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
         Comando.CommandType = CommandType.Text
@@ -392,9 +381,9 @@ Public Class TabelasUpDate
         Dim Comando As New System.Data.OleDb.OleDbCommand
         Conecao.ConnectionString = StConecaoLocalDaRAIZ50
         Conecao.Open()
-        Dim Tabela3 As String = "JaExiste = False"
+        Dim Atribuicao As String = "JaExiste = False"
         ' No WHERE clause, so every row of TabelasADD is reset.
-        Dim TextoSQL As String = "UPDATE TabelasADD SET " & Tabela3 & ""
+        Dim TextoSQL As String = "UPDATE TabelasADD SET " & Atribuicao & ""
         TextoSQL = TextoSQL
         Comando.CommandText = TextoSQL
         Comando.CommandType = CommandType.Text

@@ -17,7 +17,7 @@ Public Class Textos
         Dim Palavras_Nome As Array
         Dim CELADO_NOME_ABREV As String
         Dim CNT, QTD_PALAVRAS As Integer
-        Dim NaM, PalavraAbreviada, PreNoU As String
+        Dim Palavra, PalavraAbreviada, Separador As String
 
         NOME_ABREVIADO_OK = Nome50
 
@@ -30,20 +30,20 @@ Public Class Textos
             CELADO_NOME_ABREV = ""
             CNT = 0
 
-            For Each NaM In Palavras_Nome
-                PalavraAbreviada = NaM
+            For Each Palavra In Palavras_Nome
+                PalavraAbreviada = Palavra
                 CNT += 1
 
                 'Os nomes do meio ficam só com a inicial
                 If CNT <> 1 And CNT <> QTD_PALAVRAS Then
-                    PalavraAbreviada = UCase(Left(NaM, 1)) & "."
+                    PalavraAbreviada = UCase(Left(Palavra, 1)) & "."
                 End If
 
-                PreNoU = " "
+                Separador = " "
                 If CNT = 1 Then
                     CELADO_NOME_ABREV = PalavraAbreviada
                 Else
-                    CELADO_NOME_ABREV = CELADO_NOME_ABREV & PreNoU & PalavraAbreviada
+                    CELADO_NOME_ABREV = CELADO_NOME_ABREV & Separador & PalavraAbreviada
                 End If
             Next
 
@@ -61,11 +61,11 @@ Public Class Textos
 
         Dim TAM_INCIAL As Integer = Nome50.Length
         Dim NOME_ABREVIADO_OK As String = Nome50
-        Dim TXTV_ As Boolean = Validar.NomeDePessoa(Nome50)
+        Dim E_Nome_De_Pessoa As Boolean = Validar.NomeDePessoa(Nome50)
 
         ' Shortening happens only when Validar.NomeDePessoa returns True. Otherwise the input
         ' comes back as it was.
-        If TXTV_ = True Then
+        If E_Nome_De_Pessoa = True Then
 
             Dim PALAVRAS_DA_STRING854 As Array = Nome50.Split(" "c)
             Dim TAMANHO_TOTAL_PALAVRAS891 As Integer = PALAVRAS_DA_STRING854.Length
@@ -136,11 +136,10 @@ Public Class Textos
         'o cargo, o traço de assinatura e o nome
         'O traço tem sempre mais 4 caracteres que o maior dos dois textos
 
-        Dim TXXZ As String
         Dim n1, n2 As Integer
 
         Dim DEFINIR_Cargo_esperado As String = "ASSINATURA DO " & UCase(NomeDoCargo50) 'TEXTO PRIMEIRA LINHA 
-        Dim TAXT_R As String = ""
+        Dim Traco_de_Assinatura As String = ""
 
         'O texto deve ser diferente de ACORDO COM O GÉNERO
         If UCase(Genero50) = "M" Or UCase(Genero50) = "MASCULINO" Then
@@ -156,26 +155,23 @@ Public Class Textos
 
         ' TRAÇOS DE ASSINATURA (NO MEIO) COM NÚMERO COERENTE DE CARACTERES
         Dim DEFINIR_Nome_esperado As String = UCase(TituloHonorifico50) & " " & UCase(NomeDoChefe50) 'TEXTO SEGUNDA LINHA
-        Dim DefinirN As Integer
+        Dim Tamanho_do_Traco As Integer
         n1 = DEFINIR_Nome_esperado.Length
         n2 = DEFINIR_Cargo_esperado.Length
         ' The underscore line is always 4 characters longer than the longer text line. Example: a
         ' name line of 20 and a title line of 12 give 24 underscores.
         If n1 >= n2 Then 'em caso de tamanho igual nas duas linhas decide o nome
-            DefinirN = n1 + 4
+            Tamanho_do_Traco = n1 + 4
         Else
-            DefinirN = n2 + 4
+            Tamanho_do_Traco = n2 + 4
         End If
 
-        Do While (TAXT_R.Length < DefinirN)
-            Dim x As String = "_"
-            TAXT_R += x
+        Do While (Traco_de_Assinatura.Length < Tamanho_do_Traco)
+            Traco_de_Assinatura += "_"
         Loop
 
         'TRATAMENTO NO RETORNO DE VALOR
-        TXXZ = DEFINIR_Cargo_esperado & vbNewLine & TAXT_R & vbNewLine & DEFINIR_Nome_esperado
-
-        Return (TXXZ)
+        Return (DEFINIR_Cargo_esperado & vbNewLine & Traco_de_Assinatura & vbNewLine & DEFINIR_Nome_esperado)
 
     End Function
 

@@ -12,23 +12,23 @@ Public Class Validar
 
         '-------------Validando Nome completo
         Dim TEXTO50OK As Boolean
-        Dim codigo8OK As Boolean
+        Dim Sem_Pares_Proibidos As Boolean
         Dim Expressao50 As New Regex("\w{4}", RegexOptions.IgnoreCase)
 
         'Verifica se é um nome
         TEXTO50OK = Expressao50.IsMatch(Texto50)
 
         'verificar se nega os casos de ""
-        codigo8OK = Not (Texto50.Contains("xx") _
+        Sem_Pares_Proibidos = Not (Texto50.Contains("xx") _
                                Or Texto50.Contains("XX") _
                                Or Texto50.Contains("  ") _
                                Or Texto50.Contains("kk") _
                                Or Texto50.Contains("KK") _
                                )
 
-        ' = binds tighter than And, so this reads TEXTO50OK And (codigo8OK = True). Both flags are
+        ' = binds tighter than And, so this reads TEXTO50OK And (Sem_Pares_Proibidos = True). Both flags are
         ' always computed before this test.
-        If TEXTO50OK And codigo8OK = True Then
+        If TEXTO50OK And Sem_Pares_Proibidos = True Then
             Return True
         Else
             Return False
@@ -44,21 +44,21 @@ Public Class Validar
 
         '-------------Validando Nome completo
         Dim TEXTO50OK As Boolean
-        Dim codigo8OK As Boolean
+        Dim Sem_Pares_Proibidos As Boolean
         Dim Expressao50 As New Regex("\w{4}", RegexOptions.IgnoreCase)
 
         'Verifica se é um nome
         TEXTO50OK = Expressao50.IsMatch(Texto50)
 
         'verificar se nega os casos de ""
-        codigo8OK = Not (Texto50.Contains("xx") _
+        Sem_Pares_Proibidos = Not (Texto50.Contains("xx") _
                                Or Texto50.Contains("XX") _
                                Or Texto50.Contains("  ") _
                                Or Texto50.Contains("kk") _
                                Or Texto50.Contains("KK") _
                                )
 
-        If TEXTO50OK And codigo8OK = True Then
+        If TEXTO50OK And Sem_Pares_Proibidos = True Then
             Return True
         Else
             Return False
@@ -73,7 +73,7 @@ Public Class Validar
 
         '-------------Validando Nome completo
         Dim TEXTO50OK As Boolean
-        Dim codigo8OK As Boolean
+        Dim Sem_Pares_Proibidos As Boolean
 
         Dim Expressao50 As New Regex("\w{2}", RegexOptions.IgnoreCase)
 
@@ -81,14 +81,14 @@ Public Class Validar
         TEXTO50OK = Expressao50.IsMatch(Texto50)
 
         'verificar se nega os casos de ""
-        codigo8OK = Not (Texto50.Contains("xx") _
+        Sem_Pares_Proibidos = Not (Texto50.Contains("xx") _
                                Or Texto50.Contains("XX") _
                                Or Texto50.Contains("  ") _
                                Or Texto50.Contains("kk") _
                                Or Texto50.Contains("KK") _
                                )
 
-        If TEXTO50OK And codigo8OK = True Then
+        If TEXTO50OK And Sem_Pares_Proibidos = True Then
             Return True
         Else
             Return False
@@ -210,8 +210,7 @@ Public Class Validar
 
         Dim Expressao52 As New Regex("^[a-zA-Z][\w\.-]*[a-zA-Z0-9]@[a-zA-Z0-9][\w\.-]*[a-zA-Z0-9]\.[a-zA-Z][a-zA-Z\.]*[a-zA-Z]$")
 
-        Dim Verificador_EMAIL52 As Boolean = Expressao52.IsMatch(Texto50)
-        Return Verificador_EMAIL52
+        Return Expressao52.IsMatch(Texto50)
     End Function
 
     ''' <summary>
@@ -339,22 +338,20 @@ Public Class Validar
     Public Shared Function NumeroDoBilhete(ByVal Texto50 As String) As Boolean
 
         Dim TamanhoBI As Boolean
-        Dim Valido As Boolean
         Dim tamanho2 As Integer = 2
         Dim tamanho15 As Integer = 15
-        Dim painel As Boolean
+        Dim Resultado As Boolean
 
         'verificar se há retrição de tamanho
         TamanhoBI = (Texto50.Length > tamanho2 And Texto50.Length < tamanho15)
 
 
-        Valido = TamanhoBI
-        If Valido = True Then
-            painel = True
+        If TamanhoBI = True Then
+            Resultado = True
         Else
-            painel = False
+            Resultado = False
         End If
-        Return painel
+        Return Resultado
 
     End Function
 
@@ -379,17 +376,14 @@ Public Class Validar
 
         ' Takes today's date without the time. Any time part of DataNasc50 shortens the span, and
         ' Days keeps only whole days.
-        Dim MOSTRO As DateTime = Now.Date
-        Dim PRIMERIO As TimeSpan = MOSTRO.Subtract(DataNasc50)
+        Dim Hoje As DateTime = Now.Date
+        Dim Tempo_de_Vida As TimeSpan = Hoje.Subtract(DataNasc50)
 
         ' Whole years only: 6753 days (18.501) is still 18. Leap days are not accounted for.
-        Dim Idade50 As Integer = PRIMERIO.Days \ 365
+        Dim Idade50 As Integer = Tempo_de_Vida.Days \ 365
 
 
-        Dim Resultado50 As Boolean = Idade50 >= ValorMin And Idade50 <= ValorMAx
-
-
-        Return Resultado50
+        Return Idade50 >= ValorMin And Idade50 <= ValorMAx
     End Function
     Public Shared Function RegistoComercial(ByVal Texto50 As String) As Boolean
         If Texto50.Length > 0 Then Return True Else Return False
@@ -400,8 +394,7 @@ Public Class Validar
     ''' left for IsNumeric to judge under the current culture. An empty string fails.
     ''' </summary>
     Public Shared Function CapitalSocial(ByVal Texto50 As String) As Boolean
-        Dim Novo_Capital_Social As String = Texto50.Replace(".", "")
-        If IsNumeric(Novo_Capital_Social) Then Return True Else Return False
+        If IsNumeric(Texto50.Replace(".", "")) Then Return True Else Return False
     End Function
 
     Public Shared Function SedeDaEmpresa(ByVal Texto50 As String) As Boolean
@@ -478,16 +471,12 @@ Public Class Validar
 
         ' Windows file calls accept "/" as a separator. The file must be named Logo.png directly
         ' inside the given folder.
-        Dim Caminho_da_logo_da_empresa As String = Caminho_da_foto_da_empresa50 & "/Logo.png"
-
-        If My.Computer.FileSystem.FileExists(Caminho_da_logo_da_empresa) Then Return True Else Return False
+        If My.Computer.FileSystem.FileExists(Caminho_da_foto_da_empresa50 & "/Logo.png") Then Return True Else Return False
     End Function
 
     Public Shared Function Validar_Foto_do_fundo_da_empresa(ByVal Caminho_da_foto_da_empresa50 As String) As Boolean
 
-        Dim Caminho_da_logo_de_fundo_da_empresa As String = Caminho_da_foto_da_empresa50 & "/Fundo.png"
-
-        If My.Computer.FileSystem.FileExists(Caminho_da_logo_de_fundo_da_empresa) Then Return True Else Return False
+        If My.Computer.FileSystem.FileExists(Caminho_da_foto_da_empresa50 & "/Fundo.png") Then Return True Else Return False
     End Function
     ''' <summary>
     ''' Adds the character-set check, so "USD" passes and "US$" fails on "$".
@@ -706,19 +695,19 @@ Public Class Validar
     ''' </summary>
     Public Shared Function TAXA(ByVal Numero_Em_String50 As String) As Boolean
 
-        Dim Resultado_preco As Boolean = False
+        Dim Resultado_taxa As Boolean = False
         Dim Numero_Valido As Boolean = False
-        Dim Preco_REAL As Double
+        Dim Taxa_REAL As Double
 
         If IsNumeric(Numero_Em_String50) = True Then
-            Preco_REAL = CDbl(Numero_Em_String50)
-            Numero_Valido = (Preco_REAL >= 0) And _
-                            (Preco_REAL <= 100)
-            If Numero_Valido = True Then Resultado_preco = True Else Resultado_preco = False
+            Taxa_REAL = CDbl(Numero_Em_String50)
+            Numero_Valido = (Taxa_REAL >= 0) And _
+                            (Taxa_REAL <= 100)
+            If Numero_Valido = True Then Resultado_taxa = True Else Resultado_taxa = False
         Else
-            Resultado_preco = False
+            Resultado_taxa = False
         End If
-        Return Resultado_preco
+        Return Resultado_taxa
 
     End Function
 
