@@ -116,7 +116,7 @@ Module Programa
         Using Chave As New RSACryptoServiceProvider(1024)
             Dim Privada = Chave.ToXmlString(True)
             Dim Texto = "2025-01-15;2025-01-15T10:00:00;FT 2025/1;1234.50;"
-            Dim Assinatura = AssinaturaDIgital.ASSINAT_ESTE_TEXTO_CHILCAT(Privada, Texto)
+            Dim Assinatura = AssinaturaDIgital.ASSINAT_ESTE_TEXTO_CHILKAT(Privada, Texto)
             ' A chave pública em PEM, como a AGT a entrega, passa a XML pelo TorvalorRSA.
             Dim Escrita As New StringWriter
             Dim Pem As New Org.BouncyCastle.OpenSsl.PemWriter(Escrita)

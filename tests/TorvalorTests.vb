@@ -233,7 +233,7 @@ Public Class TorvalorAssinaturaTests
             Pem.Writer.Flush()
             Dim Publica = TorvalorRSA.CONVERTER_CHAVE_PUBLICA_PEM_PARA_XML(Escrita.ToString())
             Assert.Equal(Chave.ToXmlString(False), Publica)
-            Dim Assinatura = AssinaturaDIgital.ASSINAT_ESTE_TEXTO_CHILCAT(Chave.ToXmlString(True), "FT 2025/1;100,00")
+            Dim Assinatura = AssinaturaDIgital.ASSINAT_ESTE_TEXTO_CHILKAT(Chave.ToXmlString(True), "FT 2025/1;100,00")
             Assert.True(AssinaturaDIgital.VERIFICAR_ASSINATURA("FT 2025/1;100,00", Assinatura, Publica))
             Assert.False(AssinaturaDIgital.VERIFICAR_ASSINATURA("FT 2025/1;100,01", Assinatura, Publica))
             Assert.Equal(AssinaturaDIgital.ASSINAT_ESTE_TEXTO11(Chave.ToXmlString(True), "FT 2025/1;100,00"), Assinatura)

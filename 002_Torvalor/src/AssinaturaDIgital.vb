@@ -28,7 +28,7 @@ Public Class AssinaturaDIgital
         rsaKey.Dispose()
         Return paridadeDeChaves
     End Function
-    Public Shared Function ASSINAT_ESTE_TEXTO_CHILCAT(Chave_Privada50 As String, Texto50 As String) As String
+    Public Shared Function ASSINAT_ESTE_TEXTO_CHILKAT(Chave_Privada50 As String, Texto50 As String) As String
         Dim rsa As New Chilkat.Rsa
         Dim success As Boolean
         success = rsa.ImportPrivateKey(Chave_Privada50)

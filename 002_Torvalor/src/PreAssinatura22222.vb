@@ -21,7 +21,7 @@ Public Class PreAssinatura22222
             CodigoDoDocumento = Codigo_do_documento_Manual50
         End If
         Dim TextoFinal = ddata & ";" & Data_e_Hora_da_AssinaturaAGT50 & ";" & CodigoDoDocumento & ";" & Valor_final_AGT & ";" & Assinatura_Anterior50 & TextoExtra
-        Dim assinado As String = AssinaturaDIgital.ASSINAT_ESTE_TEXTO_CHILCAT(ChaveprivadaXML50, TextoFinal)
+        Dim assinado As String = AssinaturaDIgital.ASSINAT_ESTE_TEXTO_CHILKAT(ChaveprivadaXML50, TextoFinal)
         Dim S1 As String = assinado.Substring(0, 1)
         Dim S2 As String = assinado.Substring(10, 1)
         Dim S3 As String = assinado.Substring(20, 1)
